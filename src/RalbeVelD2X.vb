@@ -1,0 +1,7 @@
+''' <summary>
+''' Declares no members, so instances carry no state or behavior.
+''' </summary>
+Public Class RalbeVelD2X
+
+
+End Class
