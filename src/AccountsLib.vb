@@ -35,6 +35,7 @@ Public Class AccountsLib
     Enum PayMode
         CASH = 1
         CREDIT = 2
+        CONCESSION = 2
         TRANSFER = 3
         BANK = 4
     End Enum

@@ -429,7 +429,7 @@ Public Class DB30
         Return (Retval)
     End Function
 
-    Private Function LoadParameterTable(ByVal MySQL As String, ByVal ParamArray Values() As Object) As DataTable
+    Public Function LoadParameterTable(ByVal MySQL As String, ByVal ParamArray Values() As Object) As DataTable
         Dim MyTable As New DataTable
         Try
             Dim MyCommand As New OleDbCommand(MySQL, _SQLConnection)

@@ -13,6 +13,16 @@ Public Class Ledger
     Private _FromDate, _ToDate As Date
     Private _AccountsLib As AccountsLib
     Private _TodaysDate As Date
+
+    Sub New(ByVal AccountAutoID As String, ByVal AccountsTitle As String, ByVal FromDate As Date, ByVal ToDate As Date)
+        InitializeComponent()
+        _AccountAutoID = AccountAutoID
+        _AccountsTitle = AccountsTitle
+        _TodaysDate = DB.GetDateTime(0)
+        ' With no dates given, the ledger shows the current month up to today.
+        _FromDate = If(FromDate = Nothing, _TodaysDate.AddDays(_TodaysDate.Day * -1 + 1).Date, FromDate)
+        _ToDate = If(ToDate = Nothing, _TodaysDate, ToDate)
+    End Sub
     '*************************************************************************************
     '** SKIN / DESIGN
     '*************************************************************************************

@@ -148,7 +148,7 @@ Public Class ManageReceiptHeads
                 End If
             End If
 
-            _ReceiptHead = New ReceiptH(Nothing)
+            _ReceiptHead = New ReceiptH()
             lblStatus.Text = Nothing
             txtRecieptTitle.Text = Nothing
             ' A new head starts with a default amount of 0.
@@ -272,7 +272,7 @@ Public Class ManageReceiptHeads
                     Exit Sub
                 End If
                 dbReader.Close()
-                _ReceiptHead = New ReceiptH(Nothing)
+                _ReceiptHead = New ReceiptH()
                 _ReceiptHead.Delete(dgvRecieptHead("colReceiptHeadAutoID", dgvRecieptHead.CurrentRow.Index).Value)
                 AddNew()
             End If

@@ -650,11 +650,11 @@ Public Class ManageReceipts
     End Sub
 
     Private Sub LostFocusForTextBox(ByVal sender As Object, ByVal e As EventArgs) Handles txtNarration.LostFocus, txtItemAmount.LostFocus
-        DLLObjects.Skin.SetHoverColor(sender, Controls20.Skin20.FocusType.LostFocus)
+        DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.LostFocus)
     End Sub
 
     Private Sub GotFocusForTextBox(ByVal sender As Object, ByVal e As EventArgs) Handles txtNarration.GotFocus, txtItemAmount.GotFocus
-        DLLObjects.Skin.SetHoverColor(sender, Controls20.Skin20.FocusType.GotFocus)
+        DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.GotFocus)
     End Sub
 
     Private Sub ExploreReports(ByVal sender As Object, ByVal e As EventArgs) Handles lblExploreReport.Click

@@ -98,7 +98,7 @@ Public Class Prompts20
     ''' </summary>
     Sub AddToPrompt(ByVal PromptTag As String, ByVal PromptSeparator As Integer)
         Try
-            Dim NewPrompt As New MyPrompts(Nothing)
+            Dim NewPrompt As New MyPrompts()
             NewPrompt.ApplicationAutoID = ApplicationInfo.ApplicationAutoID
             NewPrompt.PromptTag = PromptTag
             NewPrompt.PromptSeparator = PromptSeparator

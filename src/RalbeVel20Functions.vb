@@ -41,7 +41,7 @@ Public Module RalbeVel20Functions
     Public Structure LoginConfig
         Dim IsConfigured As Boolean
         Dim UserName, Password, COMString As String
-        Dim SkipRegistration As Boolean
+        Dim SkipRegistration, AUTO_LOGIN_WORKSTATION_LOGON_ID As Boolean
     End Structure
     Public _IsInitialized As Boolean = False
     Public _Busy As Boolean = False

@@ -123,7 +123,7 @@ Public Class SerialNumber
 
             ' A fresh object puts the screen in add mode. Its SerialNoAutoID is what the next save
             ' hands to the unique checks.
-            _SerialNos = New SerialNos(Nothing)
+            _SerialNos = New SerialNos()
 
             lblStatus.Text = Nothing
 
@@ -342,7 +342,7 @@ Public Class SerialNumber
 
                 ' A fresh object is used to delete by key, so whatever record was being edited is
                 ' dropped. AddNew then reloads the grid and clears the inputs.
-                _SerialNos = New SerialNos(Nothing)
+                _SerialNos = New SerialNos()
                 _SerialNos.Delete(AutoID)
                 AddNew()
             End If

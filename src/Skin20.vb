@@ -127,7 +127,7 @@ Public Class Skin20
         Dim _Buff As String
         Try
             'READ SKIN CONFIG FROM SKIN20 BRIMEZA.SKIN
-            _SkinDIR = AppDomain.CurrentDomain.BaseDirectory & "SKIN20\"
+            _SkinDIR = AppDomain.CurrentDomain.BaseDirectory & "SKIN20" & Path.DirectorySeparatorChar
             ' The skin folder is SKIN20 under the application base directory, not the working
             ' directory.
             sr = New StreamReader(_SkinDIR & "BRIMEZA.SKIN")

@@ -29,7 +29,7 @@ Public Class SkinSettings
     End Structure
     Private Sub LoadSkin()
         Try
-            Dim StrdataDir As String = System.AppDomain.CurrentDomain.BaseDirectory + "SKIN20\"
+            Dim StrdataDir As String = System.AppDomain.CurrentDomain.BaseDirectory + "SKIN20" + IO.Path.DirectorySeparatorChar
             Dim SR As New System.IO.StreamReader(StrdataDir + "BRIMEZA.SKIN")
             ' The file is one line of 12 "#RRGGBB" values joined by "|", in the order
             ' CreateNewSkin writes them. There is no trailing separator, so a well-formed file

@@ -62,7 +62,7 @@ Public Class Splash
         Else
             DLLObjects.DB = New DB30(m_OLEDBConcection)
             DLLObjects.DB.Connect()
-            If DLLObjects.DB.IsValid() = False Then
+            If DLLObjects.DB.IsValid = False Then
                 m_CreateConnection = True
             End If
         End If
@@ -120,7 +120,7 @@ Public Class Splash
 
         lblStatus.Text = "Loding Application Information"
         Application.DoEvents()
-        If DLLObjects.DB.IsValid() = True Then
+        If DLLObjects.DB.IsValid = True Then
             DLLObjects.LoadQuery = New LoadQuery20(DLLObjects.ApplicationInfo.ApplicationAutoID)
         End If
         Me.Close()
