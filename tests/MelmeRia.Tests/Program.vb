@@ -8,12 +8,25 @@ Imports System.Diagnostics
 ''' login of the built-in administrator. Dialogs that a job opens are answered by Answer.
 ''' </summary>
 Public Module Program
-    Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
+    Public ReadOnly Folder As String = ProgramFolder()
     Public Const AdminPassword As String = "admin"
     Public ReadOnly ErrorLog As String = Path.Combine(Environment.CurrentDirectory, "RalbeVel2X.CSV")
     ''' <summary>The text of each MessageBox2 shown since the last FreshInstall; each is closed at once.</summary>
     Public ReadOnly Messages As New List(Of String)
     Private CloseMessages As Answer(Of MessageBox2)
+
+    ''' <summary>
+    ''' The program joins file names straight onto its base folder, which ends in a separator when
+    ''' the program runs on its own; under the test host it does not, so it is given one.
+    ''' </summary>
+    Private Function ProgramFolder() As String
+        Dim Base As String = AppDomain.CurrentDomain.BaseDirectory
+        If Not Base.EndsWith("/") Then
+            Dim Setup As Object = GetType(AppDomain).GetProperty("SetupInformationNoCopy", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(AppDomain.CurrentDomain)
+            Setup.ApplicationBase = Base & "/"
+        End If
+        Return AppDomain.CurrentDomain.BaseDirectory
+    End Function
 
     ''' <summary>A new database, and no licence key when FirstStart is set.</summary>
     Public Sub FreshInstall(Optional ByVal FirstStart As Boolean = False)
