@@ -78,19 +78,6 @@ Public Class AccessIDManagement
                 txtRFIDH.Focus()
                 Exit Sub
             End If
-            ' A scanned value must lead to one record only, so a value that already finds another
-            ' record's access ID is refused.
-            For Each MyText As TextBox In New TextBox() {txtRFIDH, txtRFIDD, txtBarcode, txtReferenceNumber}
-                If MyText.Text.Trim <> Nothing Then
-                    Dim Other As New AccessID20
-                    Other.Load(MyText.Text.Trim)
-                    If Other.AccessIDExist And Other.ReferenceAutoID <> _ReferenceAutoID Then
-                        DisplayStatusMessage("'" & MyText.Text.Trim & "' is already in use", lblStatus, Color.Red)
-                        MyText.Focus()
-                        Exit Sub
-                    End If
-                End If
-            Next
 
             With _AccessID
                 .ReferenceAutoID = _ReferenceAutoID

@@ -30,6 +30,9 @@ Public Class AccessLog
 
     Private Sub FormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
+            ' The columns follow their header labels, which scale with the form's font.
+            colLogTime.Width = lblHeadDateTime.Width + 2
+            colLogUser.Width = lblHeadUser.Width + 2
             ' Left joins keep a change whose user or session row is missing; those cells stay
             ' blank.
             Dim c As New OleDbCommand("SELECT L.LogDateTime AS LogTime, U.UserTitle AS LogUser, A.MachineName AS LogMachine " & _
