@@ -1,6 +1,15 @@
 Imports System.Diagnostics
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: InProgramFolder>
+
+''' <summary>Gives the program its base folder before a test method (which may touch DLLObjects) runs.</summary>
+Public Class InProgramFolderAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+    Public Overrides Sub Before(ByVal methodUnderTest As Reflection.MethodInfo)
+        Assert.NotNull(Program.Folder)
+    End Sub
+End Class
 
 ''' <summary>
 ''' Starts the program as its Start module does, on a fresh database built from BRIMEZA.sql: the
