@@ -371,7 +371,8 @@ Namespace Global.System.Data.OleDb
             End If
 
             ' ALTER TABLE: SQLite has no ALTER COLUMN (the column keeps its declared type), no ADD
-            ' PRIMARY KEY (a unique index stands in) and no identity (the rows are numbered once).
+            ' PRIMARY KEY (a unique index PK_<table> stands in) and no identity (the rows are numbered,
+            ' and a trigger <table>_<column> numbers new ones, as the schema's identity columns are).
             m = Text.RegularExpressions.Regex.Match(stmt, "^ALTER\s+TABLE\s+(\S+)\s+ALTER\s+COLUMN\s", opts)
             If m.Success Then Return
             m = Text.RegularExpressions.Regex.Match(stmt, "^ALTER\s+TABLE\s+(\S+)\s+ADD\s+PRIMARY\s+KEY\s*\((.*)\)\s*$", opts)
@@ -384,6 +385,8 @@ Namespace Global.System.Data.OleDb
                 Dim t As String = m.Groups(1).Value, col As String = m.Groups(2).Value
                 Add(result, "ALTER TABLE " & t & " ADD " & col & " INTEGER")
                 Add(result, "UPDATE " & t & " SET " & col & "=" & m.Groups(3).Value & "+" & m.Groups(4).Value & "*(SELECT COUNT(*) FROM " & t & " AS o WHERE o.rowid<" & t & ".rowid)")
+                Add(result, "CREATE TRIGGER [" & t.Trim("["c, "]"c) & "_" & col.Trim("["c, "]"c) & "] AFTER INSERT ON " & t & " WHEN NEW." & col & " IS NULL BEGIN UPDATE " & t & " SET " & col &
+                    "=IFNULL((SELECT MAX(" & col & ") FROM " & t & "), " & m.Groups(3).Value & "-(" & m.Groups(4).Value & "))+(" & m.Groups(4).Value & ") WHERE rowid=NEW.rowid; END")
                 Return
             End If
 

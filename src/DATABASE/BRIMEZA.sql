@@ -397,19 +397,38 @@ END;
 -- xtype codes: 56 int, 61 datetime, 62 float, 104 bit, 165 varbinary, 167 varchar, 231 nvarchar.
 ------------------------------------------------------------------------------------------------
 
+-- Primary keys: the PRIMARY KEY columns, or the unique index PK_<table> that the stand-in makes for
+-- ALTER TABLE ... ADD PRIMARY KEY.
+CREATE VIEW INFORMATION_SCHEMA_KEY_COLUMN_USAGE AS
+SELECT 'BRIMEZA' AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || t.name AS CONSTRAINT_NAME,
+       'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, t.name AS TABLE_NAME,
+       p.name AS COLUMN_NAME, p.pk AS ORDINAL_POSITION
+FROM sqlite_master t, pragma_table_info(t.name) p
+WHERE t.type = 'table' AND t.name NOT LIKE 'sqlite%' AND p.pk > 0
+UNION ALL
+SELECT 'BRIMEZA', 'dbo', 'PK_' || t.name, 'BRIMEZA', 'dbo', t.name, i.name, i.seqno + 1
+FROM sqlite_master t, pragma_index_info('PK_' || t.name) i
+WHERE t.type = 'table';
+
+-- Tables 'U', views 'V' and one 'PK' row for each primary key.
 CREATE VIEW sysobjects AS
 SELECT rowid AS id, name, CASE type WHEN 'table' THEN 'U' ELSE 'V' END AS xtype
 FROM sqlite_master
 WHERE type IN ('table', 'view')
   AND name NOT LIKE 'sqlite%'
   AND name NOT IN ('sysobjects', 'syscolumns')
-  AND name NOT LIKE 'INFORMATION_SCHEMA%';
+  AND name NOT LIKE 'INFORMATION_SCHEMA%'
+UNION ALL
+SELECT DISTINCT 100000 + t.rowid, k.CONSTRAINT_NAME, 'PK'
+FROM sqlite_master t JOIN INFORMATION_SCHEMA_KEY_COLUMN_USAGE k ON k.TABLE_NAME = t.name
+WHERE t.type = 'table';
 
+-- colstat 1: an identity column, numbered by the database (a trigger named <table>_<column>).
 CREATE VIEW syscolumns AS
 SELECT id, name, xtype,
        CASE xtype WHEN 56 THEN 4 WHEN 61 THEN 8 WHEN 62 THEN 8 WHEN 104 THEN 1
                   WHEN 165 THEN -1 ELSE 510 END AS length,
-       colid, isnullable
+       colid, isnullable, colstat
 FROM (SELECT o.id, p.name, p.cid + 1 AS colid, CASE WHEN p."notnull" OR p.pk > 0 THEN 0 ELSE 1 END AS isnullable,
              CASE WHEN upper(p.type) LIKE 'INT%' OR upper(p.type) IN ('BIGINT', 'SMALLINT', 'TINYINT') THEN 56
                   WHEN upper(p.type) LIKE '%DATETIME%' OR upper(p.type) = 'DATE' THEN 61
@@ -417,13 +436,16 @@ FROM (SELECT o.id, p.name, p.cid + 1 AS colid, CASE WHEN p."notnull" OR p.pk > 0
                   WHEN upper(p.type) = 'BIT' THEN 104
                   WHEN upper(p.type) IN ('BLOB', 'IMAGE') OR upper(p.type) LIKE 'VARBINARY%' THEN 165
                   WHEN upper(p.type) LIKE 'VARCHAR%' THEN 167
-                  ELSE 231 END AS xtype
-      FROM sysobjects o, pragma_table_info(o.name) p);
+                  ELSE 231 END AS xtype,
+             EXISTS (SELECT 1 FROM sqlite_master g WHERE g.type = 'trigger' AND g.name = o.name || '_' || p.name) AS colstat
+      FROM sysobjects o, pragma_table_info(o.name) p
+      WHERE o.xtype IN ('U', 'V'));
 
 CREATE VIEW INFORMATION_SCHEMA_TABLES AS
 SELECT 'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME,
        CASE xtype WHEN 'U' THEN 'BASE TABLE' ELSE 'VIEW' END AS TABLE_TYPE
-FROM sysobjects;
+FROM sysobjects
+WHERE xtype IN ('U', 'V');
 
 CREATE VIEW INFORMATION_SCHEMA_COLUMNS AS
 SELECT 'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, o.name AS TABLE_NAME,
@@ -435,17 +457,9 @@ SELECT 'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, o.name AS TABLE_NAME,
 FROM sysobjects o JOIN syscolumns c ON c.id = o.id;
 
 CREATE VIEW INFORMATION_SCHEMA_TABLE_CONSTRAINTS AS
-SELECT DISTINCT 'BRIMEZA' AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || o.name AS CONSTRAINT_NAME,
-       'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, o.name AS TABLE_NAME, 'PRIMARY KEY' AS CONSTRAINT_TYPE
-FROM sysobjects o, pragma_table_info(o.name) p
-WHERE o.xtype = 'U' AND p.pk > 0;
-
-CREATE VIEW INFORMATION_SCHEMA_KEY_COLUMN_USAGE AS
-SELECT 'BRIMEZA' AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || o.name AS CONSTRAINT_NAME,
-       'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, o.name AS TABLE_NAME,
-       p.name AS COLUMN_NAME, p.pk AS ORDINAL_POSITION
-FROM sysobjects o, pragma_table_info(o.name) p
-WHERE o.xtype = 'U' AND p.pk > 0;
+SELECT DISTINCT 'BRIMEZA' AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, CONSTRAINT_NAME,
+       'BRIMEZA' AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, TABLE_NAME, 'PRIMARY KEY' AS CONSTRAINT_TYPE
+FROM INFORMATION_SCHEMA_KEY_COLUMN_USAGE;
 
 ------------------------------------------------------------------------------------------------
 -- Seed rows
