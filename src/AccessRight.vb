@@ -245,7 +245,7 @@ Public Class AccessRight
             ' No IsDeleted filter here, so IDs of removed rights still count toward the maximum.
             ' With no rows MAX is null and becomes 0, so the first ID is 1. If the maximum is 14,
             ' the next ID is 15.
-            strQuery = "SELECT IIF(ISNULL(MAX(AccessRightID)),0,(MAX(AccessRightID)) AS MyAccessRightID FROM ST_UP_AccessRights WHERE ApplicationAutoID='" & Replace(DLLObjects.ApplicationInfo.ApplicationAutoID, "'", "''") & "'"
+            strQuery = "SELECT IIF(ISNULL(MAX(AccessRightID)),0,(MAX(AccessRightID))) AS MyAccessRightID FROM ST_UP_AccessRights WHERE ApplicationAutoID='" & Replace(DLLObjects.ApplicationInfo.ApplicationAutoID, "'", "''") & "'"
             Dim DTB As DataTable
             DTB = DLLObjects.DB.ExecuteQuery(strQuery)
 

@@ -681,9 +681,9 @@ Public Class AccountsLib
         Dim OpeningBalance As Double = 0
 
         Try
-            OpeningBalance = GetClosingBalance(ReferenceAutoID, FromDate)
+            OpeningBalance = GetClosingBalance(ReferenceAutoID, FromDate.AddDays(-1))
 
-            _MySQL = " SELECT FORMAT(VoucherDateTime,'dd MMM yyyy') AS [Date], VoucherNumber AS [Number], '' AS [Type], 0 AS Debit, 0 AS Credit, '' AS [@], VoucherNarration  AS Narration, VoucherTypeID,VoucherValue " & _
+            _MySQL = " SELECT FORMAT(VoucherDateTime,'dd MMM yyyy') AS [Date], VoucherNumber AS [Number], '' AS [Type], 0.0 AS Debit, 0.0 AS Credit, '' AS [@], VoucherNarration  AS Narration, VoucherTypeID,VoucherValue " & _
                             " FROM ST_AccountsD " & _
                             " WHERE VoucherDateTime BETWEEN '" & FormatText(FromDate, FormatType.DATE_STRING, 0) & "' AND '" & FormatText(ToDate, FormatType.DATE_STRING, 0) & " 23:59:59' " & _
                             " AND ReferenceKeyID='" & SqlText(ReferenceAutoID) & "' AND YearID='" & SqlText(_YearID) & "' AND IsDeleted=0 varOrderBy"
@@ -771,7 +771,7 @@ Public Class AccountsLib
 
         Try
 
-            _MySQL = " SELECT '' AS [Account Name], VoucherNumber AS [Number], '' AS [Type], VoucherValue , 0 AS Debit, 0 AS Credit, '' AS [@], VoucherNarration  AS Narration, VoucherTypeID,ReferenceKeyID " & _
+            _MySQL = " SELECT '' AS [Account Name], VoucherNumber AS [Number], '' AS [Type], VoucherValue , 0.0 AS Debit, 0.0 AS Credit, '' AS [@], VoucherNarration  AS Narration, VoucherTypeID,ReferenceKeyID " & _
                              " FROM ST_AccountsD " & _
                              " WHERE VoucherDateTime" & _
                              " BETWEEN '" & FormatText(TransactionDate, FormatType.DATE_STRING, 0) & "' AND '" & FormatText(TransactionDate, FormatType.DATE_STRING, 0) & " 23:59:59' " & _
@@ -1036,7 +1036,7 @@ Public Class AccountsLib
         'Get all closing balance upto today
         Dim TempTable As DataTable = Nothing
         Try
-            _MySQL = " SELECT ReferenceAutoID, '' AS [Account Name],0 AS Debit,0 AS Credit,ClosingBalance FROM ST_AccountsM WHERE IsDeleted=0 AND YearID='" & _YearID & "' varAccountType varSkipZeroBalance"
+            _MySQL = " SELECT ReferenceAutoID, '' AS [Account Name],0.0 AS Debit,0.0 AS Credit,ClosingBalance FROM ST_AccountsM WHERE IsDeleted=0 AND YearID='" & _YearID & "' varAccountType varSkipZeroBalance"
 
             Select Case AccountType
                 Case AccountsLib.AccountType.ALL

@@ -526,6 +526,7 @@ Public Class ManageMembership
                 Dim NextPackageDate As DateTime = GetPackageNextDate(lblPackageSearch.Tag, _Membership.ReferenceAutoID)
                 lblStartDate.Text = Format(NextPackageDate, "dd MMM yyyy")
                 MyStartDate = NextPackageDate
+                GetExpiryDate()
                 txtSearchAssociate.Focus()
             Else
                 LoadForms(lblPackageSearch, Nothing)
@@ -568,7 +569,7 @@ Public Class ManageMembership
     Private Sub ChangeUnitPrice(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUnitPrice.Click
         Try
             If lblPackageSearch.Tag Is Nothing Then Exit Sub
-            Dim NewNumericInputBox As New NumericInputBox("Package Cost", lblUnitPrice.Text, Nothing)
+            Dim NewNumericInputBox As New NumericInputBox("Package Cost", lblUnitPrice.Text.Replace(",", ""), Nothing)
             NewNumericInputBox.ShowDialog()
             If NewNumericInputBox.GetResults.ReturnType = MyReturnType.SELECT_CLOSE Then
                 lblUnitPrice.Text = Val(NewNumericInputBox.GetResults.ReturnValue)

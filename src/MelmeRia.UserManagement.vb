@@ -508,7 +508,7 @@ Public Class UserManagement
         Try
             lblStatus.Text = Nothing
             If dgvUserAccessRights.RowCount = 0 Then Exit Sub
-            If dgvUserAccessRights.CurrentRow.DefaultCellStyle.BackColor = Color.Red Then Exit Sub
+            If dgvUserAccessRights.CurrentRow.DefaultCellStyle.BackColor = MyRed Then Exit Sub
             Dim MessageBox As MessageBox2 = New MessageBox2("Do You Want to Remove Access Right " & Chr(13) & Chr(10) & dgvUserAccessRights.Item("colAccessRightTitle", _
             dgvUserAccessRights.CurrentRow.Index).Value & " ?", "Remove Access Rights", MessageBox2.MessageIcons.Question, True, 5, Nothing, False)
 
@@ -635,7 +635,7 @@ Public Class UserManagement
                 Me.txtSearchRights.Focus()
 
                 If _UserInfo.UserInfoAutoID = Nothing Then Exit Sub
-                Dim sSearchCondition As String = " AND AccessRightTitle LIKE '*" & txtSearchRights.Text.Trim.Replace("'", "''") & "*'"
+                Dim sSearchCondition As String = " AND AccessRightTitle LIKE '%" & txtSearchRights.Text.Trim.Replace("'", "''") & "%'"
                 Call LoadAccessRights(sSearchCondition)
                 Call SetUserAccessRightsToGrid(sSearchCondition)
             End If

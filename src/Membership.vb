@@ -108,10 +108,10 @@ Public Class Membership
     End Sub
 
     ''' <summary>
-    ''' A structure is passed ByVal, so the new MembershipAutoID created here is never seen by the
-    ''' caller. SerialNumber is not inserted.
+    ''' The new MembershipAutoID created here is handed back to the caller. SerialNumber is not
+    ''' inserted.
     ''' </summary>
-    Public Sub AddMembership(ByVal MembershipDetails As MembershipDetails)
+    Public Sub AddMembership(ByRef MembershipDetails As MembershipDetails)
 
         Try
             If MembershipDetails.MembershipAutoID <> Nothing Then MembershipDetails.MembershipAutoID = MembershipDetails.MembershipAutoID.ToString.Replace("'", "´")

@@ -163,7 +163,7 @@ Public Class Prompt
                 ' Counts non-deleted rows, removed ones included, so values are not reused after a
                 ' removal. Example: highest value 7 gives the new row 8.
                 oDataTable = DB.ExecuteQuery("SELECT MAX(PromptValue) AS PromptValue FROM ST_Prompts WHERE PromptSeparator=" & _PromptSeparator & " AND IsDeleted=0")
-                iPromptValue = oDataTable.Rows(0).Item("PromptValue") + 1
+                iPromptValue = Val(oDataTable.Rows(0).Item("PromptValue").ToString) + 1
                 oSerialNos20 = New SerialNos20(ApplicationInfo.ApplicationAutoID.ToString, CurrentUser.OrganizationID, CurrentUser.LocationID)
                 sPromptID = oSerialNos20(9000, SerialNos20.SerialNumberType.GET_NEXT_NO_VALUE).ToString
             Else

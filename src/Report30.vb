@@ -143,7 +143,7 @@ Public Class Report30
                     sReportFinal = Nothing
                     iStart = InStr(1, _ReportData, sLoopXStart) + sLoopXStart.Length - 0
                     iEnd = InStr(iStart, _ReportData, sLoopXEnd) - 1
-                    sReportLoop = Mid(_ReportData, iStart, iEnd - iStart)
+                    sReportLoop = Mid(_ReportData, iStart, iEnd - iStart + 1)
 
                     For Each dtRow In dtTable.Rows
                         sReportEntry = sReportLoop

@@ -470,8 +470,6 @@ VALUES ('0b9e4d2c-1f6a-4e3b-8c7d-5a2f9e1b3c01', '6f3c2a1e-5b7d-4c89-9e0a-4d2b8f1
 -- (BatchAutoID, SerialNumber, ReceiptDateTime, PayModeID, UnitPrice, ItemAmount, Narration,
 -- ReceiptNumber, ReceiptTitle) fills the LOOP 0 block; the other var... tokens are filled by
 -- ManageReceipts through ReplaceString, varPrintDateTime and varSrNo by Report30.
--- (ManageReceipts puts the English words into varAmountInWordsMarathi and the Marathi words into
--- varAmountInWords.)
 INSERT INTO ST_ReportsM30 (ReportMAutoID, ApplicationAutoID, ReportID, ReportOrder, ReportTitle, ReportText,
     LoopCount, ReportModeID, CompanyID, LocationID, IsDeleted)
 VALUES ('a4d8e2f1-3c6b-4a97-b1e5-7f0c2d9a8e11', '6f3c2a1e-5b7d-4c89-9e0a-4d2b8f1c7a35', 11, 0, 'Receipt',
@@ -489,8 +487,8 @@ VALUES ('a4d8e2f1-3c6b-4a97-b1e5-7f0c2d9a8e11', '6f3c2a1e-5b7d-4c89-9e0a-4d2b8f1
 <!-- LOOP 0 END -->
 <tr><td colspan="3" style="text-align:right"><b>Total</b></td><td style="text-align:right"><b>varNetPayAmount</b></td></tr>
 </table>
-<p>Amount in words: varAmountInWordsMarathi</p>
-<p>varAmountInWords</p>
+<p>Amount in words: varAmountInWords</p>
+<p>varAmountInWordsMarathi</p>
 <p>Note: varNoteText</p>
 <p style="font-size:10px">Printed varPrintDateTime</p>
 </body></html>
