@@ -23,6 +23,7 @@ Public Module Program
     ''' <summary>The text of each MessageBox2 shown since the last FreshInstall; each is closed at once.</summary>
     Public ReadOnly Messages As New List(Of String)
     Private CloseMessages As Answer(Of MessageBox2)
+    Private Yes As Boolean
 
     ''' <summary>
     ''' The program joins file names straight onto its base folder, which ends in a separator when
@@ -42,7 +43,7 @@ Public Module Program
         If CloseMessages IsNot Nothing Then CloseMessages.Dispose()
         CloseMessages = New Answer(Of MessageBox2)(Sub(f)
                                                       Messages.Add(f.lblMessage.Text)
-                                                      f.Close()
+                                                      If Yes Then Click(f.lblSelect) Else f.Close()
                                                   End Sub)
         If DB IsNot Nothing Then DB.Close()
         DB = Nothing : CurrentUser = Nothing : CloseApplication = False
@@ -87,6 +88,21 @@ Public Module Program
     Public Function Errors() As String
         Return If(File.Exists(ErrorLog), File.ReadAllText(ErrorLog), "")
     End Function
+
+    ''' <summary>A label's (or any control's) click, as the user's.</summary>
+    Public Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs Job with every MessageBox2 question answered yes (otherwise they are closed: no).</summary>
+    Public Sub SayYes(ByVal Job As Action)
+        Yes = True
+        Try
+            Job()
+        Finally
+            Yes = False
+        End Try
+    End Sub
 
     ''' <summary>A form's handler, called as its control's event would.</summary>
     Public Sub Raise(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)

@@ -22,18 +22,6 @@ Public Class SlipTests
         Target.GetType.GetMethod(Method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, Nothing)
     End Sub
 
-    Private Shared Sub Click(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Runs Job with every MessageBox2 question answered yes (the harness otherwise closes them).</summary>
-    Private Shared Sub SayYes(ByVal Job As Action)
-        DirectCast(GetType(Program).GetField("CloseMessages", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), IDisposable).Dispose()
-        Using New Answer(Of MessageBox2)(Sub(f) Click(f.lblSelect))
-            Job()
-        End Using
-    End Sub
-
     Private Shared Function Report(ByVal Name As String) As String
         Return File.ReadAllText(Path.Combine(Folder, "Reports", Name))
     End Function
