@@ -164,8 +164,8 @@ Public Class ContactsManager
                 Me.lblContactType.Visible = False
                 Me.cmbContactType.Visible = False
             End If
-            'adds a new contact
-            AddNew(Me.lblNew, Nothing)
+            'adds a new contact, unless one was loaded
+            If _ContactManager Is Nothing OrElse _ContactManager.ContactManagerAutoID = Nothing Then AddNew(Me.lblNew, Nothing)
         Catch ex As Exception
             RalbeVel20Functions.ShowError(Err)
         End Try

@@ -97,7 +97,7 @@ Public Class SynchronizeDatabase
 
             ' Persist Security Info=False keeps the password out of the connection's
             ' ConnectionString once it is open.
-            strConnection = "Persist Security Info=False;User ID=" & sUserName & ";Initial Catalog=" & sDatabaseName & ";Data Source=" & sSQLServer & ";Password=" & sPassword & ""
+            strConnection = "Provider=SQLOLEDB;Persist Security Info=False;User ID=" & sUserName & ";Initial Catalog=" & sDatabaseName & ";Data Source=" & sSQLServer & ";Password=" & sPassword & ""
 
             objSQL = New SynchronizeDB(strConnection)
 

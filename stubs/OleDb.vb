@@ -32,6 +32,7 @@ Namespace Global.System.Data.OleDb
                 If _state <> ConnectionState.Closed Then Throw New InvalidOperationException("Not allowed to change the 'ConnectionString' property. The connection's current state is open.")
                 Dim b As New Common.DbConnectionStringBuilder()
                 b.ConnectionString = If(value, "")
+                If value <> "" AndAlso Not b.ContainsKey("Provider") Then Throw New ArgumentException("An OLE DB Provider was not specified in the ConnectionString.  An example would be, 'Provider=SQLOLEDB;'.")
                 Dim catalog As String = Nothing
                 If b.ContainsKey("Initial Catalog") Then catalog = CStr(b("Initial Catalog"))
                 If catalog = Nothing AndAlso b.ContainsKey("Database") Then catalog = CStr(b("Database"))

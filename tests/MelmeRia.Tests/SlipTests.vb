@@ -145,4 +145,11 @@ Public Class SlipTests
         Raise(Form, "ExportToExcel")
         Assert.Contains("50.25", Report("Closing Balance Statement .csv"))
     End Sub
+    ''' <summary>Item 6: a contact opened by its ID keeps what was loaded when the form shows.</summary>
+    <Fact>
+    Public Sub AContactOpenedByItsIDKeepsItsData()
+        Dim Form As New ContactsManager("m1")
+        Form.Show()
+        Assert.Equal("Asha Rao", Form.txtName.Text)
+    End Sub
 End Class
