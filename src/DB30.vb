@@ -353,7 +353,7 @@ Public Class DB30
         Try
             If TitleString.Trim = Nothing Then Return (False)
             Dim SearchStr() = TitleString.Trim.Split(" ")
-            Dim SQL As String = "SELECT " & ColumnName & " FROM " & TableName & " WHERE " & ColumnName & " LIKE '*' & ? & '*' AND " & PrimaryKeyColumnName & "<>? AND IsDeleted=0"
+            Dim SQL As String = "SELECT " & ColumnName & " FROM " & TableName & " WHERE " & ColumnName & " LIKE '%' & ? & '%' AND " & PrimaryKeyColumnName & "<>? AND IsDeleted=0"
             Dim MyReader As DataTable = LoadParameterTable(SQL, SearchStr(0).Trim, PrimaryKeyValue & "")
             If MyReader.Rows.Count = 0 Then Return (False)
             TitleString = FormatString(TitleString)

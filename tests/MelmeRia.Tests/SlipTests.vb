@@ -152,4 +152,11 @@ Public Class SlipTests
         Form.Show()
         Assert.Equal("Asha Rao", Form.txtName.Text)
     End Sub
+
+    ''' <summary>Item 9: the duplicate-title check finds the title of another row.</summary>
+    <Fact>
+    Public Sub TheDuplicateTitleCheckFindsAnotherRowsTitle()
+        Assert.True(DB.CheckDuplicateTitle("asha rao", "ST_ContactManager", "ContactTitle", "ContactManagerAutoID", "m2"))
+        Assert.False(DB.CheckDuplicateTitle("asha rao", "ST_ContactManager", "ContactTitle", "ContactManagerAutoID", "m1"))
+    End Sub
 End Class
