@@ -1,0 +1,127 @@
+''' <summary>
+''' Job 3: each screen of the main window, opened by clicking its label and doing its first job on
+''' input the test makes (Database Backup and Synchronize Database: SqlServerToolsTests).
+''' </summary>
+Public Class MainWindowTests
+    ''' <summary>Clicks the label of the main window that opens a T; Work drives the T while it is open, then it is closed.</summary>
+    Private Sub Open(Of T As Form)(ByVal LabelName As String, ByVal Work As Action(Of T))
+        Dim Failure As Exception = Nothing
+        Using Window As New MainWindow()
+            Window.Show()
+            Using New Answer(Of T)(Sub(f)
+                                       Try
+                                           Work(f)
+                                       Catch ex As Exception
+                                           Failure = ex
+                                       End Try
+                                       f.Close()
+                                   End Sub)
+                Dim ScreenLabel As Control = Window.pnlContents.Controls(LabelName)
+                Window.GetType.GetMethod("LoadForms", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Window, New Object() {ScreenLabel, EventArgs.Empty})
+            End Using
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception("While " & GetType(T).Name & " was open", Failure)
+    End Sub
+
+    ''' <summary>A click on a control, as the user makes it.</summary>
+    Private Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub PackagesAddsAndSavesAPackage()
+        Start()
+        Open(Of ManagePackage)("lblPackages", Sub(f)
+                                                  f.txtPackageTitle.Text = "Gold Plan"
+                                                  f.txtUnitPrice.Text = "1000"
+                                                  f.txtValidityDays.Text = "12"
+                                                  f.cmbValidityUnit.SelectedIndex = 1
+                                                  f.txtVat.Text = "5"
+                                                  Assert.Equal("1,050.00", f.lblPackageAmount.Text)
+                                                  Raise(f, "UpdateData")
+                                              End Sub)
+        Dim Saved As DataTable = DB.LoadParameterTable("SELECT UnitPrice,Validity,DurationUnitID,VATPercentage,IsAvailable FROM ST_Packages WHERE PackageTitle=? AND IsDeleted=0", "Gold Plan")
+        Assert.Equal({1000.0, 12, 2, 5.0, True}, Saved.Rows(0).ItemArray)
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub AccountsReportsExportsTheDayBookOfAllAccounts()
+        Start()
+        DB.Execute("INSERT INTO ST_ContactManager (ContactManagerAutoID,MembershipNumber,ContactTitle,ContactSubTypeID,IsDeleted) VALUES ('M1','101','Asha Patil',1,0)")
+        Dim Account As New AccountsLib("M1", GetYearID(DB.GetDateTime(0), 4))
+        Account.AddVoucher("M1", AccountsLib.VoucherType.DEBIT_VOUCHER, DB.GetDateTime(0), 1500, "Gold Plan")
+        Dim Report As String = Path.Combine(Folder, "Reports", "Day Book .csv")
+        If File.Exists(Report) Then File.Delete(Report)
+        Open(Of AccountsLibReport)("lblAccountsReports", Sub(f) Raise(f, "ExportToExcel"))
+        Assert.Contains("""Asha Patil"",""1"",""Debit Voucher (-)"",""1500""", File.ReadAllText(Report))
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub CashDrawerShowsTheChangeForAnAmount()
+        Start()
+        Dim Change As String = Nothing
+        Using New Answer(Of NumericInputBox)(Sub(f)
+                                                 f.txtNote.Text = "234.5"
+                                                 Click(f.lblSelect)
+                                             End Sub)
+            Open(Of CashDrawer)("lblCashDrawer", Sub(f)
+                                                     f.txtCashTender.Text = "1000"
+                                                     Change = f.lblReturnAmount.Text & " " & f.lblR500.Text & " " & f.lblR100.Text & " " & f.lblR50.Text & " " & f.lblR10.Text & " " & f.lblR5.Text
+                                                 End Sub)
+        End Using
+        Assert.Equal("766 500 X 1 100 X 2 50 X 1 10 X 1 5 X 1", Change)
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceGroupsAddsAGroup()
+        Start()
+        Open(Of ManageInvoiceGroup)("lblInvoiceGroups", Sub(f)
+                                                            f.txtInvoiceGroupTitle.Text = "Counter Sales"
+                                                            f.txtInvoicePrefix.Text = "CS/"
+                                                            f.txtInvoiceStartNumber.Text = "100"
+                                                            Raise(f, "UpdateData")
+                                                        End Sub)
+        Dim Saved As DataTable = DB.LoadParameterTable("SELECT InvoicePrefix,InvoiceStartNumber,InvoiceGroupID FROM ST_InvoiceGroup WHERE InvoiceGroupTitle=? AND IsDeleted=0", "Counter Sales")
+        Assert.Equal({"CS/", 100, 1}, Saved.Rows(0).ItemArray)
+        Assert.Contains("Updated Successfully", String.Join("|", Messages))
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub PrinterSettingsSavesAPrinterForThisMachine()
+        Start()
+        Using New Answer(Of ShowChoice)(Sub(f)
+                                            Dim Row As DataGridViewRow = f.dgvSearchResult.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("colResultTitle").Value) = Environment.MachineName)
+                                            f.dgvSearchResult.CurrentCell = Row.Cells("colResultTitle")
+                                            Raise(f, "RerutnValueFromGrid")
+                                        End Sub)
+            Open(Of PrinterSetting)("lblPrinterSettings", Sub(f)
+                                                              f.chkIsPortPrinting.Checked = True
+                                                              f.txtPrinterTitle.Text = "LPT1"
+                                                              Raise(f, "SelectMachinName")
+                                                              Raise(f, "UpdateData")
+                                                          End Sub)
+        End Using
+        Dim Saved As DataTable = DB.LoadParameterTable("SELECT PrinterTitle,SeparatorID,IsPortPrinting FROM ST_PrinterSettings WHERE MachineID=? AND IsDeleted=0", License.Info.LocalMACAddress)
+        Assert.Equal({"LPT1", 2024, True}, Saved.Rows(0).ItemArray)
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub ChangePasswordChangesItAndTheNewOneLogsIn()
+        Start()
+        Open(Of ChangePassword)("lblChangePassword", Sub(f)
+                                                         f.txtPassward.Text = AdminPassword
+                                                         f.txtNewPassword.Text = "n3w"
+                                                         f.txtConfirmPassword.Text = "n3w"
+                                                         Raise(f, "ChangeExistingPassword")
+                                                         Assert.Equal("Password Changed Successfully", f.lblStatus.Text)
+                                                     End Sub)
+        Assert.False(Login.LogIn("999", AdminPassword))
+        Assert.True(Login.LogIn("999", "n3w"))
+        Assert.Equal("", Errors())
+    End Sub
+End Class
