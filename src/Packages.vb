@@ -432,7 +432,7 @@ Public Class Packages
         _DurationUnit = New DataTable
 
         Try
-            _DurationUnit.Columns.Add("ValueColumn", Type.GetType("System.Int16"))
+            _DurationUnit.Columns.Add("ValueColumn", Type.GetType("System.Int32"))
             _DurationUnit.Columns.Add("DisplayColumn", Type.GetType("System.String"))
 
             Dim _tRow As DataRow

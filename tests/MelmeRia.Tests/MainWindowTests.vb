@@ -23,13 +23,8 @@ Public Class MainWindowTests
         If Failure IsNot Nothing Then Throw New Exception("While " & GetType(T).Name & " was open", Failure)
     End Sub
 
-    ''' <summary>A click on a control, as the user makes it.</summary>
-    Private Sub Click(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
-    End Sub
-
     <Fact>
-    Public Sub PackagesAddsAndSavesAPackage()
+    Public Sub PackagesAddsSavesAndReopensAPackage()
         Start()
         Open(Of ManagePackage)("lblPackages", Sub(f)
                                                   f.txtPackageTitle.Text = "Gold Plan"
@@ -42,6 +37,10 @@ Public Class MainWindowTests
                                               End Sub)
         Dim Saved As DataTable = DB.LoadParameterTable("SELECT UnitPrice,Validity,DurationUnitID,VATPercentage,IsAvailable FROM ST_Packages WHERE PackageTitle=? AND IsDeleted=0", "Gold Plan")
         Assert.Equal({1000.0, 12, 2, 5.0, True}, Saved.Rows(0).ItemArray)
+        ' Opened again for an edit, the package shows its own duration unit.
+        Dim Edit As New ManagePackage(DB.LoadParameterTable("SELECT PackageAutoID FROM ST_Packages WHERE PackageTitle=?", "Gold Plan").Rows(0)(0).ToString)
+        Edit.Show()
+        Assert.Equal(2, CInt(Edit.cmbValidityUnit.SelectedValue))
         Assert.Equal("", Errors())
     End Sub
 
