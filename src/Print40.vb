@@ -119,6 +119,7 @@ foo:
     ''' </summary>
     Private Function SetDefaultPrinter(ByVal NewPrinterName As String) As String
         Try
+            If NewPrinterName = Nothing Then Return NewPrinterName
             Dim NewPrinter As String = ""
             Dim NewPort As String = ""
             Dim NewPrinterInfo As String

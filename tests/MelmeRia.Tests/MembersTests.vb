@@ -1,0 +1,192 @@
+''' <summary>Jobs 4, 6, 9, 10 and 13: members and staff, memberships, receipts, their print, accounts.</summary>
+Public Class MembersTests
+    ''' <summary>Clicks the main window's screen Name; Respond gets the form of type T it opens, which is closed after.</summary>
+    Public Shared Sub OpenScreen(Of T As Form)(ByVal Name As String, ByVal Respond As Action(Of T))
+        Using Main As New MainWindow(), Opened As New Answer(Of T)(Sub(f)
+                                                                         Respond(f)
+                                                                         f.Close()
+                                                                     End Sub)
+            Main.Show()
+            Click(Main.pnlContents.Controls(Name))
+        End Using
+    End Sub
+
+    Public Shared Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs Act with each MessageBox2 answered by its select (OK) label instead of being closed.</summary>
+    Public Shared Sub Confirmed(ByVal Act As Action)
+        Dim Closer As Object = GetType(Program).GetField("CloseMessages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim Ticker As Timer = Closer.GetType.GetField("_Ticker", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Closer)
+        Ticker.Stop()
+        Using New Answer(Of MessageBox2)(Sub(f)
+                                              Messages.Add(f.lblMessage.Text)
+                                              Raise(f, "lblSelect_Click")
+                                          End Sub)
+            Act()
+        End Using
+        Ticker.Start()
+    End Sub
+
+    Public Shared Function Value(ByVal SQL As String) As Object
+        Return DB(SQL).Rows(0)(0)
+    End Function
+
+    ''' <summary>A member, a staff member, a package and two receipt heads (a receipt and a credit voucher).</summary>
+    Private Sub Seed()
+        DB.Execute("INSERT INTO ST_ContactManager (ContactManagerAutoID, MembershipNumber, ContactTitle, ContactSubTypeID) VALUES ('C1', 'M1', 'Ravi', 1), ('C2', 'M2', 'Asha', 1), ('S1', 'S1', 'Sunil', 3)")
+        DB.Execute("INSERT INTO ST_Packages (PackageAutoID, PackageTitle, Validity, DurationUnitID, UnitPrice, VATApplicableAmountPercentage, VATPercentage, IsAvailable) VALUES ('P1', 'Gold', 1, 2, 1000, 100, 10, 1)")
+        DB.Execute("INSERT INTO ST_ReceiptH (ReceiptHeadAutoID, ReceiptHeadID, ReceiptTitle, DefaultAmount, VoucherTypeID) VALUES ('H1', 1, 'Fees', 500, 1), ('H2', 2, 'Locker', 250.5, 3)")
+    End Sub
+
+    <Fact>
+    Public Sub MembersAreAddedFoundEditedAndLoggedWithANumberUniquePerSubType()
+        Start()
+        Dim Genders As Integer, Refused As String = Nothing
+        OpenScreen(Of ContactsManager)("lblMembers", Sub(f)
+                                                         Genders = f.cmbGender.Items.Count
+                                                         f.txtName.Text = "Ravi Kumar" : f.txtNumber.Text = "M1" : f.txtResidenceCity.Text = "Pune"
+                                                         Raise(f, "UpdateData")
+                                                         Raise(f, "AddNew")
+                                                         f.txtName.Text = "Asha" : f.txtNumber.Text = "M1"
+                                                         Raise(f, "UpdateData")
+                                                         Refused = f.lblStatus.Text
+                                                         f.txtSearch.Text = "ravi"
+                                                         Raise(f, "txtSearch_KeyDown", New KeyEventArgs(Keys.Enter))
+                                                         f.txtResidenceCity.Text = "Mumbai"
+                                                         Raise(f, "UpdateData")
+                                                     End Sub)
+        OpenScreen(Of ContactsManager)("lblStaff", Sub(f)
+                                                       f.txtName.Text = "Sunil" : f.txtNumber.Text = "M1"
+                                                       Raise(f, "UpdateData")
+                                                   End Sub)
+        Assert.Equal(2, Genders)
+        Assert.Equal("'M1' Already Present", Refused)
+        Assert.Equal("Ravi Kumar M1 Mumbai 1|Sunil M1  3", String.Join("|", DB("SELECT ContactTitle, MembershipNumber, City, ContactSubTypeID FROM ST_ContactManager ORDER BY ContactTitle").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        Assert.Equal(2L, Value("SELECT COUNT(*) FROM ST_Log L JOIN ST_ContactManager C ON L.ReferenceAutoID = C.ContactManagerAutoID WHERE C.ContactTitle = 'Ravi Kumar' AND L.UserAutoID = '" & CurrentUser.UserInfoAutoID & "'"))
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub AMembershipIsSoldWithADebitOnTheMemberAndRemovedAndExpires()
+        Start()
+        Seed()
+        Dim Listed As String = Nothing, Removed As Object = Nothing
+        Using Price As New Answer(Of NumericInputBox)(Sub(f)
+                                                          f.txtNote.Text = "1200"
+                                                          Click(f.lblSelect)
+                                                      End Sub), Pick As New Answer(Of ShowSearch)(Sub(f)
+                                                                                                                                           f.txtSearch.Text = "Ravi"
+                                                                                                                                           Raise(f, "dgvSearch_DoubleClick")
+                                                                                                                                       End Sub), Choose As New Answer(Of ShowChoice)(Sub(f) Raise(f, "RerutnValueFromGrid"))
+            OpenScreen(Of ManageMembership)("lblMembership", Sub(f)
+                                                                 Click(f.lblMemberSearch)
+                                                                 Click(f.lblPackageSearch)
+                                                                 Click(f.lblAssociatesName)
+                                                                 Click(f.lblUnitPrice)
+                                                                 f.cmdUpdate.PerformClick()
+                                                                 Listed = f.lblResultFound.Text
+                                                                 Confirmed(Sub() Click(f.lblRemoveMembership))
+                                                                 Removed = Value("SELECT IsDeleted FROM ST_Membership")
+                                                             End Sub)
+        End Using
+        Dim Today As Date = Date.Today
+        Assert.Equal(String.Join(" ", "C1 P1 S1", Today.ToString("yyyy-MM-dd"), Today.AddMonths(1).AddDays(-1).ToString("yyyy-MM-dd"), "1200 120 1320 0"),
+                     String.Join(" ", DB("SELECT ReferenceAutoID, PackageAutoID, ContactManagerAutoID, StartDateTime, ExpiryDateTime, UnitPrice, VATAmount, MembershipAmount, MembershipStatusID FROM ST_Membership").Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Date, CDate(v).ToString("yyyy-MM-dd"), v.ToString))))
+        Assert.Equal("C1 4 1320 Gold", String.Join(" ", DB("SELECT M.ReferenceAutoID, D.VoucherTypeID, D.VoucherValue, D.VoucherNarration FROM ST_AccountsD D JOIN ST_AccountsM M ON D.AccountsMAutoID = M.AccountsMAutoID").Rows(0).ItemArray))
+        Assert.Contains("Updated Successfully.", Messages)
+        Assert.Equal("1", Listed)
+        Assert.Equal(True, Removed)
+        ' (The debit stays on the account after the removal: issue 5, item 3.)
+        DB.Execute("UPDATE ST_Membership SET IsDeleted=0, ExpiryDateTime='2020-01-31 00:00:00'")
+        Dim Expiring As New Membership("C1")
+        Assert.Equal(2L, Value("SELECT MembershipStatusID FROM ST_Membership"))
+        Assert.Equal("", Errors())
+    End Sub
+
+    ''' <summary>On the receipts screen: picks member M1 by number, adds a Fees line (its default 500) and a Locker line (250.50, with a narration) and saves.</summary>
+    Private Sub SaveReceipt(ByVal f As ManageReceipts)
+        f.txtSearchReference.Text = "M1"
+        Click(f.lblReferenceName)
+        f.cmdSaveDetails.PerformClick()
+        f.cmbHead.SelectedValue = 2
+        f.txtNarration.Text = "Key 7"
+        f.cmdSaveDetails.PerformClick()
+        Click(f.lblUpdate)
+    End Sub
+
+    <Fact>
+    Public Sub AReceiptIsSavedWithItsNumberLinesAndCreditsAndOpensAgain()
+        Start()
+        Seed()
+        Dim Balance As String = Nothing, Opened As String = Nothing
+        OpenScreen(Of ManageReceipts)("lblReceipts", Sub(f)
+                                                         SaveReceipt(f)
+                                                         Balance = f.lblClosingBalanceAmount.Text
+                                                         Click(f.lblNew)
+                                                         Raise(f, "ShowRecieptDetails")
+                                                         Opened = f.lblRecieptNumber.Text & " " & f.dgvRecieptContents.RowCount & " " & f.lblTotalAmount.Text
+                                                     End Sub)
+        Assert.Equal("1 C1 1 500 |1 C1 2 250.5 Key 7", String.Join("|", DB("SELECT ReceiptNumber, ReferenceAutoID, ReceiptHeadID, ItemAmount, Narration FROM ST_Receipt ORDER BY ReceiptHeadID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        Assert.Equal(1L, Value("SELECT COUNT(DISTINCT BatchAutoID) FROM ST_Receipt"))
+        Assert.Equal("1 500|3 250.5", String.Join("|", DB("SELECT VoucherTypeID, VoucherValue FROM ST_AccountsD WHERE IsDeleted=0 ORDER BY VoucherTypeID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
+        Assert.Equal(750.5, Value("SELECT ClosingBalance FROM ST_AccountsM WHERE ReferenceAutoID='C1'"))
+        Assert.Equal("(750.50)", Balance)
+        Assert.Equal("1 2 750.50", Opened)
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub APrintedReceiptReachesThePreviewWithMemberLinesTotalWordsAndNote()
+        Start()
+        Seed()
+        Dim Preview As String = Path.Combine(Folder, "PrintPreview.html")
+        File.Delete(Preview)
+        Using New Answer(Of NoteID)(Sub(f)
+                                         f.txtNote.Text = "Paid at the desk"
+                                         Click(f.lblSelect)
+                                     End Sub)
+            OpenScreen(Of ManageReceipts)("lblReceipts", Sub(f)
+                                                             SaveReceipt(f)
+                                                             Raise(f, "KeyOperations", New KeyEventArgs(Keys.Control Or Keys.T))
+                                                             Raise(f, "KeyOperations", New KeyEventArgs(Keys.Control Or Keys.P))
+                                                         End Sub)
+        End Using
+        Dim Printed As String = File.ReadAllText(Preview)
+        For Each Part As String In {"Receipt No: <b>1</b>", "Received from: <b>Ravi</b>", "Member No: M1", "Pay mode: Cash", "<td>1</td><td>Fees</td><td></td><td style=""text-align:right"">500.00</td>",
+                                    "<td>2</td><td>Locker</td><td>Key 7</td><td style=""text-align:right"">250.50</td>", "<b>750.50</b>", "Seven Hundred Fifty", "Note: Paid at the desk"}
+            Assert.Contains(Part, Printed)
+        Next
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub TheAccountShowsTheYearsVouchersAndBalancesAndTakesAnOpeningBalanceAndBudget()
+        Start()
+        Seed()
+        Dim Shown As String = Nothing, Changed As String = Nothing, Amount As String = "100"
+        Using New Answer(Of NumericInputBox)(Sub(f)
+                                                  f.txtNote.Text = Amount
+                                                  Click(f.lblSelect)
+                                              End Sub)
+            Using New Answer(Of Accounts)(Sub(f)
+                                               Shown = f.dgvVouchers.RowCount & " " & f.lblOpeningBalanceAmount.Text & " " & f.lblClosingBalanceAmount.Text
+                                               Click(f.lblOpeningBalanceAmount)
+                                               Amount = "5000"
+                                               Click(f.lblBudgetAmount)
+                                               Changed = f.lblOpeningBalanceAmount.Text & " " & f.lblClosingBalanceAmount.Text & " " & f.lblBudgetAmount.Text
+                                               f.Close()
+                                           End Sub)
+                OpenScreen(Of ManageReceipts)("lblReceipts", Sub(f)
+                                                                 SaveReceipt(f)
+                                                                 Raise(f, "KeyOperations", New KeyEventArgs(Keys.Control Or Keys.F10))
+                                                             End Sub)
+            End Using
+        End Using
+        Assert.Equal("2 0.00 750.50", Shown)
+        Assert.Equal("100.00 850.50 5,000.00", Changed)
+        Assert.Equal("100 5000", String.Join(" ", DB("SELECT OpeningBalance, BudgetValue FROM ST_AccountsM WHERE ReferenceAutoID='C1'").Rows(0).ItemArray))
+        Assert.Equal("", Errors())
+    End Sub
+End Class
