@@ -3,30 +3,10 @@
 ''' input the test makes (Database Backup and Synchronize Database: SqlServerToolsTests).
 ''' </summary>
 Public Class MainWindowTests
-    ''' <summary>Clicks the label of the main window that opens a T; Work drives the T while it is open, then it is closed.</summary>
-    Private Sub Open(Of T As Form)(ByVal LabelName As String, ByVal Work As Action(Of T))
-        Dim Failure As Exception = Nothing
-        Using Window As New MainWindow()
-            Window.Show()
-            Using New Answer(Of T)(Sub(f)
-                                       Try
-                                           Work(f)
-                                       Catch ex As Exception
-                                           Failure = ex
-                                       End Try
-                                       f.Close()
-                                   End Sub)
-                Dim ScreenLabel As Control = Window.pnlContents.Controls(LabelName)
-                Window.GetType.GetMethod("LoadForms", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Window, New Object() {ScreenLabel, EventArgs.Empty})
-            End Using
-        End Using
-        If Failure IsNot Nothing Then Throw New Exception("While " & GetType(T).Name & " was open", Failure)
-    End Sub
-
     <Fact>
     Public Sub PackagesAddsSavesAndReopensAPackage()
         Start()
-        Open(Of ManagePackage)("lblPackages", Sub(f)
+        OpenScreen(Of ManagePackage)("lblPackages", Sub(f)
                                                   f.txtPackageTitle.Text = "Gold Plan"
                                                   f.txtUnitPrice.Text = "1000"
                                                   f.txtValidityDays.Text = "12"
@@ -52,7 +32,7 @@ Public Class MainWindowTests
         Account.AddVoucher("M1", AccountsLib.VoucherType.DEBIT_VOUCHER, DB.GetDateTime(0), 1500, "Gold Plan")
         Dim Report As String = Path.Combine(Folder, "Reports", "Day Book .csv")
         If File.Exists(Report) Then File.Delete(Report)
-        Open(Of AccountsLibReport)("lblAccountsReports", Sub(f) Raise(f, "ExportToExcel"))
+        OpenScreen(Of AccountsLibReport)("lblAccountsReports", Sub(f) Raise(f, "ExportToExcel"))
         Assert.Contains("""Asha Patil"",""1"",""Debit Voucher (-)"",""1500""", File.ReadAllText(Report))
         Assert.Equal("", Errors())
     End Sub
@@ -65,7 +45,7 @@ Public Class MainWindowTests
                                                  f.txtNote.Text = "234.5"
                                                  Click(f.lblSelect)
                                              End Sub)
-            Open(Of CashDrawer)("lblCashDrawer", Sub(f)
+            OpenScreen(Of CashDrawer)("lblCashDrawer", Sub(f)
                                                      f.txtCashTender.Text = "1000"
                                                      Change = f.lblReturnAmount.Text & " " & f.lblR500.Text & " " & f.lblR100.Text & " " & f.lblR50.Text & " " & f.lblR10.Text & " " & f.lblR5.Text
                                                  End Sub)
@@ -77,7 +57,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub InvoiceGroupsAddsAGroup()
         Start()
-        Open(Of ManageInvoiceGroup)("lblInvoiceGroups", Sub(f)
+        OpenScreen(Of ManageInvoiceGroup)("lblInvoiceGroups", Sub(f)
                                                             f.txtInvoiceGroupTitle.Text = "Counter Sales"
                                                             f.txtInvoicePrefix.Text = "CS/"
                                                             f.txtInvoiceStartNumber.Text = "100"
@@ -97,7 +77,7 @@ Public Class MainWindowTests
                                             f.dgvSearchResult.CurrentCell = Row.Cells("colResultTitle")
                                             Raise(f, "RerutnValueFromGrid")
                                         End Sub)
-            Open(Of PrinterSetting)("lblPrinterSettings", Sub(f)
+            OpenScreen(Of PrinterSetting)("lblPrinterSettings", Sub(f)
                                                               f.chkIsPortPrinting.Checked = True
                                                               f.txtPrinterTitle.Text = "LPT1"
                                                               Raise(f, "SelectMachinName")
@@ -112,7 +92,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ChangePasswordChangesItAndTheNewOneLogsIn()
         Start()
-        Open(Of ChangePassword)("lblChangePassword", Sub(f)
+        OpenScreen(Of ChangePassword)("lblChangePassword", Sub(f)
                                                          f.txtPassward.Text = AdminPassword
                                                          f.txtNewPassword.Text = "n3w"
                                                          f.txtConfirmPassword.Text = "n3w"

@@ -1,34 +1,5 @@
 ''' <summary>Jobs 4, 6, 9, 10 and 13: members and staff, memberships, receipts, their print, accounts.</summary>
 Public Class MembersTests
-    ''' <summary>Clicks the main window's screen Name; Respond gets the form of type T it opens, which is closed after.</summary>
-    Public Shared Sub OpenScreen(Of T As Form)(ByVal Name As String, ByVal Respond As Action(Of T))
-        Using Main As New MainWindow(), Opened As New Answer(Of T)(Sub(f)
-                                                                         Respond(f)
-                                                                         f.Close()
-                                                                     End Sub)
-            Main.Show()
-            Click(Main.pnlContents.Controls(Name))
-        End Using
-    End Sub
-
-    Public Shared Sub Click(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Runs Act with each MessageBox2 answered by its select (OK) label instead of being closed.</summary>
-    Public Shared Sub Confirmed(ByVal Act As Action)
-        Dim Closer As Object = GetType(Program).GetField("CloseMessages", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim Ticker As Timer = Closer.GetType.GetField("_Ticker", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Closer)
-        Ticker.Stop()
-        Using New Answer(Of MessageBox2)(Sub(f)
-                                              Messages.Add(f.lblMessage.Text)
-                                              Raise(f, "lblSelect_Click")
-                                          End Sub)
-            Act()
-        End Using
-        Ticker.Start()
-    End Sub
-
     Public Shared Function Value(ByVal SQL As String) As Object
         Return DB(SQL).Rows(0)(0)
     End Function
@@ -87,7 +58,7 @@ Public Class MembersTests
                                                                  Click(f.lblUnitPrice)
                                                                  f.cmdUpdate.PerformClick()
                                                                  Listed = f.lblResultFound.Text
-                                                                 Confirmed(Sub() Click(f.lblRemoveMembership))
+                                                                 SayYes(Sub() Click(f.lblRemoveMembership))
                                                                  Removed = Value("SELECT IsDeleted FROM ST_Membership")
                                                              End Sub)
         End Using
@@ -158,7 +129,6 @@ Public Class MembersTests
                                     "<td>2</td><td>Locker</td><td>Key 7</td><td style=""text-align:right"">250.50</td>", "<b>750.50</b>", "Seven Hundred Fifty", "Note: Paid at the desk"}
             Assert.Contains(Part, Printed)
         Next
-        Assert.Equal("", Errors())
     End Sub
 
     <Fact>

@@ -89,6 +89,23 @@ Public Module Program
         Return If(File.Exists(ErrorLog), File.ReadAllText(ErrorLog), "")
     End Function
 
+    ''' <summary>Clicks the main window's screen label Name; Work drives the form of type T it opens, which is closed after.</summary>
+    Public Sub OpenScreen(Of T As Form)(ByVal Name As String, ByVal Work As Action(Of T))
+        Dim Failure As Exception = Nothing
+        Using Main As New MainWindow(), Opened As New Answer(Of T)(Sub(f)
+                                                                         Try
+                                                                             Work(f)
+                                                                         Catch ex As Exception
+                                                                             Failure = ex
+                                                                         End Try
+                                                                         f.Close()
+                                                                     End Sub)
+            Main.Show()
+            Click(Main.pnlContents.Controls(Name))
+        End Using
+        If Failure IsNot Nothing Then Throw New Exception("While " & GetType(T).Name & " was open", Failure)
+    End Sub
+
     ''' <summary>A label's (or any control's) click, as the user's.</summary>
     Public Sub Click(ByVal Target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})

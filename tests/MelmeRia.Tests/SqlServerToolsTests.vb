@@ -1,20 +1,5 @@
 ''' <summary>Jobs 27 and 35-36: the SQL Server tools (backup, table list and code generator, synchronize) on the stand-in.</summary>
 Public Class SqlServerToolsTests
-    ''' <summary>Clicks the main window's screen Name; Respond gets the form of type T it opens, which is closed after.</summary>
-    Private Sub OpenScreen(Of T As Form)(ByVal Name As String, ByVal Respond As Action(Of T))
-        Using Main As New MainWindow(), Opened As New Answer(Of T)(Sub(f)
-                                                                         Respond(f)
-                                                                         f.Close()
-                                                                     End Sub)
-            Main.Show()
-            Click(Main.pnlContents.Controls(Name))
-        End Using
-    End Sub
-
-    Private Sub Click(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub BackupLeavesACopyOfTheDatabaseInTheChosenFolder()
         Start()

@@ -29,14 +29,14 @@ Public Class UsersTests
                                                             Click(f.lblUpdate)
                                                             For Each Row As Integer In {0, 1, 0}
                                                                 f.dgvUserAccessRights.CurrentCell = f.dgvUserAccessRights("colAccessRightTitle", Row)
-                                                                Confirmed(Sub() Raise(f, "GranAccessRightsToUser"))
+                                                                SayYes(Sub() Raise(f, "GranAccessRightsToUser"))
                                                                 Counts.Add(f.lblResultCount.Text)
                                                             Next
                                                             Click(f.lblAddNew)
                                                             f.txtUserTitle.Text = "Kiran" : f.txtUserID.Text = "102" : f.txtUserPassword.Text = "pw2"
                                                             Click(f.lblUpdate)
                                                             Using New Answer(Of ShowChoice)(Sub(c) Raise(c, "RerutnValueFromGrid"))
-                                                                Confirmed(Sub() Click(f.lblCopyAccessRights))
+                                                                SayYes(Sub() Click(f.lblCopyAccessRights))
                                                             End Using
                                                             f.txtSearch.Text = "Meera"
                                                             Click(f.lblFind)
@@ -64,7 +64,7 @@ Public Class UsersTests
                                                          Click(f.lblSave)
                                                      Else
                                                          Loaded = String.Join(" ", f.txtRFIDH.Text, f.txtRFIDD.Text, f.txtBarcode.Text, f.txtReferenceNumber.Text)
-                                                         Confirmed(Sub() Click(f.lblRemove))
+                                                         SayYes(Sub() Click(f.lblRemove))
                                                      End If
                                                      f.Close()
                                                  End Sub)
