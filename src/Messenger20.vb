@@ -529,6 +529,7 @@ Public Class Messenger20
     End Function
 
     Public Sub Dispose()
+        If MySerailport Is Nothing Then Exit Sub
         Try
             MySerailport.Close()
             MySerailport.Dispose()
