@@ -135,15 +135,14 @@ Public Class MembersTests
     Public Sub TheAccountShowsTheYearsVouchersAndBalancesAndTakesAnOpeningBalanceAndBudget()
         Start()
         Seed()
-        Dim Shown As String = Nothing, Changed As String = Nothing, Amount As String = "100"
+        Dim Shown As String = Nothing, Changed As String = Nothing
         Using New Answer(Of NumericInputBox)(Sub(f)
-                                                  f.txtNote.Text = Amount
+                                                  f.txtNote.Text = If(f.lblTitle.Text.Contains("Budget"), "5000", "100")
                                                   Click(f.lblSelect)
                                               End Sub)
             Using New Answer(Of Accounts)(Sub(f)
                                                Shown = f.dgvVouchers.RowCount & " " & f.lblOpeningBalanceAmount.Text & " " & f.lblClosingBalanceAmount.Text
                                                Click(f.lblOpeningBalanceAmount)
-                                               Amount = "5000"
                                                Click(f.lblBudgetAmount)
                                                Changed = f.lblOpeningBalanceAmount.Text & " " & f.lblClosingBalanceAmount.Text & " " & f.lblBudgetAmount.Text
                                                f.Close()

@@ -45,6 +45,11 @@ Public Module Program
                                                       Messages.Add(f.lblMessage.Text)
                                                       If Yes Then Click(f.lblSelect) Else f.Close()
                                                   End Sub)
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
+            Open.Dispose()
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If DB IsNot Nothing Then DB.Close()
         DB = Nothing : CurrentUser = Nothing : CloseApplication = False
         If FirstStart Then File.Delete(Path.Combine(Folder, "LICENSE.Key"))
@@ -91,19 +96,13 @@ Public Module Program
 
     ''' <summary>Clicks the main window's screen label Name; Work drives the form of type T it opens, which is closed after.</summary>
     Public Sub OpenScreen(Of T As Form)(ByVal Name As String, ByVal Work As Action(Of T))
-        Dim Failure As Exception = Nothing
         Using Main As New MainWindow(), Opened As New Answer(Of T)(Sub(f)
-                                                                         Try
-                                                                             Work(f)
-                                                                         Catch ex As Exception
-                                                                             Failure = ex
-                                                                         End Try
+                                                                         Work(f)
                                                                          f.Close()
                                                                      End Sub)
             Main.Show()
             Click(Main.pnlContents.Controls(Name))
         End Using
-        If Failure IsNot Nothing Then Throw New Exception("While " & GetType(T).Name & " was open", Failure)
     End Sub
 
     ''' <summary>A label's (or any control's) click, as the user's.</summary>
@@ -136,6 +135,7 @@ Public Class Answer(Of T As Form)
     Private WithEvents Ticker As New Timer With {.Interval = 50}
     Private ReadOnly Respond As Action(Of T)
     Private ReadOnly Answered As New List(Of Form)
+    Private Failure As Exception
 
     Public Sub New(ByVal Respond As Action(Of T))
         Me.Respond = Respond
@@ -146,12 +146,19 @@ Public Class Answer(Of T As Form)
         For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
             If TypeOf Open Is T AndAlso Open.Visible AndAlso Not Answered.Contains(Open) Then
                 Answered.Add(Open)
-                Respond(DirectCast(Open, T))
+                Try
+                    Respond(DirectCast(Open, T))
+                Catch ex As Exception
+                    Failure = If(Failure, New Exception("While " & GetType(T).Name & " was open", ex))
+                    Open.Close()
+                End Try
             End If
         Next
     End Sub
 
+    ''' <summary>Ends the answers; a failure in one of them fails the test here.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
+        If Failure IsNot Nothing Then Throw Failure
     End Sub
 End Class
