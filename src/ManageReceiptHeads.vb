@@ -209,7 +209,7 @@ Public Class ManageReceiptHeads
             _ReceiptHead = New ReceiptH(dgvRecieptHead("colReceiptHeadAutoID", dgvRecieptHead.CurrentRow.Index).Value.ToString)
             txtRecieptTitle.Text = _ReceiptHead.ReceiptTitle
             txtDefaultAmount.Text = _ReceiptHead.DefaultAmount
-            cmbVoucherType.SelectedValue = _ReceiptHead.VoucherTypeID
+            cmbVoucherType.SelectedValue = CShort(_ReceiptHead.VoucherTypeID)
             txtDisplayOrder.Text = _ReceiptHead.DisplayOrder
             chkNarrationRequired.Checked = _ReceiptHead.IsNarrationRequired
             txtRecieptTitle.Focus()

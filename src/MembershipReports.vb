@@ -342,7 +342,7 @@ Public Class MembershipReports
                                     " ST_Membership.MembershipAmount AS [Net Amount], " & _
                                     " ST_ContactManager.ContactTitle AS [Associate Title], " & _
                                     "   CASE ST_Membership.MembershipStatusID WHEN 0 THEN 'Open' WHEN 1 THEN 'In Use' WHEN 2 THEN 'Expired' END AS [Status], " & _
-                                    " ST_Packages.PointsEarned AS [Points Earned],0 AS [Closing Balance]   " & _
+                                    " ST_Packages.PointsEarned AS [Points Earned],0.0 AS [Closing Balance]   " & _
                                     "  FROM ST_Membership LEFT OUTER JOIN " & _
                                     " ST_Packages ON ST_Membership.PackageAutoID = ST_Packages.PackageAutoID  " & _
                                     " LEFT OUTER JOIN " & _

@@ -139,7 +139,7 @@ Public Class SkinSettings
             _Builder.Append(COLOR2HEX(_MySkin.TextNarrationColor))
             ' Output goes to NewSkin\ rather than SKIN20\, so the skin loaded at start is never
             ' overwritten by an export.
-            Dim StrdataDir As String = System.AppDomain.CurrentDomain.BaseDirectory + "NewSkin\"
+            Dim StrdataDir As String = System.AppDomain.CurrentDomain.BaseDirectory + "NewSkin" + IO.Path.DirectorySeparatorChar
             If Not Directory.Exists(StrdataDir) Then
                 Directory.CreateDirectory(StrdataDir)
             End If
