@@ -145,4 +145,18 @@ Public Class SlipTests
         Raise(Form, "ExportToExcel")
         Assert.Contains("50.25", Report("Closing Balance Statement .csv"))
     End Sub
+    ''' <summary>Item 6: a contact opened by its ID keeps what was loaded when the form shows.</summary>
+    <Fact>
+    Public Sub AContactOpenedByItsIDKeepsItsData()
+        Dim Form As New ContactsManager("m1")
+        Form.Show()
+        Assert.Equal("Asha Rao", Form.txtName.Text)
+    End Sub
+
+    ''' <summary>Item 9: the duplicate-title check finds the title of another row.</summary>
+    <Fact>
+    Public Sub TheDuplicateTitleCheckFindsAnotherRowsTitle()
+        Assert.True(DB.CheckDuplicateTitle("asha rao", "ST_ContactManager", "ContactTitle", "ContactManagerAutoID", "m2"))
+        Assert.False(DB.CheckDuplicateTitle("asha rao", "ST_ContactManager", "ContactTitle", "ContactManagerAutoID", "m1"))
+    End Sub
 End Class
