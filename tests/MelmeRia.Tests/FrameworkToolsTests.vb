@@ -2,7 +2,7 @@
 Public Class FrameworkToolsTests
     ''' <summary>Opens the management studio from the main window and clicks its label Tool; Respond gets the form of type T it opens, which is closed after.</summary>
     Private Sub Studio(Of T As Form)(ByVal Tool As Func(Of RalbeVelFrameWorkManagementStudio, Label), ByVal Respond As Action(Of T))
-        ReportsTests.OpenScreen(Of RalbeVelFrameWorkManagementStudio)("lblManagementStudio", Sub(s)
+        OpenScreen(Of RalbeVelFrameWorkManagementStudio)("lblManagementStudio", Sub(s)
             Using New Answer(Of T)(Sub(f)
                                        Respond(f)
                                        f.Close()
@@ -172,7 +172,7 @@ Public Class FrameworkToolsTests
 
     ''' <summary>Opens the printer settings from the main window; Respond gets the form.</summary>
     Private Sub PrinterSettings(ByVal Respond As Action(Of PrinterSetting))
-        ReportsTests.OpenScreen("lblPrinterSettings", Respond)
+        OpenScreen("lblPrinterSettings", Respond)
     End Sub
 
     <Fact>

@@ -1,16 +1,5 @@
 ''' <summary>Jobs 7, 8, 11, 14 and 26: the screens reached from memberships, receipts and packages, and their CSV exports.</summary>
 Public Class ReportsTests
-    ''' <summary>Clicks the main window's screen Name; Respond gets the form of type T it opens, which is closed after.</summary>
-    Friend Shared Sub OpenScreen(Of T As Form)(ByVal Name As String, ByVal Respond As Action(Of T))
-        Using Main As New MainWindow(), Opened As New Answer(Of T)(Sub(f)
-                                                                         Respond(f)
-                                                                         f.Close()
-                                                                     End Sub)
-            Main.Show()
-            Click(Main.pnlContents.Controls(Name))
-        End Using
-    End Sub
-
     ''' <summary>The rows of a query, fields joined by " " and rows by "|".</summary>
     Friend Shared Function Rows(ByVal SQL As String) As String
         Return String.Join("|", DB(SQL).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
