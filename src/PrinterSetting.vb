@@ -170,7 +170,7 @@ Public Class PrinterSetting
             ' UNION drops duplicates, so the 'ALL' row appears once even though it is selected for
             ' every ST_Prompts row. 9999 is the "all" value tested in SetDataToGrid. If ST_Prompts
             ' has no rows, no ALL row is returned.
-            Query = "SELECT PromptTag AS DisplayMember,PromptValue AS ValueMember FROM ST_Prompts WHERE IsDeleted=0 AND IsIgnored=0 AND PromptValue<>0 AND PromptSeparator=2021 UNION SELECT 'ALL' AS DisplayMember,9999 AS ValueMember FROM ST_Prompts "
+            Query = "SELECT PromptTag AS DisplayMember,PromptValue AS ValueMember FROM ST_Prompts WHERE IsDeleted=0 AND PromptValue<>0 AND PromptSeparator=2021 UNION SELECT 'ALL' AS DisplayMember,9999 AS ValueMember FROM ST_Prompts "
         Catch ex As Exception
             ShowError(Err)
         End Try

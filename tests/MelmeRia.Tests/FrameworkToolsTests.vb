@@ -203,7 +203,7 @@ Public Class FrameworkToolsTests
                             Counters = String.Join("|", p.cmbReferenceGroup.Items.Cast(Of DataRowView).Select(Function(r) r("DisplayMember")))
                         End Sub)
         Assert.Equal("Pastry 3 0 False|Kitchen 1 1 False|Bar 2 0 True", Rows("SELECT PromptTag, PromptValue, PromptPriority, IsIgnored FROM ST_Prompts WHERE PromptSeparator = 2021 ORDER BY IsIgnored, PromptPriority"))
-        Assert.Equal("ALL|Kitchen|Pastry", Counters)
+        Assert.Equal("ALL|Bar|Kitchen|Pastry", Counters)
         Assert.Equal("Bar removed", Messages.Last)
         Assert.Equal("", Errors())
     End Sub

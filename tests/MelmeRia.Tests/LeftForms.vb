@@ -10,5 +10,7 @@ Public Class LeftFormsDisposedAttribute
         For Each Left As Form In Application.OpenForms.Cast(Of Form).ToList
             Left.Dispose()
         Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 End Class

@@ -45,11 +45,6 @@ Public Module Program
                                                       Messages.Add(f.lblMessage.Text)
                                                       If Yes Then Click(f.lblSelect) Else f.Close()
                                                   End Sub)
-        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
-            Open.Dispose()
-        Next
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
         If DB IsNot Nothing Then DB.Close()
         DB = Nothing : CurrentUser = Nothing : CloseApplication = False
         If FirstStart Then File.Delete(Path.Combine(Folder, "LICENSE.Key"))
