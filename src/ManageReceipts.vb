@@ -451,7 +451,7 @@ Public Class ManageReceipts
             If MyDataReader.Read = True Then
                 lblRecieptNumber.Text = MyDataReader.Item("ReceiptNumber")
                 lblDate.Text = FormatText(MyDataReader.Item("ReceiptDateTime"), FormatType.DATE_STRING, 0)
-                cmbPaymentMode.SelectedValue = MyDataReader.Item("PayModeID")
+                cmbPaymentMode.SelectedValue = CShort(MyDataReader.Item("PayModeID"))
             End If
             MyDataReader.Close()
             BindRecieptDataToGrid()

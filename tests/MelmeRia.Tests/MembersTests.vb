@@ -93,18 +93,19 @@ Public Class MembersTests
         Seed()
         Dim Balance As String = Nothing, Opened As String = Nothing
         OpenScreen(Of ManageReceipts)("lblReceipts", Sub(f)
+                                                         f.cmbPaymentMode.SelectedValue = CShort(AccountsLib.PayMode.BANK)
                                                          SaveReceipt(f)
                                                          Balance = f.lblClosingBalanceAmount.Text
                                                          Click(f.lblNew)
                                                          Raise(f, "ShowRecieptDetails")
-                                                         Opened = f.lblRecieptNumber.Text & " " & f.dgvRecieptContents.RowCount & " " & f.lblTotalAmount.Text
+                                                         Opened = f.lblRecieptNumber.Text & " " & f.dgvRecieptContents.RowCount & " " & f.lblTotalAmount.Text & " " & f.cmbPaymentMode.Text
                                                      End Sub)
         Assert.Equal("1 C1 1 500 |1 C1 2 250.5 Key 7", String.Join("|", DB("SELECT ReceiptNumber, ReferenceAutoID, ReceiptHeadID, ItemAmount, Narration FROM ST_Receipt ORDER BY ReceiptHeadID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         Assert.Equal(1L, Value("SELECT COUNT(DISTINCT BatchAutoID) FROM ST_Receipt"))
         Assert.Equal("1 500|3 250.5", String.Join("|", DB("SELECT VoucherTypeID, VoucherValue FROM ST_AccountsD WHERE IsDeleted=0 ORDER BY VoucherTypeID").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         Assert.Equal(750.5, Value("SELECT ClosingBalance FROM ST_AccountsM WHERE ReferenceAutoID='C1'"))
         Assert.Equal("(750.50)", Balance)
-        Assert.Equal("1 2 750.50", Opened)
+        Assert.Equal("1 2 750.50 Bank", Opened)
         Assert.Equal("", Errors())
     End Sub
 
