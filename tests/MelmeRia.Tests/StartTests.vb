@@ -45,4 +45,21 @@ Public Class StartTests
         Raise(Form, "SelectLogin")
         Assert.Equal(DialogResult.OK, Form.DialogResult)
     End Sub
+
+    <Fact>
+    Public Sub TheProgramLogsInFromLoginConfigRunsTheMainWindowAndLogsOutOnExit()
+        FreshInstall(Not File.Exists(Path.Combine(Folder, "LICENSE.Key")))
+        File.WriteAllText(Path.Combine(Folder, "LOGIN.CONFIG"), "999~" & AdminPassword & "~COM1~False")
+        Try
+            Using Remind As New Answer(Of Register)(Sub(f) f.cmdSkip.PerformClick()), Leave As New Answer(Of MainWindow)(Sub(f) f.Close())
+                MelmeRia.Start.Main()
+                If CurrentUser Is Nothing Then MelmeRia.Start.Main()
+            End Using
+        Finally
+            File.Delete(Path.Combine(Folder, "LOGIN.CONFIG"))
+        End Try
+        Assert.Equal("Administrator", CurrentUser.UserTitle)
+        Assert.Equal(ConnectionState.Closed, DB.DBConnection.State)
+        Assert.True(CBool(DB.LoadParameterTable("SELECT IsLoggedOut FROM ST_UP_AccessLog WHERE AccessLogAutoID=?", CurrentUser.LoginInfo.AccessLogAutoID).Rows(0)(0)))
+    End Sub
 End Class
