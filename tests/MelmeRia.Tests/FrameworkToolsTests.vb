@@ -12,14 +12,6 @@ Public Class FrameworkToolsTests
         End Sub)
     End Sub
 
-    Private Sub Press(ByVal Target As Form, ByVal Key As Keys)
-        ReportsTests.Press(Target, Key)
-    End Sub
-
-    Private Function Rows(ByVal SQL As String) As String
-        Return ReportsTests.Rows(SQL)
-    End Function
-
     <Fact>
     Public Sub AccessRightsAreAddedEditedRemovedAndListedAsAnEnum()
         Start()

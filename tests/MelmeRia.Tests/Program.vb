@@ -100,6 +100,16 @@ Public Module Program
         End Using
     End Sub
 
+    ''' <summary>The rows of a query, fields joined by " " and rows by "|".</summary>
+    Public Function Rows(ByVal SQL As String) As String
+        Return String.Join("|", DB(SQL).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Function
+
+    ''' <summary>Presses Keys on a form whose KeyPreview handler is KeyOperations.</summary>
+    Public Sub Press(ByVal Target As Form, ByVal Key As Keys)
+        Raise(Target, "KeyOperations", New KeyEventArgs(Key))
+    End Sub
+
     ''' <summary>A label's (or any control's) click, as the user's.</summary>
     Public Sub Click(ByVal Target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Target, New Object() {EventArgs.Empty})

@@ -1,15 +1,5 @@
 ''' <summary>Jobs 7, 8, 11, 14 and 26: the screens reached from memberships, receipts and packages, and their CSV exports.</summary>
 Public Class ReportsTests
-    ''' <summary>The rows of a query, fields joined by " " and rows by "|".</summary>
-    Friend Shared Function Rows(ByVal SQL As String) As String
-        Return String.Join("|", DB(SQL).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
-    End Function
-
-    ''' <summary>Presses Keys on a form whose KeyPreview handler is KeyOperations.</summary>
-    Friend Shared Sub Press(ByVal Target As Form, ByVal Key As Keys)
-        Raise(Target, "KeyOperations", New KeyEventArgs(Key))
-    End Sub
-
     ''' <summary>The text of a CSV the program wrote into its Reports folder (deleted first by Forget), without quotes, lines joined by "|".</summary>
     Friend Shared Function Csv(ByVal Name As String) As String
         Return File.ReadAllText(Path.Combine(Folder, "Reports", Name)).Replace("""", "").Replace(vbCrLf, "|")

@@ -12,10 +12,6 @@ Public Class UsersTests
         End Using
     End Sub
 
-    Private Function Rows(ByVal SQL As String) As String
-        Return String.Join("|", DB(SQL).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
-    End Function
-
     <Fact>
     Public Sub UsersAreAddedWithDaysAndHoursGrantedRevokedAndCopiedRightsFoundEditedAndTheLoginLogExported()
         Start()
