@@ -383,7 +383,7 @@ Public Class ContactsManager
 
             ' After load this raises the handler attached in FormLoad, so the captions follow the
             ' loaded contact type. When called from a constructor the handler is not attached yet.
-            Me.cmbContactType.SelectedValue = _ContactManager.ContactTypeID
+            Me.cmbContactType.SelectedValue = CInt(_ContactManager.ContactTypeID)
 
             Me.txtResidenceAddress.Text = _ContactManager.Address
             Me.txtResidenceCity.Text = _ContactManager.City

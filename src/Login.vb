@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Asks for the user (ID, mobile number or e-mail address) and password until they match or the
-''' form is closed. LogIn checks them as ChangePassword does, opens the login session
+''' form is closed. LogIn checks them as ChangePassword does, refuses a suspended user and one
+''' outside his days and hours, opens the login session
 ''' (ST_UP_AccessLog) and sets the current user and the prompts.
 ''' </summary>
 Public Class Login
@@ -50,6 +51,7 @@ Public Class Login
         If Found.Rows.Count = 0 Then Return False
         Dim User As New UserInfo20(Found.Rows(0)("UserInfoAutoID").ToString)
         If User.UserInfoAutoID = Nothing OrElse RalbeVel20Functions.Decrypt(User.UserPassword, User.UserKey) <> Password Then Return False
+        If Not MayLogInNow(User) Then Return False
 
         User.LoginInfo = New UP_AccessLog(Nothing)
         User.LoginInfo.ApplicationAutoID = ApplicationInfo.ApplicationAutoID
@@ -60,5 +62,21 @@ Public Class Login
         DLLObjects.CurrentUser = User
         DLLObjects.Prompts = New Prompts20(User.OrganizationID, User.LocationID)
         Return True
+    End Function
+
+    ''' <summary>
+    ''' False for a suspended user, and on a day or at an hour UserManagement does not allow him:
+    ''' UserAccessDay is seven '1'/'0', Sunday first, '1' allowed; UserAccessTime is HHmmHHmm, from
+    ''' and to, a to before the from running past midnight and equal ones the whole day. An empty
+    ''' or malformed value restricts nothing.
+    ''' </summary>
+    Private Shared Function MayLogInNow(ByVal User As UserInfo20) As Boolean
+        If User.IsSuspended Then Return False
+        Dim Moment As Date = DB.GetDateTime(0)
+        If User.UserAccessDay Like "[01][01][01][01][01][01][01]" AndAlso User.UserAccessDay.Chars(Moment.DayOfWeek) = "0" Then Return False
+        If Not User.UserAccessTime Like "########" Then Return True
+        Dim FromTime As String = User.UserAccessTime.Substring(0, 4), ToTime As String = User.UserAccessTime.Substring(4), Time As String = Moment.ToString("HHmm")
+        If FromTime < ToTime Then Return FromTime <= Time AndAlso Time <= ToTime
+        Return FromTime = ToTime OrElse Time >= FromTime OrElse Time <= ToTime
     End Function
 End Class

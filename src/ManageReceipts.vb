@@ -29,7 +29,7 @@ Public Class ManageReceipts
     Private MySQL As String
     Private _FormLoad As Boolean = False
     ''' <summary>
-    ''' Date stamped on lines and vouchers; only ShowDate changes it after construction.
+    ''' Date stamped on lines and vouchers: today's for a new receipt, a reopened receipt's own, or the one ShowDate picks.
     ''' </summary>
     Private MyReceiptDateTime As Date
     Private MyTodaysDateTime As Date
@@ -264,6 +264,7 @@ Public Class ManageReceipts
             lblStatus.Text = Nothing
             lblRecieptNumber.Text = _RecieptNumber
             lblDate.Text = FormatText(MyTodaysDateTime, FormatType.DATE_STRING, 0)
+            MyReceiptDateTime = MyTodaysDateTime
             ' _ReceiptDetailsTable must already exist; FormLoad loads it before calling AddNew.
             If _ReceiptDetailsTable.Rows.Count > 0 Then _ReceiptDetailsTable.Rows.Clear()
             lblUpdate.Enabled = True
@@ -451,6 +452,7 @@ Public Class ManageReceipts
             If MyDataReader.Read = True Then
                 lblRecieptNumber.Text = MyDataReader.Item("ReceiptNumber")
                 lblDate.Text = FormatText(MyDataReader.Item("ReceiptDateTime"), FormatType.DATE_STRING, 0)
+                MyReceiptDateTime = MyDataReader.Item("ReceiptDateTime")
                 cmbPaymentMode.SelectedValue = CShort(MyDataReader.Item("PayModeID"))
             End If
             MyDataReader.Close()

@@ -473,14 +473,14 @@ Public Class PrinterSetting
         DLLObjects.Skin.SetHoverColor(sender, Skin20.FocusType.GotFocus)
     End Sub
 
-    Private Sub PortPrintingStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsPortPrinting.CheckStateChanged
+    Private Sub PortPrintingStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsPortPrinting.CheckedChanged
         txtPrinterTitle.Visible = chkIsPortPrinting.Checked
         ' Both check handlers set lblPrinterName.Enabled, and the one that ran last wins. F5
         ' honours this flag.
         lblPrinterName.Enabled = Not chkIsPortPrinting.Checked
     End Sub
 
-    Private Sub DonotPrintStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsSkipPrinting.CheckStateChanged
+    Private Sub DonotPrintStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsSkipPrinting.CheckedChanged
         ' Any change of the skip box, checked or cleared, unchecks port printing. Port printing is
         ' disabled while skip is checked.
         If chkIsPortPrinting.Checked Then

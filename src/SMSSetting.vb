@@ -77,7 +77,7 @@ Public Class SMSSetting
         End Try
     End Sub
 
-    Private Sub chkAuto_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.CheckStateChanged
+    Private Sub chkAuto_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAuto.CheckedChanged
         Try
             ' The designer starts with Auto checked and the port list disabled, and this keeps the
             ' two in step.

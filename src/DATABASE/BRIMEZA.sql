@@ -1,7 +1,8 @@
 -- BRIMEZA.sql: the MelmeRia database (schema, catalogue views, seed rows).
 -- Built by: sqlite3 BRIMEZA.mdb < BRIMEZA.sql
 -- Conventions for the OleDb stand-in: DATETIME = date/time (ISO text 'yyyy-MM-dd HH:mm:ss'),
--- BIT = Boolean (0/1), INTEGER = whole number, DOUBLE = amount/quantity, TEXT = text,
+-- BIT = Boolean (0/1), INTEGER = whole number, DOUBLE = amount/quantity, TEXT COLLATE NOCASE = text
+-- (compared without regard to case, as Jet and SQL Server compare it),
 -- BLOB = binary. Every table has IsDeleted; the code filters IsDeleted=0.
 
 PRAGMA foreign_keys = OFF;
@@ -13,85 +14,85 @@ BEGIN TRANSACTION;
 
 -- AppInfo10, UP_Application, LicenseKey
 CREATE TABLE ST_UP_Application (
-    ApplicationAutoID      TEXT PRIMARY KEY,
-    ApplicationTitle       TEXT,
-    ApplicationID          TEXT,        -- 4 letters, matched against the licence key's first 4
-    ApplicationDescription TEXT,
-    ApplicationKey         TEXT,
-    ApplicationVersion     TEXT,
+    ApplicationAutoID      TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationTitle       TEXT COLLATE NOCASE,
+    ApplicationID          TEXT COLLATE NOCASE,        -- 4 letters, matched against the licence key's first 4
+    ApplicationDescription TEXT COLLATE NOCASE,
+    ApplicationKey         TEXT COLLATE NOCASE,
+    ApplicationVersion     TEXT COLLATE NOCASE,
     ApplicationReleaseDate DATETIME NOT NULL DEFAULT (datetime('now','localtime')),
-    SupportTelephone       TEXT,
-    SupportEMail           TEXT,
-    SupportURL             TEXT,
-    ApplicationWebsiteURL  TEXT,
-    ApplicationUpdateURL   TEXT,
+    SupportTelephone       TEXT COLLATE NOCASE,
+    SupportEMail           TEXT COLLATE NOCASE,
+    SupportURL             TEXT COLLATE NOCASE,
+    ApplicationWebsiteURL  TEXT COLLATE NOCASE,
+    ApplicationUpdateURL   TEXT COLLATE NOCASE,
     ApplicationTypeID      INTEGER DEFAULT 0,
     IsDeleted              BIT DEFAULT 0
 );
 
 -- UserInfo20, UserManagement, ChangePassword
 CREATE TABLE ST_UP_UserInfo20 (
-    UserInfoAutoID       TEXT PRIMARY KEY,
-    UserTitle            TEXT,
-    UserID               TEXT,
-    UserPassword         TEXT,        -- Encrypt(password, UserKey)
-    UserKey              TEXT,
-    UserEmailAddress     TEXT,
-    UserMobileNumber     TEXT,
+    UserInfoAutoID       TEXT COLLATE NOCASE PRIMARY KEY,
+    UserTitle            TEXT COLLATE NOCASE,
+    UserID               TEXT COLLATE NOCASE,
+    UserPassword         TEXT COLLATE NOCASE,        -- Encrypt(password, UserKey)
+    UserKey              TEXT COLLATE NOCASE,
+    UserEmailAddress     TEXT COLLATE NOCASE,
+    UserMobileNumber     TEXT COLLATE NOCASE,
     UserCreationDate     DATETIME DEFAULT (datetime('now','localtime')),
     UserModificationDate DATETIME DEFAULT (datetime('now','localtime')),
     IsAdmin              BIT DEFAULT 0,
     IsSuspended          BIT DEFAULT 0,
-    UserAccessDay        TEXT,        -- 7 x '0'/'1', Sun..Sat
-    UserAccessTime       TEXT,        -- 'HHmmHHmm'
-    OrganizationID       TEXT DEFAULT '0',
-    LocationID           TEXT DEFAULT '0',
+    UserAccessDay        TEXT COLLATE NOCASE,        -- 7 x '0'/'1', Sun..Sat
+    UserAccessTime       TEXT COLLATE NOCASE,        -- 'HHmmHHmm'
+    OrganizationID       TEXT COLLATE NOCASE DEFAULT '0',
+    LocationID           TEXT COLLATE NOCASE DEFAULT '0',
     IsDeleted            BIT DEFAULT 0
 );
 
 -- UP_AccessLog (CurrentUser.LoginInfo), UserManagement export
 CREATE TABLE ST_UP_AccessLog (
-    AccessLogAutoID   TEXT PRIMARY KEY,
-    ApplicationAutoID TEXT,
-    UserAutoID        TEXT,
-    MachineName       TEXT,
-    MachineIPAddress  TEXT,
+    AccessLogAutoID   TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID TEXT COLLATE NOCASE,
+    UserAutoID        TEXT COLLATE NOCASE,
+    MachineName       TEXT COLLATE NOCASE,
+    MachineIPAddress  TEXT COLLATE NOCASE,
     LoginDateTime     DATETIME DEFAULT (datetime('now','localtime')),
     LogoutDateTime    DATETIME DEFAULT (datetime('now','localtime')),
     IsLoggedOut       BIT DEFAULT 0,
-    CompanyID         TEXT DEFAULT '0',
-    LocationID        TEXT DEFAULT '0',
+    CompanyID         TEXT COLLATE NOCASE DEFAULT '0',
+    LocationID        TEXT COLLATE NOCASE DEFAULT '0',
     IsDeleted         BIT DEFAULT 0
 );
 
 -- UP_AccessRights, AccessRight, SynchronizeDB
 CREATE TABLE ST_UP_AccessRights (
-    AccessRightAutoID      TEXT PRIMARY KEY,
-    ApplicationAutoID      TEXT,
-    AccessRightTitle       TEXT,
+    AccessRightAutoID      TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID      TEXT COLLATE NOCASE,
+    AccessRightTitle       TEXT COLLATE NOCASE,
     AccessRightID          INTEGER DEFAULT 0,
-    AccessRightDescription TEXT,
+    AccessRightDescription TEXT COLLATE NOCASE,
     IsDeleted              BIT DEFAULT 0
 );
 
 -- UP_UserAccessRights, UserManagement
 CREATE TABLE ST_UP_UserAccessRights (
-    UserAccessRightsAutoID TEXT PRIMARY KEY,
-    ApplicationAutoID      TEXT,
-    AccessRightAutoID      TEXT,
+    UserAccessRightsAutoID TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID      TEXT COLLATE NOCASE,
+    AccessRightAutoID      TEXT COLLATE NOCASE,
     AccessRightID          INTEGER DEFAULT 0,
-    UserAutoID             TEXT,
+    UserAutoID             TEXT COLLATE NOCASE,
     IsDeleted              BIT DEFAULT 0
 );
 
 -- AccessID20
 CREATE TABLE ST_UP_AccessID (
-    AccessIDAutoID  TEXT PRIMARY KEY,
-    ReferenceAutoID TEXT,
-    ReferenceNumber TEXT,
-    RFIDH           TEXT,
-    RFIDD           TEXT,
-    Barcode         TEXT,
+    AccessIDAutoID  TEXT COLLATE NOCASE PRIMARY KEY,
+    ReferenceAutoID TEXT COLLATE NOCASE,
+    ReferenceNumber TEXT COLLATE NOCASE,
+    RFIDH           TEXT COLLATE NOCASE,
+    RFIDD           TEXT COLLATE NOCASE,
+    Barcode         TEXT COLLATE NOCASE,
     BiometricNumber BLOB,
     ReferenceTypeID INTEGER DEFAULT 0,
     IsDeleted       BIT DEFAULT 0
@@ -99,77 +100,77 @@ CREATE TABLE ST_UP_AccessID (
 
 -- Notes10, NoteID, ManageReceipts (print)
 CREATE TABLE ST_UP_Notes (
-    NoteAutoID      TEXT PRIMARY KEY,
-    ReferenceAutoID TEXT,
-    NoteText        TEXT,
+    NoteAutoID      TEXT COLLATE NOCASE PRIMARY KEY,
+    ReferenceAutoID TEXT COLLATE NOCASE,
+    NoteText        TEXT COLLATE NOCASE,
     IsDeleted       BIT DEFAULT 0
 );
 
 -- RalbeVel20Functions.UpdateAccessLog (change history of a record)
 CREATE TABLE ST_Log (
-    ReferenceAutoID TEXT,
+    ReferenceAutoID TEXT COLLATE NOCASE,
     LogDateTime     DATETIME DEFAULT (datetime('now','localtime')),
-    UserAutoID      TEXT,
-    AccessLogAutoID TEXT,
+    UserAutoID      TEXT COLLATE NOCASE,
+    AccessLogAutoID TEXT COLLATE NOCASE,
     IsDeleted       BIT DEFAULT 0
 );
 
 -- MyPrompts, Prompts20, Prompt (DataAdapter + CommandBuilder: needs the key), PrinterSetting
 CREATE TABLE ST_Prompts (
-    PromptID          TEXT PRIMARY KEY,
-    ApplicationAutoID TEXT,
-    PromptTag         TEXT,
+    PromptID          TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID TEXT COLLATE NOCASE,
+    PromptTag         TEXT COLLATE NOCASE,
     PromptValue       INTEGER DEFAULT 0,
     PromptSeparator   INTEGER DEFAULT 0,  -- list id, e.g. 1001 gender, 2021 counters
     ParentID          INTEGER DEFAULT 0,
     PromptPriority    INTEGER DEFAULT 0,
     IsIgnored         BIT DEFAULT 0,
     IsSystemDefined   BIT DEFAULT 0,
-    CompanyID         TEXT DEFAULT '0',
-    LocationID        TEXT DEFAULT '0',
+    CompanyID         TEXT COLLATE NOCASE DEFAULT '0',
+    LocationID        TEXT COLLATE NOCASE DEFAULT '0',
     IsDeleted         BIT DEFAULT 0
 );
 
 -- SerialNos, SerialNumber, SerialNos20 (creates a missing series row itself)
 CREATE TABLE ST_SerialNos (
-    SerialNoAutoID     TEXT PRIMARY KEY,
-    ApplicationAutoID  TEXT,
+    SerialNoAutoID     TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID  TEXT COLLATE NOCASE,
     SerialNoID         INTEGER DEFAULT 0,
-    SerialNoPrompt     TEXT,
+    SerialNoPrompt     TEXT COLLATE NOCASE,
     SerialNoValue      DOUBLE DEFAULT 0,    -- last number given
-    SerialNoPrefix     TEXT,
-    SerialNoPostFix    TEXT,
-    SerialNumberFormat TEXT,
-    Description        TEXT,
-    CompanyID          TEXT DEFAULT '0',
-    LocationID         TEXT DEFAULT '0',
+    SerialNoPrefix     TEXT COLLATE NOCASE,
+    SerialNoPostFix    TEXT COLLATE NOCASE,
+    SerialNumberFormat TEXT COLLATE NOCASE,
+    Description        TEXT COLLATE NOCASE,
+    CompanyID          TEXT COLLATE NOCASE DEFAULT '0',
+    LocationID         TEXT COLLATE NOCASE DEFAULT '0',
     IsDeleted          BIT DEFAULT 0
 );
 
 -- Query, ManageSqlQuery, LoadQuery20, SynchronizeDB
 CREATE TABLE ST_Query (
-    QueryAutoID       TEXT PRIMARY KEY,
-    ApplicationAutoID TEXT,              -- '0' = shared
+    QueryAutoID       TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID TEXT COLLATE NOCASE,              -- '0' = shared
     QueryID           INTEGER DEFAULT 0,
-    QueryTitle        TEXT,
-    QueryString       TEXT,
-    Description       TEXT,
+    QueryTitle        TEXT COLLATE NOCASE,
+    QueryString       TEXT COLLATE NOCASE,
+    Description       TEXT COLLATE NOCASE,
     IsIgnored         BIT DEFAULT 0,
     IsDeleted         BIT DEFAULT 0
 );
 
 -- SMSRequest (writes SenderTypeID), RalbeVel20Functions.Add2SMSQueue (writes SenderInterfaceTypeID)
 CREATE TABLE ST_SMSRequest (
-    SMSRequestAutoID      TEXT PRIMARY KEY,
-    RequestedByAutoID     TEXT,
-    ReferenceAutoID       TEXT,
+    SMSRequestAutoID      TEXT COLLATE NOCASE PRIMARY KEY,
+    RequestedByAutoID     TEXT COLLATE NOCASE,
+    ReferenceAutoID       TEXT COLLATE NOCASE,
     RequestDateTime       DATETIME DEFAULT (datetime('now','localtime')),
-    RecipientNumber       TEXT,
-    MessageText           TEXT,
-    ApplicationID         TEXT,
+    RecipientNumber       TEXT COLLATE NOCASE,
+    MessageText           TEXT COLLATE NOCASE,
+    ApplicationID         TEXT COLLATE NOCASE,
     StatusID              INTEGER DEFAULT 0,
     ExpiryInterval        INTEGER DEFAULT 60,
-    ResponceString        TEXT,
+    ResponceString        TEXT COLLATE NOCASE,
     ScheduleDateTime      DATETIME,
     SenderTypeID          INTEGER DEFAULT -1,
     SenderInterfaceTypeID INTEGER DEFAULT -1,
@@ -182,45 +183,45 @@ CREATE TABLE ST_SMSRequest (
 
 -- ReportsM30, Report30, ManageReports, PrinterSetting, ManageInvoiceGroup
 CREATE TABLE ST_ReportsM30 (
-    ReportMAutoID     TEXT PRIMARY KEY,
-    ApplicationAutoID TEXT,
+    ReportMAutoID     TEXT COLLATE NOCASE PRIMARY KEY,
+    ApplicationAutoID TEXT COLLATE NOCASE,
     ReportID          INTEGER DEFAULT 0,  -- shared by the fragments of one template
     ReportOrder       INTEGER DEFAULT 0,
-    ReportTitle       TEXT,
-    ReportText        TEXT,
+    ReportTitle       TEXT COLLATE NOCASE,
+    ReportText        TEXT COLLATE NOCASE,
     LoopCount         INTEGER DEFAULT 0,
     ReportModeID      INTEGER DEFAULT 0,  -- 0 HTML, 1 ASCII
-    CompanyID         TEXT DEFAULT '0',
-    LocationID        TEXT DEFAULT '0',
+    CompanyID         TEXT COLLATE NOCASE DEFAULT '0',
+    LocationID        TEXT COLLATE NOCASE DEFAULT '0',
     IsDeleted         BIT DEFAULT 0
 );
 
 -- ReportsR30, Report30, ManageReports
 CREATE TABLE ST_ReportsR30 (
-    ReportsRAutoID  TEXT PRIMARY KEY,
+    ReportsRAutoID  TEXT COLLATE NOCASE PRIMARY KEY,
     ReportID        INTEGER DEFAULT 0,
-    ReplaceVAR      TEXT,                 -- token in the template
-    ReplaceFLD      TEXT,                 -- result column
+    ReplaceVAR      TEXT COLLATE NOCASE,                 -- token in the template
+    ReplaceFLD      TEXT COLLATE NOCASE,                 -- result column
     LoopID          INTEGER DEFAULT 0,    -- 0 single value, >0 inside loop blocks
     ReplacePAD      INTEGER DEFAULT 0,
-    TextAlign       TEXT DEFAULT 'L',
-    ReplaceFormat   TEXT DEFAULT '',
+    TextAlign       TEXT COLLATE NOCASE DEFAULT 'L',
+    ReplaceFormat   TEXT COLLATE NOCASE DEFAULT '',
     ReplaceDataType INTEGER DEFAULT 1,    -- 0 number, 1 text, 2 date
     IsDeleted       BIT DEFAULT 0
 );
 
 -- clsPrinterSettings, PrinterSetting, Print40
 CREATE TABLE ST_PrinterSettings (
-    PrinterSettingsAutoID TEXT PRIMARY KEY,
+    PrinterSettingsAutoID TEXT COLLATE NOCASE PRIMARY KEY,
     SeparatorID           INTEGER DEFAULT 0,
     ReferenceGroupID      INTEGER DEFAULT 0,
-    PrinterTitle          TEXT,
-    PrintParameters       TEXT,
+    PrinterTitle          TEXT COLLATE NOCASE,
+    PrintParameters       TEXT COLLATE NOCASE,
     IsPortPrinting        BIT DEFAULT 0,
-    Narration             TEXT,
+    Narration             TEXT COLLATE NOCASE,
     IsSkipPrinting        BIT DEFAULT 0,
     IsSystemDefined       BIT DEFAULT 0,
-    MachineID             TEXT DEFAULT '0',
+    MachineID             TEXT COLLATE NOCASE DEFAULT '0',
     IsDeleted             BIT DEFAULT 0
 );
 
@@ -230,30 +231,30 @@ CREATE TABLE ST_PrinterSettings (
 
 -- clsContactManager, ContactsManager, ManageMembership, MembershipReports, Messenger feed
 CREATE TABLE ST_ContactManager (
-    ContactManagerAutoID TEXT PRIMARY KEY,
-    MembershipNumber     TEXT,
-    ContactTitle         TEXT,
-    CareOfTitle          TEXT,
+    ContactManagerAutoID TEXT COLLATE NOCASE PRIMARY KEY,
+    MembershipNumber     TEXT COLLATE NOCASE,
+    ContactTitle         TEXT COLLATE NOCASE,
+    CareOfTitle          TEXT COLLATE NOCASE,
     ContactTypeID        INTEGER DEFAULT 0,
     ContactSubTypeID     INTEGER DEFAULT 0,
     GenderID             INTEGER DEFAULT 0,   -- ST_Prompts.PromptValue, separator 1001
-    Address              TEXT,
-    City                 TEXT,
-    State                TEXT,
-    Zip                  TEXT,
-    Country              TEXT,
-    Phone                TEXT,
-    Fax                  TEXT,
-    Mobile               TEXT,
-    EMailAddress         TEXT,
+    Address              TEXT COLLATE NOCASE,
+    City                 TEXT COLLATE NOCASE,
+    State                TEXT COLLATE NOCASE,
+    Zip                  TEXT COLLATE NOCASE,
+    Country              TEXT COLLATE NOCASE,
+    Phone                TEXT COLLATE NOCASE,
+    Fax                  TEXT COLLATE NOCASE,
+    Mobile               TEXT COLLATE NOCASE,
+    EMailAddress         TEXT COLLATE NOCASE,
     DefaultDiscount      DOUBLE DEFAULT 0,
     IsDeleted            BIT DEFAULT 0
 );
 
 -- Packages, ManagePackage, ManageMembership
 CREATE TABLE ST_Packages (
-    PackageAutoID                 TEXT PRIMARY KEY,
-    PackageTitle                  TEXT,
+    PackageAutoID                 TEXT COLLATE NOCASE PRIMARY KEY,
+    PackageTitle                  TEXT COLLATE NOCASE,
     Validity                      INTEGER DEFAULT 0,
     DurationUnitID                INTEGER NOT NULL DEFAULT 1,  -- 1 day, 2 month, 3 year
     PointsEarned                  DOUBLE DEFAULT 0,
@@ -265,16 +266,16 @@ CREATE TABLE ST_Packages (
     SCApplicableAmountPercentage  DOUBLE DEFAULT 0,
     ServiceChargesPercentage      DOUBLE DEFAULT 0,
     IsAvailable                   BIT DEFAULT 0,
-    AuthenticationSignature       TEXT,
+    AuthenticationSignature       TEXT COLLATE NOCASE,
     IsDeleted                     BIT DEFAULT 0
 );
 
 -- Membership, ManageMembership, MembershipReports (SerialNumber is numbered by the database)
 CREATE TABLE ST_Membership (
-    MembershipAutoID          TEXT PRIMARY KEY,
+    MembershipAutoID          TEXT COLLATE NOCASE PRIMARY KEY,
     SerialNumber              INTEGER,
-    ReferenceAutoID           TEXT,
-    PackageAutoID             TEXT,
+    ReferenceAutoID           TEXT COLLATE NOCASE,
+    PackageAutoID             TEXT COLLATE NOCASE,
     StartDateTime             DATETIME NOT NULL DEFAULT (datetime('now','localtime')),
     ExpiryDateTime            DATETIME NOT NULL DEFAULT (datetime('now','localtime')),
     UnitPrice                 DOUBLE DEFAULT 0,
@@ -285,7 +286,7 @@ CREATE TABLE ST_Membership (
     ServiceTaxPercentValue    DOUBLE DEFAULT 0,
     ServiceChargePercentValue DOUBLE DEFAULT 0,
     MembershipAmount          DOUBLE DEFAULT 0,
-    ContactManagerAutoID      TEXT DEFAULT '',
+    ContactManagerAutoID      TEXT COLLATE NOCASE DEFAULT '',
     MembershipStatusID        INTEGER DEFAULT 0,  -- 0 open, 1 in use, 2 expired
     IsDeleted                 BIT DEFAULT 0
 );
@@ -302,10 +303,10 @@ END;
 
 -- AccountsLib (one row per account and financial year)
 CREATE TABLE ST_AccountsM (
-    AccountsMAutoID      TEXT PRIMARY KEY,
-    ReferenceAutoID      TEXT,
-    YearID               TEXT,        -- 'yyyyyyyy', e.g. '20242025'
-    AccountOpeningYearID TEXT,
+    AccountsMAutoID      TEXT COLLATE NOCASE PRIMARY KEY,
+    ReferenceAutoID      TEXT COLLATE NOCASE,
+    YearID               TEXT COLLATE NOCASE,        -- 'yyyyyyyy', e.g. '20242025'
+    AccountOpeningYearID TEXT COLLATE NOCASE,
     OpeningBalance       DOUBLE DEFAULT 0,
     ClosingBalance       DOUBLE DEFAULT 0,
     AutoChargedValue     DOUBLE DEFAULT 0,
@@ -317,10 +318,10 @@ CREATE TABLE ST_AccountsM (
 
 -- AccountsLib, AccountsD (vouchers)
 CREATE TABLE ST_AccountsD (
-    AccountsDAutoID     TEXT PRIMARY KEY,
-    AccountsMAutoID     TEXT,
-    ReferenceKeyID      TEXT,
-    YearID              TEXT,
+    AccountsDAutoID     TEXT COLLATE NOCASE PRIMARY KEY,
+    AccountsMAutoID     TEXT COLLATE NOCASE,
+    ReferenceKeyID      TEXT COLLATE NOCASE,
+    YearID              TEXT COLLATE NOCASE,
     VoucherTypeID       INTEGER DEFAULT 0,
     VoucherBatchID      INTEGER DEFAULT 0,
     VoucherSerialNumber INTEGER DEFAULT 0,
@@ -329,17 +330,17 @@ CREATE TABLE ST_AccountsD (
     VoucherValue        DOUBLE DEFAULT 0,
     VoucherTagID        INTEGER DEFAULT 0,
     PayModeID           INTEGER DEFAULT 0,
-    VoucherNarration    TEXT,
+    VoucherNarration    TEXT COLLATE NOCASE,
     IsAutoVoucher       BIT DEFAULT 0,
-    ControlReferenceID  TEXT,
+    ControlReferenceID  TEXT COLLATE NOCASE,
     IsDeleted           BIT DEFAULT 0
 );
 
 -- ReceiptH, ManageReceiptHeads, ManageReceipts, ReceiptReports
 CREATE TABLE ST_ReceiptH (
-    ReceiptHeadAutoID   TEXT PRIMARY KEY,
+    ReceiptHeadAutoID   TEXT COLLATE NOCASE PRIMARY KEY,
     ReceiptHeadID       INTEGER DEFAULT 0,
-    ReceiptTitle        TEXT,
+    ReceiptTitle        TEXT COLLATE NOCASE,
     DefaultAmount       DOUBLE DEFAULT 0,
     VoucherTypeID       INTEGER DEFAULT 0,
     IsNarrationRequired BIT DEFAULT 0,
@@ -349,19 +350,19 @@ CREATE TABLE ST_ReceiptH (
 
 -- Receipt, ManageReceipts, ReceiptReports (SerialNumber is numbered by the database)
 CREATE TABLE ST_Receipt (
-    ReceiptAutoID           TEXT PRIMARY KEY,
-    BatchAutoID             TEXT,     -- one receipt
+    ReceiptAutoID           TEXT COLLATE NOCASE PRIMARY KEY,
+    BatchAutoID             TEXT COLLATE NOCASE,     -- one receipt
     SerialNumber            INTEGER,
-    ReferenceAutoID         TEXT,
+    ReferenceAutoID         TEXT COLLATE NOCASE,
     ReceiptHeadID           INTEGER DEFAULT 0,
     ReceiptDateTime         DATETIME DEFAULT (datetime('now','localtime')),
     PayModeID               INTEGER DEFAULT 0,
-    ReceiptNumber           TEXT,
+    ReceiptNumber           TEXT COLLATE NOCASE,
     ApplicableQuantity      DOUBLE DEFAULT 0,
     UnitPrice               DOUBLE DEFAULT 0,
     ItemAmount              DOUBLE DEFAULT 0,
-    Narration               TEXT,
-    AuthenticationSignature TEXT,
+    Narration               TEXT COLLATE NOCASE,
+    AuthenticationSignature TEXT COLLATE NOCASE,
     IsDeleted               BIT DEFAULT 0
 );
 CREATE TRIGGER ST_Receipt_SerialNumber AFTER INSERT ON ST_Receipt
@@ -373,14 +374,14 @@ END;
 
 -- clsInvoiceGroup, ManageInvoiceGroup (InvoiceGroupID is numbered by the database)
 CREATE TABLE ST_InvoiceGroup (
-    InvoiceGroupAutoID  TEXT PRIMARY KEY,
+    InvoiceGroupAutoID  TEXT COLLATE NOCASE PRIMARY KEY,
     InvoiceGroupID      INTEGER,
-    InvoiceGroupTitle   TEXT,
+    InvoiceGroupTitle   TEXT COLLATE NOCASE,
     InvoiceTempletID    INTEGER DEFAULT 0,   -- ST_ReportsM30.ReportID
     InvoiceStartNumber  INTEGER DEFAULT 0,
     InvoiceNumberFormat INTEGER DEFAULT 0,
     InvoiceStartDate    DATETIME DEFAULT (datetime('now','localtime')),
-    InvoicePrefix       TEXT,
+    InvoicePrefix       TEXT COLLATE NOCASE,
     InvoiceResetTypeID  INTEGER DEFAULT 0,
     IsDeleted           BIT DEFAULT 0
 );
@@ -504,6 +505,17 @@ VALUES ('a4d8e2f1-3c6b-4a97-b1e5-7f0c2d9a8e11', '6f3c2a1e-5b7d-4c89-9e0a-4d2b8f1
 <p>Amount in words: varAmountInWords</p>
 <p>varAmountInWordsMarathi</p>
 <p>Note: varNoteText</p>
+<p style="font-size:10px">Printed varPrintDateTime</p>
+</body></html>
+', 0, 0, '0', '0', 0);
+
+-- Invoice template, ReportID 1: ManageInvoiceGroup offers the templates with ReportID < 10.
+INSERT INTO ST_ReportsM30 (ReportMAutoID, ApplicationAutoID, ReportID, ReportOrder, ReportTitle, ReportText,
+    LoopCount, ReportModeID, CompanyID, LocationID, IsDeleted)
+VALUES ('a4d8e2f1-3c6b-4a97-b1e5-7f0c2d9a8e01', '6f3c2a1e-5b7d-4c89-9e0a-4d2b8f1c7a35', 1, 0, 'Invoice',
+'<html><head><meta charset="utf-8"><title>Invoice</title></head>
+<body style="font-family:Arial,sans-serif;font-size:13px">
+<h2 style="text-align:center">INVOICE</h2>
 <p style="font-size:10px">Printed varPrintDateTime</p>
 </body></html>
 ', 0, 0, '0', '0', 0);

@@ -23,6 +23,9 @@ Public Class DialectTests
         Assert.True(DB.CheckUnique("ST_Packages", "PackageAutoID", Nothing, "PackageTitle", "Gold Plan"))
         Assert.False(DB.CheckUnique("ST_Packages", "PackageAutoID", "P1", "PackageTitle", "Gold Plan"))
         Assert.True(DB.CheckUnique("ST_Packages", "PackageAutoID", "P2", "PackageTitle='x' OR PackageTitle='Gold Plan'"))
+        ' Text compares without regard to case, as Jet's does.
+        Assert.True(DB.CheckUnique("ST_Packages", "PackageAutoID", Nothing, "PackageTitle", "gold plan"))
+        Assert.True(DB.CheckUnique("ST_Packages", "PackageAutoID", "P2", "PackageTitle='GOLD PLAN'"))
         Assert.Equal("", Errors())
     End Sub
 

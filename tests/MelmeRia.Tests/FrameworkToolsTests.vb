@@ -106,7 +106,7 @@ Public Class FrameworkToolsTests
                                                               SayYes(Sub() Press(f, Keys.Control Or Keys.Delete))
                                                           End Sub)
         Assert.Equal({"Receipt 3", "'Member Card' Updated Successfully",
-                      "Enum Report" & vbCrLf & "RECEIPT = 11" & vbCrLf & "MEMBER_CARD = 101" & vbCrLf & "End Enum",
+                      "Enum Report" & vbCrLf & "INVOICE = 1" & vbCrLf & "RECEIPT = 11" & vbCrLf & "MEMBER_CARD = 101" & vbCrLf & "End Enum",
                       "101 0 Member Card <p>varName</p> 0 False|101 1 Member Card <p>Valid till varExpiry</p> 0 False",
                       "101 varName ContactTitle 0 30 L 1 False"}, Seen)
         Assert.Equal("True|True|True", Rows("SELECT IsDeleted FROM ST_ReportsM30 WHERE ReportID = 101") & "|" & Rows("SELECT IsDeleted FROM ST_ReportsR30 WHERE ReportID = 101"))

@@ -55,16 +55,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub InvoiceGroupsAddsAGroup()
+    Public Sub InvoiceGroupsAddsFindsAndEditsAGroup()
         Start()
+        Dim Found As String = Nothing
         OpenScreen(Of ManageInvoiceGroup)("lblInvoiceGroups", Sub(f)
                                                             f.txtInvoiceGroupTitle.Text = "Counter Sales"
                                                             f.txtInvoicePrefix.Text = "CS/"
                                                             f.txtInvoiceStartNumber.Text = "100"
                                                             Raise(f, "UpdateData")
+                                                            f.txtSearch.Text = "counter"
+                                                            Click(f.lblSearch)
+                                                            Found = f.lblResultCount.Text
+                                                            Raise(f, "SetDataToControls")
+                                                            f.txtInvoiceStartNumber.Text = "200"
+                                                            Raise(f, "UpdateData")
                                                         End Sub)
-        Dim Saved As DataTable = DB.LoadParameterTable("SELECT InvoicePrefix,InvoiceStartNumber,InvoiceGroupID FROM ST_InvoiceGroup WHERE InvoiceGroupTitle=? AND IsDeleted=0", "Counter Sales")
-        Assert.Equal({"CS/", 100, 1}, Saved.Rows(0).ItemArray)
+        Assert.Equal("1 Invoice Group(s) Found.", Found)
+        Dim Saved As DataTable = DB.LoadParameterTable("SELECT InvoicePrefix,InvoiceStartNumber,InvoiceGroupID,InvoiceTempletID FROM ST_InvoiceGroup WHERE InvoiceGroupTitle=? AND IsDeleted=0", "Counter Sales")
+        Assert.Equal({"CS/", 200, 1, 1}, Saved.Rows(0).ItemArray)
+        Assert.Equal(1, Saved.Rows.Count)
         Assert.Contains("Updated Successfully", String.Join("|", Messages))
         Assert.Equal("", Errors())
     End Sub
@@ -86,6 +95,23 @@ Public Class MainWindowTests
         End Using
         Dim Saved As DataTable = DB.LoadParameterTable("SELECT PrinterTitle,SeparatorID,IsPortPrinting FROM ST_PrinterSettings WHERE MachineID=? AND IsDeleted=0", License.Info.LocalMACAddress)
         Assert.Equal({"LPT1", 2024, True}, Saved.Rows(0).ItemArray)
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub PrinterSettingsShowAReopenedPortAndFreeThePrinterAfterDoNotPrint()
+        Start()
+        DB.Execute("INSERT INTO ST_PrinterSettings (PrinterSettingsAutoID, SeparatorID, ReferenceGroupID, PrinterTitle, IsPortPrinting, MachineID) VALUES ('PS1', 2024, 1, 'LPT1', 1, '" & License.Info.LocalMACAddress & "')")
+        Dim Shown As New List(Of Boolean)
+        OpenScreen(Of PrinterSetting)("lblPrinterSettings", Sub(f)
+                                                          Raise(f, "SetDataToControls")
+                                                          Shown.Add(f.txtPrinterTitle.Visible)
+                                                          Click(f.chkIsSkipPrinting)
+                                                          Shown.Add(f.lblPrinterName.Enabled)
+                                                          Raise(f, "AddNew")
+                                                          Shown.Add(f.lblPrinterName.Enabled AndAlso f.chkIsPortPrinting.Enabled)
+                                                      End Sub)
+        Assert.Equal({True, False, True}, Shown)
         Assert.Equal("", Errors())
     End Sub
 

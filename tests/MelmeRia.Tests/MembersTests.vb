@@ -40,6 +40,25 @@ Public Class MembersTests
     End Sub
 
     <Fact>
+    Public Sub ABusinessIsFoundAgainAsABusiness()
+        Start()
+        Dim Shown As String = Nothing
+        OpenScreen(Of ContactsManager)("lblMembers", Sub(f)
+                                                         f.txtName.Text = "Patil Traders"
+                                                         f.cmbContactType.SelectedValue = CInt(clsContactManager.ContactType.CORPORATE)
+                                                         Raise(f, "UpdateData")
+                                                         Raise(f, "AddNew")
+                                                         f.txtSearch.Text = "Patil"
+                                                         Raise(f, "txtSearch_KeyDown", New KeyEventArgs(Keys.Enter))
+                                                         Shown = f.cmbContactType.Text
+                                                         Raise(f, "UpdateData")
+                                                     End Sub)
+        Assert.Equal("BUSINESS", Shown)
+        Assert.Equal("Patil Traders 1", Rows("SELECT ContactTitle, ContactTypeID FROM ST_ContactManager"))
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
     Public Sub AMembershipIsSoldWithADebitOnTheMemberAndRemovedAndExpires()
         Start()
         Seed()
@@ -106,6 +125,42 @@ Public Class MembersTests
         Assert.Equal(750.5, Value("SELECT ClosingBalance FROM ST_AccountsM WHERE ReferenceAutoID='C1'"))
         Assert.Equal("(750.50)", Balance)
         Assert.Equal("1 2 750.50 Bank", Opened)
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
+    Public Sub AReceiptKeepsItsOwnDateWhenReopenedAndTheNextNewOneTakesToday()
+        Start()
+        Seed()
+        Dim Back As Date = Date.Today.AddDays(-3)
+        Using New Answer(Of SelectMyDate)(Sub(f)
+                                               f.mcalenderDateSelection.SetDate(Back)
+                                               Click(f.lblSelect)
+                                           End Sub)
+            OpenScreen(Of ManageReceipts)("lblReceipts", Sub(f)
+                                                             f.txtSearchReference.Text = "M1"
+                                                             Click(f.lblReferenceName)
+                                                             Click(f.lblDate)
+                                                             f.cmdSaveDetails.PerformClick()
+                                                             Click(f.lblUpdate)
+                                                         End Sub)
+        End Using
+        OpenScreen(Of ManageReceipts)("lblReceipts", Sub(f)
+                                                         f.txtSearchReference.Text = "M1"
+                                                         Click(f.lblReferenceName)
+                                                         Raise(f, "ShowRecieptDetails")
+                                                         f.cmbHead.SelectedValue = 2
+                                                         f.cmdSaveDetails.PerformClick()
+                                                         Click(f.lblUpdate)
+                                                         Press(f, Keys.Control Or Keys.N)
+                                                         f.cmdSaveDetails.PerformClick()
+                                                         Click(f.lblUpdate)
+                                                     End Sub)
+        Dim Dated As Func(Of String, String) = Function(SQL) String.Join("|", DB(SQL).Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & CDate(r(1)).ToString("yyyy-MM-dd")))
+        Dim Days As String = Back.ToString("yyyy-MM-dd") & "|" & Date.Today.ToString("yyyy-MM-dd")
+        Assert.Equal("1 " & Days.Replace("|", "|2 "), Dated("SELECT DISTINCT ReceiptNumber, ReceiptDateTime FROM ST_Receipt WHERE IsDeleted=0 ORDER BY ReceiptNumber"))
+        Assert.Equal(3L, Value("SELECT COUNT(*) FROM ST_Receipt WHERE IsDeleted=0"))
+        Assert.Equal("1 " & Days.Replace("|", "|1 "), Dated("SELECT DISTINCT 1, VoucherDateTime FROM ST_AccountsD WHERE IsDeleted=0 ORDER BY VoucherDateTime"))
         Assert.Equal("", Errors())
     End Sub
 

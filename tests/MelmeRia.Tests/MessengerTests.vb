@@ -91,6 +91,18 @@ Public Class MessengerTests
         Assert.Equal("", Errors())
     End Sub
 
+    <Fact>
+    Public Sub SMSSettingsWithAFixedPortReopenWithThePortToChoose()
+        Dim SMS As New SMSSetting : SMS.Show()
+        SMS.chkAuto.Checked = False
+        Raise(SMS, "UpdateSMSSetting")
+        SMS.Close()
+        SMS = New SMSSetting : SMS.Show()
+        Assert.Equal({False, True}, {SMS.chkAuto.Checked, SMS.cmbCOMPort.Enabled})
+        SMS.Close()
+        Assert.Equal("", Errors())
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         File.Delete(SMSConfig) : File.Delete(EmailConfig)
     End Sub

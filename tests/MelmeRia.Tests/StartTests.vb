@@ -33,6 +33,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub LoginRefusesASuspendedUserAndOneOutsideHisDaysOrHours()
+        Start()
+        Dim Moment As Date = DB.GetDateTime(0)
+        Dim Refused As Func(Of String, Boolean) = Function(Change)
+                                                      DB.Execute("UPDATE ST_UP_UserInfo20 SET IsSuspended=0, UserAccessDay='1111111', UserAccessTime='00002359', " & Change)
+                                                      Return Not Login.LogIn("999", AdminPassword)
+                                                  End Function
+        Assert.True(Refused("IsSuspended=1"))
+        Assert.True(Refused("UserAccessDay='" & "1111111".Remove(Moment.DayOfWeek, 1).Insert(Moment.DayOfWeek, "0") & "'"))
+        Assert.True(Refused("UserAccessTime='" & Moment.AddHours(1).ToString("HHmm") & Moment.AddHours(2).ToString("HHmm") & "'"))
+        Assert.False(Refused("UserAccessTime='" & Moment.AddHours(-1).ToString("HHmm") & Moment.AddHours(1).ToString("HHmm") & "'"))
+        ' A new user's hours (from 00:00 to 00:00) are the whole day; an empty or malformed value restricts nothing.
+        Assert.False(Refused("UserAccessTime='00000000'"))
+        Assert.False(Refused("UserAccessDay='', UserAccessTime='9:00'"))
+        Assert.Equal("", Errors())
+    End Sub
+
+    <Fact>
     Public Sub TheLoginFormRefusesAWrongPasswordAndTakesTheRightOne()
         Start()
         Dim Form As New Login()
