@@ -150,9 +150,11 @@ Public Class AccessID20
                 _RFIDD = .Item("RFIDD").ToString
                 _Barcode = .Item("Barcode").ToString
                 ' A null column reads as an empty string, which equals Nothing here. The field is
-                ' then left unchanged rather than cleared.
+                ' then cleared.
                 If .Item("BiometricNumber").ToString <> Nothing Then
                     _BiometricNumber = CType(.Item("BiometricNumber"), Byte())
+                Else
+                    _BiometricNumber = Nothing
                 End If
                 ' Val turns a null or non-numeric value into 0 instead of throwing.
                 _ReferenceTypeID = CInt(Val(.Item("ReferenceTypeID").ToString))
@@ -180,11 +182,13 @@ Public Class AccessID20
         End Try
     End Sub
     Public Sub Update()
+        Dim bIsNew As Boolean = False
         Try
             Dim sSQL As String = Nothing
             ' This is true for both Nothing and an empty string. The new key is stored before the
             ' SQL is built, so after the insert the object holds the key of its row.
             If _AccessIDAutoID = Nothing Then
+                bIsNew = True
                 _AccessIDAutoID = Guid.NewGuid.ToString
                 sSQL = "INSERT INTO [ST_UP_AccessID]" & _
                                  "(AccessIDAutoID,ReferenceAutoID,ReferenceNumber,RFIDH,RFIDD,Barcode,BiometricNumber" & _
@@ -212,12 +216,13 @@ Public Class AccessID20
                 sSQL = sSQL.Replace(",BiometricNumber=@BiometricNumber", Nothing)
                 sSQL = sSQL.Replace(",BiometricNumber", Nothing)
                 sSQL = sSQL.Replace(",@BiometricNumber", Nothing)
-                DB.Execute(sSQL)
+                If DB.Execute(sSQL) = 0 And bIsNew Then _AccessIDAutoID = Nothing
             Else
                 ExecuteWithParameters(sSQL)
             End If
         Catch ex As Exception
             ShowError(Err)
+            If bIsNew Then _AccessIDAutoID = Nothing
         End Try
     End Sub
     ''' <summary>
@@ -238,7 +243,7 @@ Public Class AccessID20
             oCmd.ExecuteNonQuery()
 
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Sub
     Private Function SqlText(ByVal Value As String) As String

@@ -209,6 +209,7 @@ Public Class MyPrompts
             If _CompanyID <> Nothing Then _CompanyID = _CompanyID.ToString.Replace("'", "´")
             If _LocationID <> Nothing Then _LocationID = _LocationID.ToString.Replace("'", "´")
             Dim SQLQuery As String = Nothing
+            Dim bIsNew As Boolean = (_PromptID = Nothing)
             If _PromptID = Nothing Then
                 If NewKeyID = Nothing Then
                     _PromptID = System.Guid.NewGuid.ToString()
@@ -219,7 +220,7 @@ Public Class MyPrompts
             Else
                 SQLQuery = "UPDATE [ST_Prompts] SET PromptID='" & _PromptID & "',ApplicationAutoID='" & _ApplicationAutoID & "',PromptTag='" & _PromptTag & "',PromptValue=" & _PromptValue & ",PromptSeparator=" & _PromptSeparator & ",ParentID=" & _ParentID & ",PromptPriority=" & _PromptPriority & ",IsIgnored=" & _IsIgnored & ",IsSystemDefined=" & _IsSystemDefined & ",CompanyID='" & _CompanyID & "',LocationID='" & _LocationID & "',IsDeleted=" & _IsDeleted & " WHERE PromptID = '" & _PromptID & "'"
             End If
-            DB.Execute(SQLQuery)
+            If DB.Execute(SQLQuery) = 0 And bIsNew Then _PromptID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

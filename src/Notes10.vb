@@ -70,13 +70,14 @@ Public Class Notes10
             If _NoteText <> Nothing Then _NoteText = _NoteText.ToString.Replace("'", "´")
 
             Dim SQLQuery As String = Nothing
+            Dim bIsNew As Boolean = (_NoteAutoID = Nothing)
             If _NoteAutoID = Nothing Then
                 _NoteAutoID = System.Guid.NewGuid.ToString()
                 SQLQuery = "INSERT INTO [ST_UP_Notes](NoteAutoID,ReferenceAutoID,NoteText,IsDeleted) VALUES('" & _NoteAutoID & "','" & _ReferenceAutoID & "',N'" & _NoteText & "'," & _IsDeleted & ")"
             Else
                 SQLQuery = "UPDATE [ST_UP_Notes] SET NoteAutoID='" & _NoteAutoID & "',ReferenceAutoID='" & _ReferenceAutoID & "',NoteText=N'" & _NoteText & "',IsDeleted=" & _IsDeleted & " WHERE NoteAutoID = '" & _NoteAutoID & "'"
             End If
-            DB.Execute(SQLQuery)
+            If DB.Execute(SQLQuery) = 0 And bIsNew Then _NoteAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

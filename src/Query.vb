@@ -137,6 +137,7 @@ Public Class Query
             If _Description <> Nothing Then _Description = _Description.ToString.Replace("'", "´")
 
             Dim strSql As String = Nothing
+            Dim bIsNew As Boolean = (_QueryAutoID = Nothing)
             If _QueryAutoID = Nothing Then ' This is a first record to add
                 _QueryAutoID = System.Guid.NewGuid.ToString()
                 strSql = "INSERT INTO [ST_Query](" _
@@ -171,7 +172,7 @@ Public Class Query
                                          & " WHERE QueryAutoID = '" & _QueryAutoID & "'"
 
             End If
-            DLLObjects.DB.Execute(strSql)
+            If DLLObjects.DB.Execute(strSql) = 0 And bIsNew Then _QueryAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

@@ -241,6 +241,7 @@ Public Class Receipt
             If _AuthenticationSignature <> Nothing Then _AuthenticationSignature = _AuthenticationSignature.ToString.Replace("'", "´")
 
             Dim strSql As String = Nothing
+            Dim bIsNew As Boolean = (_ReceiptAutoID = Nothing)
             If _ReceiptAutoID = Nothing Then ' This is a first record to add
                 If NewKeyID = Nothing Then
                     _ReceiptAutoID = System.Guid.NewGuid.ToString()
@@ -294,7 +295,7 @@ Public Class Receipt
                                          & " WHERE ReceiptAutoID = '" & _ReceiptAutoID & "'"
 
             End If
-            DLLObjects.DB.Execute(strSql)
+            If DLLObjects.DB.Execute(strSql) = 0 And bIsNew Then _ReceiptAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

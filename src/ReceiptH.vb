@@ -206,6 +206,7 @@ Public Class ReceiptH
             Dim strSQL As String = Nothing
 
             ' An empty key counts as new and leads to an INSERT.
+            Dim bIsNew As Boolean = (_ReceiptHeadAutoID = Nothing)
             If _ReceiptHeadAutoID = Nothing Then
                 If NewKeyID = Nothing Then
                     ' The generated key stays on the object, so a second Update on it issues an
@@ -232,7 +233,7 @@ Public Class ReceiptH
                          "DisplayOrder=" & _DisplayOrder & "," & _
                          "IsDeleted=" & _IsDeleted & " WHERE ReceiptHeadAutoID = '" & _ReceiptHeadAutoID & "'"
             End If
-            DB.Execute(strSQL)
+            If DB.Execute(strSQL) = 0 And bIsNew Then _ReceiptHeadAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

@@ -190,6 +190,7 @@ Public Class ReportsR30
             Dim strSQL As String = Nothing
 
             ' An empty key also counts as new.
+            Dim bIsNew As Boolean = (_ReportsRAutoID = Nothing)
             If _ReportsRAutoID = Nothing Then
                 ' The new key stays on the object, so calling Update again updates this row.
                 _ReportsRAutoID = System.Guid.NewGuid.ToString
@@ -212,7 +213,7 @@ Public Class ReportsR30
                          "ReplaceDataType=" & _ReplaceDataType & "," & _
                          "IsDeleted='" & _IsDeleted & "' WHERE ReportsRAutoID = '" & _ReportsRAutoID & "'"
             End If
-            DB.Execute(strSQL)
+            If DB.Execute(strSQL) = 0 And bIsNew Then _ReportsRAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

@@ -264,6 +264,7 @@ Public Class SerialNos
             Dim _Query As String = Nothing
             ' An empty key counts as no key, so the row is inserted under NewKeyID or under a new
             ' GUID.
+            Dim bIsNew As Boolean = (_SerialNoAutoID = Nothing)
             If _SerialNoAutoID = Nothing Then
                 If NewKeyID = Nothing Then
                     _SerialNoAutoID = Guid.NewGuid.ToString
@@ -280,7 +281,7 @@ Public Class SerialNos
                 ' row has the key, nothing is written and nothing is inserted.
                 _Query = "UPDATE [ST_SerialNos] SET SerialNoAutoID='" & _SerialNoAutoID & "',ApplicationAutoID='" & _ApplicationAutoID & "',SerialNoID=" & _SerialNoID & ",SerialNoPrompt='" & _SerialNoPrompt & "',SerialNoValue=" & _SerialNoValue & ",SerialNoPrefix='" & _SerialNoPrefix & "',SerialNoPostFix='" & _SerialNoPostFix & "',SerialNumberFormat='" & _SerialNumberFormat & "',Description='" & _Description & "',CompanyID='" & _CompanyID & "',LocationID='" & _LocationID & "',IsDeleted=" & _IsDeleted & " WHERE SerialNoAutoID = '" & _SerialNoAutoID & "'"
             End If
-            DB.Execute(_Query)
+            If DB.Execute(_Query) = 0 And bIsNew Then _SerialNoAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

@@ -184,6 +184,7 @@ Public Class UP_AccessLog
             If _CompanyID <> Nothing Then _CompanyID = _CompanyID.ToString.Replace("'", "´")
             If _LocationID <> Nothing Then _LocationID = _LocationID.ToString.Replace("'", "´")
             Dim oData As String = Nothing
+            Dim bIsNew As Boolean = (_AccessLogAutoID = Nothing)
             If _AccessLogAutoID = Nothing Then
                 _AccessLogAutoID = System.Guid.NewGuid.ToString
                 _AuthenticationSignature = _AccessLogAutoID
@@ -194,7 +195,7 @@ Public Class UP_AccessLog
                 _AuthenticationSignature = _AccessLogAutoID
                 oData = "UPDATE [ST_UP_AccessLog] SET AccessLogAutoID='" & _AccessLogAutoID & "',ApplicationAutoID='" & _ApplicationAutoID & "',UserAutoID='" & _UserAutoID & "',MachineName='" & _MachineName & "',MachineIPAddress='" & _MachineIPAddress & "',LoginDateTime='" & Format(_LoginDateTime, "dd-MMM-yyyy HH:mm:ss") & "',LogoutDateTime='" & Format(_LogoutDateTime, "dd-MMM-yyyy HH:mm:ss") & "',IsLoggedOut=" & _IsLoggedOut & ",CompanyID='" & _CompanyID & "',LocationID='" & _LocationID & "',IsDeleted=" & _IsDeleted & " WHERE AccessLogAutoID = '" & _AccessLogAutoID & "'"
             End If
-            DB.Execute(oData)
+            If DB.Execute(oData) = 0 And bIsNew Then _AccessLogAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

@@ -155,6 +155,7 @@ Public Class UP_AccessRights
             Dim SQL As [String] = Nothing
             ' An unset key means an insert under a new GUID. The GUID stays in the field, so a
             ' second Update writes to the same row.
+            Dim bIsNew As Boolean = (_AccessRightAutoID = Nothing)
             If _AccessRightAutoID = Nothing Then
                 _AccessRightAutoID = Guid.NewGuid.ToString
                 ' The Boolean is written as the word True or False, so the provider must accept
@@ -168,7 +169,7 @@ Public Class UP_AccessRights
 
             ' Failures go to ShowError and are not rethrown, so the caller cannot tell a failed
             ' save from a good one.
-            DB.Execute(SQL)
+            If DB.Execute(SQL) = 0 And bIsNew Then _AccessRightAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

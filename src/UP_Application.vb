@@ -258,6 +258,7 @@ Public Class UP_Application
             Dim SQL As [String] = Nothing
             ' An unset or empty key means an insert under a new GUID. The GUID stays in the field,
             ' so a later Update changes the same row.
+            Dim bIsNew As Boolean = (_ApplicationAutoID = Nothing)
             If _ApplicationAutoID = Nothing Then
                 _ApplicationAutoID = Guid.NewGuid.ToString
                 ' The date is written as day, abbreviated month name, four-digit year and 24-hour
@@ -272,7 +273,7 @@ Public Class UP_Application
 
             ' Errors go to ShowError and are not rethrown, so the caller cannot tell a failed save
             ' from a good one.
-            DB.Execute(SQL)
+            If DB.Execute(SQL) = 0 And bIsNew Then _ApplicationAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

@@ -117,6 +117,7 @@ Public Class UP_UserAccessRights
             If _AccessRightAutoID <> Nothing Then _AccessRightAutoID = _AccessRightAutoID.ToString.Replace("'", "´")
             If _UserAutoID <> Nothing Then _UserAutoID = _UserAutoID.ToString.Replace("'", "´")
             Dim oData As String = Nothing
+            Dim bIsNew As Boolean = (_UserAccessRightsAutoID = Nothing)
             If _UserAccessRightsAutoID = Nothing Then
                 _UserAccessRightsAutoID = System.Guid.NewGuid.ToString
                 oData = "INSERT INTO [ST_UP_UserAccessRights]" & _
@@ -125,7 +126,7 @@ Public Class UP_UserAccessRights
             Else
                 oData = "UPDATE [ST_UP_UserAccessRights] SET UserAccessRightsAutoID='" & _UserAccessRightsAutoID & "',ApplicationAutoID='" & _ApplicationAutoID & "',AccessRightAutoID='" & _AccessRightAutoID & "',AccessRightID=" & _AccessRightID & ",UserAutoID='" & _UserAutoID & "',IsDeleted=" & _IsDeleted & " WHERE UserAccessRightsAutoID = '" & _UserAccessRightsAutoID & "'"
             End If
-            DB.Execute(oData)
+            If DB.Execute(oData) = 0 And bIsNew Then _UserAccessRightsAutoID = Nothing
         Catch ex As Exception
             ShowError(Err)
         End Try

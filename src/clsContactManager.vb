@@ -280,13 +280,14 @@ Public Class clsContactManager
             If _EMailAddress <> Nothing Then _EMailAddress = _EMailAddress.ToString.Replace("'", "´")
 
             Dim Sql As String = Nothing
+            Dim bIsNew As Boolean = (_ContactManagerAutoID = Nothing)
             If (_ContactManagerAutoID = Nothing) Then
                 _ContactManagerAutoID = Guid.NewGuid.ToString
                 Sql = "INSERT INTO [ST_ContactManager](ContactManagerAutoID,MembershipNumber,ContactTitle,CareOfTitle,ContactTypeID,ContactSubTypeID,GenderID,Address,City,State,Zip,Country,Phone,Fax,Mobile,EMailAddress,DefaultDiscount,IsDeleted) VALUES('" & _ContactManagerAutoID & "','" & _MembershipNumber & "','" & _ContactTitle & "','" & _CareOfTitle & "'," & _ContactTypeID & "," & _ContactSubTypeID & "," & _GenderID & ",'" & _Address & "','" & _City & "','" & _State & "','" & _Zip & "','" & _Country & "','" & _Phone & "','" & _Fax & "','" & _Mobile & "','" & _EMailAddress & "'," & _DefaultDiscount & "," & _IsDeleted & ")"
             Else
                 Sql = "UPDATE [ST_ContactManager] SET ContactManagerAutoID='" & _ContactManagerAutoID & "',MembershipNumber='" & _MembershipNumber & "',ContactTitle='" & _ContactTitle & "',CareOfTitle='" & _CareOfTitle & "',ContactTypeID=" & _ContactTypeID & ",ContactSubTypeID=" & _ContactSubTypeID & ",GenderID=" & _GenderID & ",Address='" & _Address & "',City='" & _City & "',State='" & _State & "',Zip='" & _Zip & "',Country='" & _Country & "',Phone='" & _Phone & "',Fax='" & _Fax & "',Mobile='" & _Mobile & "',EMailAddress='" & _EMailAddress & "',DefaultDiscount=" & _DefaultDiscount & ",IsDeleted=" & _IsDeleted & " WHERE ContactManagerAutoID = '" & _ContactManagerAutoID & "'"
             End If
-            DB.Execute(Sql)
+            If DB.Execute(Sql) = 0 And bIsNew Then _ContactManagerAutoID = Nothing
         Catch ex As Exception
             ShowError(Err())
         End Try
