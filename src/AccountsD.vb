@@ -131,7 +131,7 @@ Public Class AccountsD
         Try
             SetValues(VoucherRow)
         Catch ex As Exception
-            ShowError(Err())
+            Throw
         End Try
     End Sub
 
@@ -156,7 +156,7 @@ Public Class AccountsD
                 _IsDeleted = .Item("IsDeleted")
             End With
         Catch ex As Exception
-            ShowError(Err())
+            Throw
         End Try
     End Sub
     Private Sub ResetValues()
