@@ -73,10 +73,10 @@ Public Class CashDrawer
     Private Sub txtAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCashTender.TextChanged
         Try
             'Calculate remainder amount to pay out back to customer
-            Dim RemainderAmount As Double = (-(_InvoiceAmount - Val(txtCashTender.Text)))
+            Dim RemainderAmount As Double = Math.Round(-(_InvoiceAmount - Val(txtCashTender.Text)), 2)
 
-            ' Shown with 0 decimals, while the title uses 2.
-            lblReturnAmount.Text = FormatText(RemainderAmount, FormatType.NUMBER_AMOUNT, 0)
+            ' Shown with 2 decimals, as the title uses.
+            lblReturnAmount.Text = FormatText(RemainderAmount, FormatType.NUMBER_AMOUNT, 2)
 
             ' A negative amount means too little was tendered, so every count goes back to 0 and
             ' red. Zero falls through and shows green with all counts 0.

@@ -50,7 +50,7 @@ Public Class MainWindowTests
                                                      Change = f.lblReturnAmount.Text & " " & f.lblR500.Text & " " & f.lblR100.Text & " " & f.lblR50.Text & " " & f.lblR10.Text & " " & f.lblR5.Text
                                                  End Sub)
         End Using
-        Assert.Equal("766 500 X 1 100 X 2 50 X 1 10 X 1 5 X 1", Change)
+        Assert.Equal("765.50 500 X 1 100 X 2 50 X 1 10 X 1 5 X 1", Change)
         Assert.Equal("", Errors())
     End Sub
 
