@@ -81,13 +81,19 @@ Public Class DatabaseBackup
             ' name and the quoted path. SQL Server resolves the path on the server machine, not
             ' this client.
             strSQL = "BACKUP DATABASE [" & _DatabaseName.Replace("]", "]]") & "] TO DISK ='" & strBackupTo.Replace("'", "''") & "'"
-            DLLObjects.DB.Execute(strSQL)
+            ' DB.Execute would show and swallow a refusal, so the command runs here and a refusal
+            ' reaches the Catch below.
+            If DLLObjects.DB.DBConnection.State <> ConnectionState.Open Then DLLObjects.DB.DBConnection.Open()
+            Using cmdBackup As New OleDb.OleDbCommand(strSQL, DLLObjects.DB.DBConnection)
+                cmdBackup.ExecuteNonQuery()
+            End Using
             lblStatus.Text = "The Backup of Database '" & _DatabaseName & "' Completed Sucessfully" & vbNewLine & "@ " & strBackupTo
             Beep()
-            ' Only reached after Execute returns without throwing.
+            ' Only reached after the backup runs without throwing.
             lblSelect.Enabled = False
 
         Catch excError As Exception
+            lblStatus.Text = "The Backup of Database '" & _DatabaseName & "' Failed" & vbNewLine & excError.Message
         End Try
     End Sub
 

@@ -6,15 +6,19 @@ Public Class SqlServerToolsTests
         Dim Target As String = Path.Combine(Folder, "Backups")
         If Directory.Exists(Target) Then Directory.Delete(Target, True)
         Directory.CreateDirectory(Target)
-        Dim Status As String = Nothing
+        Dim Status As String = Nothing, Refused As String = Nothing
         OpenScreen(Of DatabaseBackup)("lblDatabaseBackup", Sub(f)
                                                                 f.txtBackupPath.Text = Target
                                                                 Raise(f, "DoBackup")
                                                                 Status = f.lblStatus.Text
+                                                                f.txtBackupPath.Text = Path.Combine(Target, "Missing")
+                                                                Raise(f, "DoBackup")
+                                                                Refused = f.lblStatus.Text
                                                             End Sub)
         Dim Copy As String = Directory.GetFiles(Target).Single()
         Assert.Matches("BRIMEZA\d{12}\.bak$", Copy)
         Assert.Contains("Completed", Status)
+        Assert.StartsWith("The Backup of Database 'BRIMEZA' Failed", Refused)
         Dim Backup As New DB30("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Copy)
         Backup.Connect()
         Assert.Equal("Administrator", Backup("SELECT UserTitle FROM ST_UP_UserInfo20").Rows(0)(0))
