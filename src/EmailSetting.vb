@@ -82,7 +82,7 @@ Public Class EmailSetting
                                             ByVal sInformation As String, _
                                             ByRef lblStatus As Label) As Boolean
         Try
-            Dim omatch As Match = Regex.Match(Trim(txtTextBox.Text), "^([0-9a-zA-Z]([-.\w]*[0-9a-zA-Z])*@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,3})$", RegexOptions.IgnoreCase)
+            Dim omatch As Match = Regex.Match(Trim(txtTextBox.Text), "^([0-9a-zA-Z]([-.\w]*[0-9a-zA-Z])*@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,})$", RegexOptions.IgnoreCase)
             If Not omatch.Success Then
                 lblStatus.Text = sInformation
                 lblStatus.ForeColor = Color.Red
