@@ -18,6 +18,7 @@ Public Class GenerateCode
         Try
 
             MyPrimaryKey = GetPrimaryKey()
+            If MyPrimaryKey = "" Then Exit Sub
 
             Dim MySQL As String = "SELECT NAME AS MyColumnName, xtype as MyType FROM syscolumns WHERE id=" & _MyTableID
             MyColumns = DB(MySQL)
@@ -79,7 +80,7 @@ Public Class GenerateCode
         MyClassBuffer &= vbTab & "Exit Sub" & vbCrLf
         MyClassBuffer &= "End If " & vbcrlf & vbCrLf
 
-        MyClassBuffer &= "Dim MySQL as String=""SELECT TOP 1 * FROM " & _MyTableName & " WHERE " & MyPrimaryKey & " = '"" & KeyAutoID & ""' AND IsDeleted=0""" & vbcrlf
+        MyClassBuffer &= "Dim MySQL as String=""SELECT TOP 1 * FROM " & _MyTableName & " WHERE " & MyPrimaryKey & " = '"" & Replace(KeyAutoID, ""'"", ""''"") & ""' AND IsDeleted=0""" & vbcrlf
         MyClassBuffer &= "Dim _Reader as DBDataReader = DB.LoadDataReader(MySQL)" & vbCrLf & vbCrLf
 
         MyClassBuffer &= "If _Reader.Read Then" & vbcrlf
@@ -114,6 +115,8 @@ Public Class GenerateCode
         MyClassBuffer &= "Try" & vbcrlf & "With _Reader" & vbcrlf
         For Each _DataColumn As DataRow In MyColumns.Rows
             Select Case GetDataType(Val(_DataColumn("MyType"))).ToUpper
+                Case "Byte()".ToUpper
+                    MyClassBuffer &= "_" & _DataColumn("MyColumnName") & " = TryCast(.Item(""" & _DataColumn("MyColumnName") & """), Byte())" & vbcrlf
                 Case "String".ToUpper
                     MyClassBuffer &= "_" & _DataColumn("MyColumnName") & " = .Item(""" & _DataColumn("MyColumnName") & """).ToString.Replace(""'"", ""´"")" & vbcrlf
                 Case "Integer".ToUpper, "Double".ToUpper
@@ -132,6 +135,8 @@ Public Class GenerateCode
         MyClassBuffer &= "Try" & vbcrlf & "With drDataRow" & vbcrlf
         For Each _DataColumn As DataRow In MyColumns.Rows
             Select Case GetDataType(Val(_DataColumn("MyType"))).ToUpper
+                Case "Byte()".ToUpper
+                    MyClassBuffer &= "_" & _DataColumn("MyColumnName") & " = TryCast(.Item(""" & _DataColumn("MyColumnName") & """), Byte())" & vbcrlf
                 Case "String".ToUpper
                     MyClassBuffer &= "_" & _DataColumn("MyColumnName") & " = .Item(""" & _DataColumn("MyColumnName") & """).ToString.Replace(""'"", ""´"")" & vbcrlf
                 Case "Integer".ToUpper, "Double".ToUpper
@@ -195,13 +200,17 @@ Public Class GenerateCode
 
         Dim MyUpdate As String = "INSERT INTO [" & _MyTableName & "]("
         For Each _DataColumn As DataRow In MyColumns.Rows
+            If Val(_DataColumn("MyType")) = 189 Then Continue For
             MyUpdate &= _DataColumn("MyColumnName") & ","
         Next
 
         MyUpdate = MyUpdate.Substring(0, MyUpdate.Length - 1) & ") VALUES("
 
         For Each _DataColumn As DataRow In MyColumns.Rows
+            If Val(_DataColumn("MyType")) = 189 Then Continue For
             Select Case GetDataType(Val(_DataColumn("MyType"))).ToUpper
+                Case "Byte()".ToUpper
+                    MyUpdate &= """ & If(_" & _DataColumn("MyColumnName") & " Is Nothing, ""NULL"", ""0x"" & BitConverter.ToString(_" & _DataColumn("MyColumnName") & ").Replace(""-"", """")) & "","
                 Case "Datetime".ToUpper
                     MyUpdate &= "'"" & FORMAT(_" & _DataColumn("MyColumnName") & ",""dd-MMM-yyyy HH:mm:ss"") & ""',"
                 Case "String".ToUpper
@@ -219,8 +228,11 @@ Public Class GenerateCode
 
         MyUpdate = "UPDATE [" & _MyTableName & "] SET "
         For Each _DataColumn As DataRow In MyColumns.Rows
+            If Val(_DataColumn("MyType")) = 189 Then Continue For
             MyUpdate &= _DataColumn("MyColumnName") & "="
             Select Case GetDataType(Val(_DataColumn("MyType"))).ToUpper
+                Case "Byte()".ToUpper
+                    MyUpdate &= """ & If(_" & _DataColumn("MyColumnName") & " Is Nothing, ""NULL"", ""0x"" & BitConverter.ToString(_" & _DataColumn("MyColumnName") & ").Replace(""-"", """")) & "","
                 Case "Datetime".ToUpper
                     MyUpdate &= "'"" & FORMAT(_" & _DataColumn("MyColumnName") & ",""dd-MMM-yyyy HH:mm:ss"") & ""',"
                 Case "String".ToUpper
@@ -246,7 +258,7 @@ Public Class GenerateCode
 
     Private Sub WriteDelete()
         MyClassBuffer &= "Public Sub Delete(ByVal KeyAutoID As String)" & vbcrlf
-        MyClassBuffer &= vbTab & "Dim MySQL as String=""UPDATE " & _MyTableName & " SET IsDeleted=1 WHERE " & MyPrimaryKey & " = '"" & KeyAutoID & ""'""" & vbcrlf
+        MyClassBuffer &= vbTab & "Dim MySQL as String=""UPDATE " & _MyTableName & " SET IsDeleted=1 WHERE " & MyPrimaryKey & " = '"" & Replace(KeyAutoID, ""'"", ""''"") & ""'""" & vbcrlf
         MyClassBuffer &= vbTab & "DB.Execute(MySQL)" & vbcrlf
         MyClassBuffer &= "End Sub" & vbCrLf & vbcrlf
     End Sub
@@ -256,12 +268,13 @@ Public Class GenerateCode
 
         Try
             Select Case MyType
-                Case 35, 99, 165, 167, 173, 175, 231, 239 : tmpDataType = "String"
+                Case 35, 36, 99, 167, 175, 231, 239 : tmpDataType = "String"
+                Case 34, 165, 173, 189 : tmpDataType = "Byte()"
                 Case 48, 52, 56, 127 : tmpDataType = "Integer"
-                Case 60, 62, 106, 108, 122 : tmpDataType = "Double"
+                Case 59, 60, 62, 106, 108, 122 : tmpDataType = "Double"
                 Case 104 : tmpDataType = "Boolean"
-                Case 58, 61, 189 : tmpDataType = "Datetime"
-                Case 241 : tmpDataType = "XML"
+                Case 40, 42, 58, 61 : tmpDataType = "Datetime"
+                Case 241 : tmpDataType = "String"
                 Case Else : tmpDataType = "Unknown"
             End Select
 
