@@ -223,8 +223,20 @@ Public Class Ledger
             ' The sender is cast to Label, so callers must pass the date label to be changed, as
             ' the shortcut keys do.
             ModifyDate(lblDate)
-            ' The grids are rebound after ModifyDate so they use the new label text.
+            ' The grids and balances are refreshed after ModifyDate so they use the new label text.
             BindDataToGrid()
+            lblOpeningBalanceAmount.Text = FormatText(_AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblFromDate.Text).AddDays(-1)), FormatType.NUMBER_AMOUNT, 2)
+            lblClosingBalanceAmount.Text = FormatText(_AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblToDate.Text)), FormatType.NUMBER_AMOUNT, 2)
+            If _AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblFromDate.Text).AddDays(-1)) >= 0 Then
+                lblOpeningBalanceAmount.ForeColor = Color.Green
+            Else
+                lblOpeningBalanceAmount.ForeColor = Color.Red
+            End If
+            If _AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblToDate.Text)) >= 0 Then
+                lblClosingBalanceAmount.ForeColor = Color.Green
+            Else
+                lblClosingBalanceAmount.ForeColor = Color.Red
+            End If
             '**************************************************************************************
         Catch ex As Exception
             ShowError(Err)
