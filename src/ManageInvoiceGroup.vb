@@ -126,8 +126,9 @@ Public Class ManageInvoiceGroup
             dr = DT.NewRow : dr("ResetTitle") = "3 - Yearly" : dr("ResetValue") = CInt(INVOICE_RESET_POLICY.YEARLY) : DT.Rows.Add(dr)
             dr = DT.NewRow : dr("ResetTitle") = "4 - As " & ChrW(160) & "on Particular Date" : dr("ResetValue") = CInt(INVOICE_RESET_POLICY.AS_ON_PERTICULAR_DATE) : DT.Rows.Add(dr)
 
-            Me.cmbReset.DataSource = DT
+            ' The members come before the source, so SelectedIndexChanged never sees a DataRowView.
             Me.cmbReset.DisplayMember = "ResetTitle" : Me.cmbReset.ValueMember = "ResetValue"
+            Me.cmbReset.DataSource = DT
 
             'Invoice Format Number
             Me.cmbInvoiceFormatNumber.SelectedIndex = 0
@@ -148,7 +149,7 @@ Public Class ManageInvoiceGroup
 
             ' 1 Jan 1800 marks "no start date". ResetPolicySelectedIndexChanged compares against
             ' this exact value, so both must change together.
-            Me.dtpInvoiceStartDate.Value = "1 JAN 1800"
+            Me.dtpInvoiceStartDate.Value = New Date(1800, 1, 1)
 
             lblStatus.Text = Nothing
 
@@ -212,11 +213,11 @@ Public Class ManageInvoiceGroup
                 .InvoiceNumberFormat = cmbInvoiceFormatNumber.SelectedIndex
                 ' Every policy except a particular date stores the 1 Jan 1800 value, matching what
                 ' AddNew sets.
-                If .InvoiceResetTypeID = INVOICE_RESET_POLICY.AS_ON_PERTICULAR_DATE Then .InvoiceStartDate = dtpInvoiceStartDate.Value Else .InvoiceStartDate = "1 JAN 1800"
+                If .InvoiceResetTypeID = INVOICE_RESET_POLICY.AS_ON_PERTICULAR_DATE Then .InvoiceStartDate = dtpInvoiceStartDate.Value Else .InvoiceStartDate = New Date(1800, 1, 1)
                 .Update()
             End With
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Sub
 
@@ -233,6 +234,7 @@ Public Class ManageInvoiceGroup
             cmbTemplet.SelectedValue = _InvoiceGroup.InvoiceTempletID
             txtInvoiceStartNumber.Text = _InvoiceGroup.InvoiceStartNumber
             txtInvoicePrefix.Text = _InvoiceGroup.InvoicePrefix
+            dtpInvoiceStartDate.Value = _InvoiceGroup.InvoiceStartDate
             ' This must come after _InvoiceGroup is assigned, because the reset handler reads
             ' _InvoiceGroup.InvoiceStartDate when the date policy is selected.
             cmbReset.SelectedValue = _InvoiceGroup.InvoiceResetTypeID
@@ -293,19 +295,19 @@ Public Class ManageInvoiceGroup
                 dtpInvoiceStartDate.Visible = True
 
                 ' The 1 Jan 1800 value means no start date is set, so the picker is filled with 1
-                ' April of the year after the database date (database date in 2024 gives "1 Apr
-                ' 2025"). Otherwise the date is reloaded from the current group. VB evaluates +
-                ' before &, so the year is incremented before the text is joined.
-                If Format(dtpInvoiceStartDate.Value, "dd MMM yyyy").ToUpper = "01 JAN 1800" Then
-                    dtpInvoiceStartDate.Value = "1 Apr " & Year(MyTodaysDate) + 1
+                ' April of the year after the database date (database date in 2024 gives 1 Apr
+                ' 2025). Otherwise the date is reloaded from the current group.
+                If dtpInvoiceStartDate.Value.Date = New Date(1800, 1, 1) Then
+                    dtpInvoiceStartDate.Value = New Date(Year(MyTodaysDate) + 1, 4, 1)
                 Else
-                    dtpInvoiceStartDate.Value = Format(_InvoiceGroup.InvoiceStartDate, "dd MMM yyyy")
+                    dtpInvoiceStartDate.Value = _InvoiceGroup.InvoiceStartDate.Date
                 End If
 
             Else
                 dtpInvoiceStartDate.Visible = False
             End If
         Catch ex As Exception
+            ShowError(Err)
         End Try
     End Sub
 #End Region
