@@ -409,7 +409,7 @@ Public Class ContactsManager
             Select Case e.KeyCode
                 Case Keys.Enter
                     'Try to find the code ...
-                    Dim filterRows As DataRow() = _ContactDataTable.Select("ContactTitle" + " LIKE '*" & Me.txtSearch.Text.Trim().Replace("'", "''") & "*'")
+                    Dim filterRows As DataRow() = _ContactDataTable.Select("ContactTitle" + " LIKE '*" & EscapeFilterText(Me.txtSearch.Text.Trim()) & "*'")
 
                     ' Only a single match is loaded directly. Zero or several matches open the
                     ' picker, which is given the whole cached table rather than these filtered

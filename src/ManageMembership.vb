@@ -494,7 +494,7 @@ Public Class ManageMembership
     Private Sub MemberKeyOperation()
         Try
             If txtSearchMember.Enabled = False Then Exit Sub
-            Dim SearchText As String = Replace(txtSearchMember.Text.Trim, "'", "''")
+            Dim SearchText As String = EscapeFilterText(txtSearchMember.Text.Trim)
             ' The search matches anywhere in the display or value column. Exactly one hit is taken
             ' directly, while none or several open the full search dialog. An empty box matches
             ' every row with a value, so it only auto-selects when the table holds one member.
@@ -517,7 +517,7 @@ Public Class ManageMembership
         Try
             ' Same rule as the member search: one title match selects the package, and anything
             ' else opens the chooser.
-            Dim _ResultRows As DataRow() = _PackageDatatable.Select("PackageTitle LIKE '*" & Replace(txtPackage.Text.Trim, "'", "''") & "*'")
+            Dim _ResultRows As DataRow() = _PackageDatatable.Select("PackageTitle LIKE '*" & EscapeFilterText(txtPackage.Text.Trim) & "*'")
             If _ResultRows.Length = 1 Then
                 _Package = New Packages(_ResultRows(0)("PackageAutoID").ToString)
                 lblPackageSearch.Text = _Package.PackageTitle
@@ -540,7 +540,7 @@ Public Class ManageMembership
         Try
             ' One match fills the associate; otherwise the chooser opens. Focus moves to the save
             ' button either way.
-            Dim _ResultRows As DataRow() = _ContactsDatatable.Select("ContactTitle LIKE '*" & Replace(txtSearchAssociate.Text.Trim, "'", "''") & "*'")
+            Dim _ResultRows As DataRow() = _ContactsDatatable.Select("ContactTitle LIKE '*" & EscapeFilterText(txtSearchAssociate.Text.Trim) & "*'")
             If _ResultRows.Length = 1 Then
                 lblAssociatesName.Tag = _ResultRows(0)("ContactManagerAutoID")
                 lblAssociatesName.Text = _ResultRows(0)("ContactTitle")

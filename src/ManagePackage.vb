@@ -108,9 +108,9 @@ Public Class ManagePackage
                 Case Keys.Enter
                     lblStatus.Text = Nothing
                     If txtSearchPackage.Focused = True Then
-                        ' The search text is matched anywhere in the title. Single quotes are
-                        ' doubled so the title cannot break the filter expression.
-                        Dim FilteredRows() As DataRow = _PackageDatatable.Select("PackageTitle LIKE '*" & txtSearchPackage.Text.Trim.Replace("'", "''") & "*'")
+                        ' The search text is matched anywhere in the title. Wildcards, brackets
+                        ' and single quotes are escaped so they match as typed.
+                        Dim FilteredRows() As DataRow = _PackageDatatable.Select("PackageTitle LIKE '*" & EscapeFilterText(txtSearchPackage.Text.Trim) & "*'")
                         ' With exactly one match the package opens straight away. With none or
                         ' several, the chooser list opens instead.
                         If FilteredRows.Length = 1 Then

@@ -586,7 +586,7 @@ Public Class ManageReceipts
             ' one hit selects the member directly; zero or several hits open the search dialog.
             ' Empty text matches every name, so the dialog opens unless the table has one row.
             _MySelectedRow = _ReferenceDatatable.Select("" & _ReferenceNumberColumn & "='" & Replace(txtSearchReference.Text.Trim, "'", "''") & "'")
-            If _MySelectedRow.Length = 0 Then _MySelectedRow = _ReferenceDatatable.Select("" & _ReferenceDisplayColumn & " LIKE '%" & Replace(txtSearchReference.Text.Trim, "'", "''") & "%'")
+            If _MySelectedRow.Length = 0 Then _MySelectedRow = _ReferenceDatatable.Select("" & _ReferenceDisplayColumn & " LIKE '%" & EscapeFilterText(txtSearchReference.Text.Trim) & "%'")
             If _MySelectedRow.Length = 1 Then
                 lblReferenceName.Text = _MySelectedRow(0).Item(_ReferenceDisplayColumn)
                 _ReferenceAutoID = _MySelectedRow(0).Item(_ReferenceAutoIDColumn)
@@ -710,7 +710,7 @@ Public Class ManageReceipts
             If _ReferenceAutoID = Nothing Then Exit Sub
             If _ReceiptDataTable.Rows.Count = 0 Then Exit Sub
             Dim MyFilteredTable As DataTable = _ReceiptDataTable.Clone
-            For Each MyRow As DataRow In _ReceiptDataTable.Select("ReceiptNumber LIKE '%" & Replace(txtSearch.Text.Trim, "'", "''") & "%'")
+            For Each MyRow As DataRow In _ReceiptDataTable.Select("ReceiptNumber LIKE '%" & EscapeFilterText(txtSearch.Text.Trim) & "%'")
                 MyFilteredTable.ImportRow(MyRow)
             Next
             dgvReciepts.DataSource = MyFilteredTable

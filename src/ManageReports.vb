@@ -385,7 +385,7 @@ Public Class ManageReports
             foundRows = _ReportData.Select("ReportID=" & Val(txtSearch.Text.Trim) & "")
 
             'Find the report title based on contains search
-            If (foundRows.Length <> 1) Then foundRows = _ReportData.Select("ReportTitle LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "*'")
+            If (foundRows.Length <> 1) Then foundRows = _ReportData.Select("ReportTitle LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "*'")
 
             If foundRows.Length = 1 Then 'If Single Record Found
                 Call SetDataToControls(foundRows(0)("ReportMAutoID"))

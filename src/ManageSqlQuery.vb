@@ -286,7 +286,7 @@ Public Class ManageSqlQuery
                 ' Runs only when the ID lookup did not give exactly one row. Val turns non-numeric
                 ' text into 0, so "Orders" falls through to here. Single quotes are doubled for
                 ' the filter expression. Empty search text matches every title.
-                result = _QueryDataTable.Select("QueryTitle LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "*'")
+                result = _QueryDataTable.Select("QueryTitle LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "*'")
             End If
 
 

@@ -261,7 +261,7 @@ Public Class UserManagement
         Try
             lblStatus.Text = Nothing
             Dim foundRows() As DataRow
-            foundRows = _UsersData.Select("UserTitle LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "*' OR UserID LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "%' OR UserMobileNumber LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "*'")
+            foundRows = _UsersData.Select("UserTitle LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "*' OR UserID LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "%' OR UserMobileNumber LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "*'")
             Dim sKeyID As String = Nothing
             If foundRows.Length = 1 Then
                 sKeyID = foundRows(0)("UserInfoAutoID")

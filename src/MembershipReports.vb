@@ -526,8 +526,8 @@ Public Class MembershipReports
 
             ' The number column is tried first and the name column second. Empty search text
             ' becomes LIKE '%%', which matches every row and so opens the search dialog.
-            drSelect = _ReferenceDataTable.Select("" & _ReferenceNumberColumn & " LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
-            If drSelect.Length = 0 Then drSelect = _ReferenceDataTable.Select("" & _ReferenceDisplayColumn & " LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
+            drSelect = _ReferenceDataTable.Select("" & _ReferenceNumberColumn & " LIKE '%" & EscapeFilterText(txtSearch.Text.Trim) & "%'")
+            If drSelect.Length = 0 Then drSelect = _ReferenceDataTable.Select("" & _ReferenceDisplayColumn & " LIKE '%" & EscapeFilterText(txtSearch.Text.Trim) & "%'")
 
             ' A single match is taken directly. This path exits before PopulateContents runs.
             If drSelect.Length = 1 Then

@@ -235,26 +235,6 @@ Public Class Messenger
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Wraps the LIKE wildcards and brackets in brackets so they match literally, and doubles a
-    ''' single quote so it cannot end the quoted filter string. For example, 50% becomes 50[%] and
-    ''' O'Neil becomes O''Neil.
-    ''' </summary>
-    Private Function EscapeFilterText(ByVal sText As String) As String
-        Dim sbEscaped As New System.Text.StringBuilder
-        For Each chValue As Char In sText
-            Select Case chValue
-                Case "*"c, "%"c, "["c, "]"c
-                    sbEscaped.Append("[").Append(chValue).Append("]")
-                Case "'"c
-                    sbEscaped.Append("''")
-                Case Else
-                    sbEscaped.Append(chValue)
-            End Select
-        Next
-        Return sbEscaped.ToString()
-    End Function
-
     Private Sub Search(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblSearch.Click
         Try
             If _dtLoadRecipientDetails.Rows.Count = 0 Then Exit Sub

@@ -864,6 +864,26 @@ Public Module RalbeVel20Functions
         Return StrCntrl
     End Function
 
+    ''' <summary>
+    ''' Wraps the LIKE wildcards and brackets in brackets so they match literally, and doubles a
+    ''' single quote so it cannot end the quoted filter string. For example, 50% becomes 50[%] and
+    ''' O'Neil becomes O''Neil.
+    ''' </summary>
+    Public Function EscapeFilterText(ByVal sText As String) As String
+        Dim sbEscaped As New System.Text.StringBuilder
+        For Each chValue As Char In sText
+            Select Case chValue
+                Case "*"c, "%"c, "["c, "]"c
+                    sbEscaped.Append("[").Append(chValue).Append("]")
+                Case "'"c
+                    sbEscaped.Append("''")
+                Case Else
+                    sbEscaped.Append(chValue)
+            End Select
+        Next
+        Return sbEscaped.ToString()
+    End Function
+
 #End Region
 
 End Module

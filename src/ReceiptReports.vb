@@ -326,10 +326,10 @@ Public Class ReceiptReports
 
             ' Matches on the number column first and falls back to the display name only if that
             ' finds nothing. Single quotes are doubled for the filter expression.
-            Dim MyReferenceRows As DataRow() = _ReferenceDataTable.Select("" & _ReferenceNumberColumn & " LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "*'")
+            Dim MyReferenceRows As DataRow() = _ReferenceDataTable.Select("" & _ReferenceNumberColumn & " LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "*'")
 
             If MyReferenceRows.Length = 0 Then
-                MyReferenceRows = _ReferenceDataTable.Select("" & _ReferenceDisplayColumn & " LIKE '*" & txtSearch.Text.Trim.Replace("'", "''") & "*'")
+                MyReferenceRows = _ReferenceDataTable.Select("" & _ReferenceDisplayColumn & " LIKE '*" & EscapeFilterText(txtSearch.Text.Trim) & "*'")
             End If
 
             ' Exactly one match is taken directly. Zero or several matches open the search dialog
