@@ -197,7 +197,7 @@ Public Class ManageReceiptHeads
             _ReceiptHead.IsNarrationRequired = chkNarrationRequired.Checked
             _ReceiptHead.Update(Nothing)
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Sub
 
@@ -234,7 +234,7 @@ Public Class ManageReceiptHeads
             End If
             dbReader.Close()
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Function
 
