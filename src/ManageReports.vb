@@ -341,7 +341,7 @@ Public Class ManageReports
             ' The list is reloaded so that Find and GenerateEnum see the record just saved.
             Call LoadReportData()
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Sub
 
@@ -369,7 +369,7 @@ Public Class ManageReports
             End If
             myDataReader.Close()
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Function
 
@@ -520,7 +520,7 @@ Public Class ManageReports
             ' creates a new variable. If it was set by a double-click in the grid, the save
             ' updates that variable.
             _ReportsR30 = New ReportsR30(_ReportsRAutoID)
-            _ReportsR30.ReportID = _ReportsM30.ReportID
+            _ReportsR30.ReportID = _ReportID
             _ReportsR30.ReplaceVAR = txtReplaceVAR.Text.Trim
             _ReportsR30.ReplaceFLD = txtReplaceFLD.Text.Trim
             ' Val turns non-numeric input into 0, so Loop and PAD values are never rejected here.
@@ -552,8 +552,8 @@ Public Class ManageReports
                 ' same ReportID as deleted. Removing a row with order above 0 removes only that
                 ' row.
                 If _ReportsM30.ReportOrder = 0 Then
-                    MySQL = "UPDATE ST_ReportsM30 SET IsDeleted=1 WHERE ReportID=" & _ReportsM30.ReportID & " AND IsDeleted=0;"
-                    MySQL += "UPDATE ST_ReportsR30 SET IsDeleted=1 WHERE ReportID=" & _ReportsM30.ReportID & " AND IsDeleted=0"
+                    MySQL = "UPDATE ST_ReportsM30 SET IsDeleted=1 WHERE ReportID=" & _ReportsM30.ReportID & " AND CompanyID='" & _ReportsM30.CompanyID & "' AND LocationID='" & _ReportsM30.LocationID & "' AND IsDeleted=0;"
+                    MySQL += "UPDATE ST_ReportsR30 SET IsDeleted=1 WHERE ReportID=" & _ReportsM30.ReportID & " AND IsDeleted=0 AND NOT EXISTS (SELECT 1 FROM ST_ReportsM30 WHERE ReportID=" & _ReportsM30.ReportID & " AND IsDeleted=0)"
                     DLLObjects.DB.Execute(MySQL)
                 End If
                 Call LoadReportData()
@@ -642,6 +642,8 @@ Public Class ManageReports
             txtLoopID.Text = _ReportsR30.LoopID
             txtReplacePAD.Text = _ReportsR30.ReplacePAD
             txtReplaceFormat.Text = _ReportsR30.ReplaceFormat
+            cmbTextAlign.SelectedValue = _ReportsR30.TextAlign.ToString
+            cmbReplaceDataType.SelectedValue = _ReportsR30.ReplaceDataType.ToString
             txtReplaceVAR.Focus()
         Catch ex As Exception
             ShowError(Err)
