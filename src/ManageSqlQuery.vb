@@ -229,14 +229,14 @@ Public Class ManageSqlQuery
             LoadQueryData()
 
         Catch ex As Exception
-            ShowError(Err())
+            Throw
         End Try
 
     End Sub
 
 
     Private Function GenerateQueryID() As Integer
-        ' If the lookup fails, the error is shown and 0 is returned.
+        ' If the lookup fails, the error is passed to the caller.
         GenerateQueryID = 0
         Try
 
@@ -262,7 +262,7 @@ Public Class ManageSqlQuery
             objDataReader.Close()
 
         Catch ex As Exception
-            ShowError(Err())
+            Throw
         End Try
 
     End Function
