@@ -127,19 +127,19 @@ Public Class Membership
                 & "'" & MembershipDetails.MembershipAutoID & "'," _
                 & "'" & MembershipDetails.ReferenceAutoID & "'," _
                 & "'" & MembershipDetails.PackageAutoID & "'," _
-                & "'" & Format(MembershipDetails.StartDateTime, "dd-MMM-yyyy HH:mm:ss") & "'," _
-                & "'" & Format(MembershipDetails.ExpiryDateTime, "dd-MMM-yyyy HH:mm:ss") & "'," _
-                & "" & MembershipDetails.UnitPrice & "," _
-                & "" & MembershipDetails.VATAmount & "," _
-                & "" & MembershipDetails.ServiceTaxAmount & "," _
-                & "" & MembershipDetails.ServiceChargeAmount & "," _
-                & "" & MembershipDetails.VATPercentValue & "," _
-                & "" & MembershipDetails.ServiceTaxPercentValue & "," _
-                & "" & MembershipDetails.ServiceChargePercentValue & "," _
-                & "" & MembershipDetails.MembershipAmount & "," _
+                & "'" & MembershipDetails.StartDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," _
+                & "'" & MembershipDetails.ExpiryDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," _
+                & "" & MembershipDetails.UnitPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.VATAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.ServiceTaxAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.ServiceChargeAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.VATPercentValue.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.ServiceTaxPercentValue.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.ServiceChargePercentValue.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                & "" & MembershipDetails.MembershipAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
                 & "'" & MembershipDetails.ContactManagerAutoID & "'," _
                 & "" & MembershipDetails.MembershipStatusID & "," _
-                & "" & MembershipDetails.IsDeleted & ")"
+                & "" & IIf(MembershipDetails.IsDeleted, "1", "0") & ")"
 
             DLLObjects.DB.Execute(_MySQL)
         Catch ex As Exception
@@ -160,7 +160,7 @@ Public Class Membership
         GetMemberships = New DataTable
         Try
             If _ReferenceAutoID = Nothing Then
-                _MySQL = " SELECT * FROM ST_Membership WHERE IsDeleted=0 varMembershipStatus ORDER BY ExpiryDateTime,PackageTitle"
+                _MySQL = " SELECT * FROM ST_Membership WHERE IsDeleted=0 varMembershipStatus ORDER BY ExpiryDateTime,(SELECT ST_Packages.PackageTitle FROM ST_Packages WHERE ST_Packages.PackageAutoID = ST_Membership.PackageAutoID)"
             Else
                 _MySQL = " SELECT ST_Membership.PackageAutoID,ST_Membership.SerialNumber, ST_Packages.PackageTitle, ST_Membership.StartDateTime, ST_Membership.ExpiryDateTime, " & _
                     " ST_Packages.PointsEarned AS Points, ST_Membership.MembershipAutoID, Round(ST_Membership.UnitPrice,2) AS Cost,  " & _
@@ -229,6 +229,7 @@ Public Class Membership
             DLLObjects.DB.Execute(_MySQL)
         Catch ex As Exception
             ShowError(Err())
+            Return False
         End Try
         Return True
     End Function
