@@ -149,7 +149,7 @@ Public Class MembershipReports
             MySQL = " SELECT DISTINCT ST_Membership.PackageAutoID, " & _
              " ST_Packages.PackageTitle FROM ST_Membership " & _
              " INNER JOIN ST_Packages ON ST_Membership.PackageAutoID = ST_Packages.PackageAutoID " & _
-             " AND ST_Membership.IsDeleted=0 AND ST_Membership.StartDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & "' varCondition"
+             " AND ST_Membership.IsDeleted=0 AND ST_Membership.StartDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & FormatText(CDate(lblToDate.Text), FormatType.DATE_TIME_STRING_MAX, 0) & "' varCondition"
 
             ' The varCondition placeholder is always replaced, with an empty string when there is
             ' no reference, so it never reaches the SQL text.
@@ -176,7 +176,7 @@ Public Class MembershipReports
               " FROM ST_Membership " & _
               " INNER JOIN " & _
                     " ST_ContactManager ON ST_Membership.ContactManagerAutoID = dbo.ST_ContactManager.ContactManagerAutoID " & _
-              " AND ST_Membership.IsDeleted=0 AND ST_Membership.StartDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & "' varCondition"
+              " AND ST_Membership.IsDeleted=0 AND ST_Membership.StartDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & FormatText(CDate(lblToDate.Text), FormatType.DATE_TIME_STRING_MAX, 0) & "' varCondition"
 
             If lblReferenceName.Tag <> Nothing Then
                 MySQL = MySQL.Replace("varCondition", " AND ST_Membership.ReferenceAutoID='" & Replace(CStr(lblReferenceName.Tag), "'", "''") & "'")
@@ -363,9 +363,13 @@ Public Class MembershipReports
                 For Each dr As DataRow In dtMyMemberShipReport.Select
                     ' Index (0) throws when the reference is missing from the table. The outer
                     ' Catch then reports it and returns the table as far as it was filled.
-                    drArray = _ReferenceDataTable.Select("" & _ReferenceAutoIDColumn & "='" & dr("ReferenceAutoID").ToString & "'", "")
-                    dr("Name") = drArray(0)(_ReferenceDisplayColumn)
-                    dr("Number") = drArray(0)(_ReferenceNumberColumn)
+                    If _ReferenceDataTable Is Nothing Then
+                        dr("Name") = lblReferenceName.Text
+                    Else
+                        drArray = _ReferenceDataTable.Select("" & _ReferenceAutoIDColumn & "='" & dr("ReferenceAutoID").ToString & "'", "")
+                        dr("Name") = drArray(0)(_ReferenceDisplayColumn)
+                        dr("Number") = drArray(0)(_ReferenceNumberColumn)
+                    End If
 
                     If chkShowClosingBalance.Checked Then
                         ' Issues one query per membership row. The balance is for the year ID
@@ -416,6 +420,7 @@ Public Class MembershipReports
 
         Catch ex As Exception
             ShowError(Err)
+            dtMyMemberShipReport = New DataTable
         End Try
 
         Return dtMyMemberShipReport
@@ -529,10 +534,11 @@ Public Class MembershipReports
             drSelect = _ReferenceDataTable.Select("" & _ReferenceNumberColumn & " LIKE '%" & EscapeFilterText(txtSearch.Text.Trim) & "%'")
             If drSelect.Length = 0 Then drSelect = _ReferenceDataTable.Select("" & _ReferenceDisplayColumn & " LIKE '%" & EscapeFilterText(txtSearch.Text.Trim) & "%'")
 
-            ' A single match is taken directly. This path exits before PopulateContents runs.
+            ' A single match is taken directly, and the lists are reloaded for it.
             If drSelect.Length = 1 Then
                 lblReferenceName.Text = drSelect(0)("" & _ReferenceDisplayColumn & "")
                 lblReferenceName.Tag = drSelect(0)("" & _ReferenceAutoIDColumn & "")
+                PopulateContents()
                 Exit Sub
             End If
 
@@ -674,7 +680,7 @@ Public Class MembershipReports
                 If chkShowClosingBalance.Checked Then chkShowClosingBalance.Checked = False
                 chkShowClosingBalance.Enabled = False
             Else
-                txtSearch.Enabled = True
+                txtSearch.Enabled = _ReferenceDataTable IsNot Nothing
                 lblReferenceName.Enabled = True
                 lblRemoveReference.Enabled = True
                 chkShowClosingBalance.Enabled = True
