@@ -234,9 +234,9 @@ Public Class MessageBox2
         ' the ticks show 5, 4, 3, 2, 1 and the window closes on the fifth tick, about five seconds
         ' after load. Until the first tick the label shows "...".
         _TimeOut -= 1S
-        ' Only an exact zero closes the window. A negative TimeOut, or a countdown started with
-        ' Ctrl+Space after a zero TimeOut, never closes on its own.
-        If _TimeOut = 0 Then
+        ' Zero or below closes the window, so a negative TimeOut, or a countdown started with
+        ' Ctrl+Space after a zero TimeOut, closes on its first tick.
+        If _TimeOut <= 0 Then
             _Result = DLLObjects.MyReturnType.CLOSE
             Me.Close()
         End If
