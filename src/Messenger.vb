@@ -155,6 +155,7 @@ Public Class Messenger
             frmProgress.SetRecipient = dtRecipient
             frmProgress.SetMode = ShowProgress.SendMode.SEND_MAIL
             frmProgress.ShowDialog()
+            frmProgress.Dispose()
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -183,6 +184,7 @@ Public Class Messenger
             frmProgress.SetRecipient = dtRecipient
             frmProgress.SetMode = ShowProgress.SendMode.SEND_SMS
             frmProgress.ShowDialog()
+            frmProgress.Dispose()
         Catch Ex As Exception
             ShowError(Err)
         End Try
@@ -268,6 +270,7 @@ Public Class Messenger
         Try
             Dim frmSMSSetting As New SMSSetting
             frmSMSSetting.ShowDialog()
+            frmSMSSetting.Dispose()
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -277,6 +280,7 @@ Public Class Messenger
         Try
             Dim frmEmailSetting As New EmailSetting
             frmEmailSetting.ShowDialog()
+            frmEmailSetting.Dispose()
         Catch ex As Exception
             ShowMessage(MessageIconType.ErrorMessage, "Messenger.EmailSetting: " & Err.Description, "RalbeVel Messenger", True, False)
         End Try
@@ -285,13 +289,12 @@ Public Class Messenger
     Private Sub AddAttachment(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAttachment.Click
         Try
             Dim opfdAttachmentPath As New OpenFileDialog
-            opfdAttachmentPath.ShowDialog()
-
-            If opfdAttachmentPath.CheckPathExists = True Then
+            If opfdAttachmentPath.ShowDialog() = DialogResult.OK Then
                 sAttachementPath = opfdAttachmentPath.FileName()
             Else
                 sAttachementPath = Nothing
             End If
+            opfdAttachmentPath.Dispose()
 
             ' Shows the chosen path as the button's tooltip.
             ttMessenger.SetToolTip(cmdAttachment, sAttachementPath)
