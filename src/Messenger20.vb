@@ -262,6 +262,7 @@ Public Class Messenger20
     ''' </summary>
     Private ThreadPrint As New AutoResetEvent(True)
     Private _Responce As String = Nothing
+    Private _SendFailed As Boolean = False
 
     Sub New()
         objSMSSetting = New SMSSetting10(Nothing)
@@ -296,6 +297,7 @@ Public Class Messenger20
             End With
             MySerailport.Open()
             ATCommand("AT")
+            ATCommand("ATE0")
             ' Text mode must be set before AT+CMGS, because SendModemSMS sends the body as
             ' plain text. The first "AT" only checks that the modem answers.
             ATCommand("AT+CMGF=1")
@@ -322,16 +324,17 @@ Public Class Messenger20
                 If _SMSSettingFound = False Then Return False
             End If
 
+            _SendFailed = False
             If objSMSSetting.SMSSetting.Priority = "WEB" Then
                 SendWebSMS(MobileNumber, MessegeString)
             Else
-                If bSerialPortInitilized = False Then InitModem()
+                If bSerialPortInitilized = False AndAlso InitModem() = False Then Return False
                 SendModemSMS(MobileNumber, MessegeString)
             End If
 
             ' Errors inside SendWebSMS and SendModemSMS are shown there and do not reach this
             ' Catch.
-            Return True
+            Return Not _SendFailed
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -399,6 +402,7 @@ Public Class Messenger20
                 objResponse.Close()
             End If
         Catch ex As Exception
+            _SendFailed = True
             ShowError(Err)
         End Try
     End Sub
@@ -415,6 +419,7 @@ Public Class Messenger20
                 ATCommand(MessegeString & Char.ConvertFromUtf32(26), True)
             End If
         Catch ex As Exception
+            _SendFailed = True
             ShowError(Err)
         End Try
     End Sub
@@ -454,9 +459,14 @@ Public Class Messenger20
                                               objEmailSeting.EmailSettings.SMTPPort)
 
             _SmtpClient.Credentials = New System.Net.NetworkCredential(objEmailSeting.EmailSettings.SenderEmail, objEmailSeting.EmailSettings.Password)
+            AddHandler _SmtpClient.SendCompleted, Sub(s, e)
+                                                      _MailMessage.Dispose()
+                                                      _SmtpClient.Dispose()
+                                                  End Sub
             ' SendAsync returns before delivery; SMTP failures arrive through SendCompleted,
             ' not through this Catch.
             _SmtpClient.SendAsync(_MailMessage, Me)
+            Return True
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -548,12 +558,16 @@ Public Class MyFile20
         ' An upper bound of 1024 gives a 1025-byte buffer.
         Dim b() As Byte = New Byte(1024) {}
         Dim temp As New UTF8Encoding(True)
+        Dim dec As Decoder = temp.GetDecoder()
+        Dim c() As Char = New Char(temp.GetMaxCharCount(b.Length)) {}
         Dim iRead As Integer = DataStream.Read(b, 0, b.Length)
         While iRead > 0
-            sb.Append(temp.GetString(b, 0, iRead))
+            sb.Append(c, 0, dec.GetChars(b, 0, iRead, c, 0, False))
             iRead = DataStream.Read(b, 0, b.Length)
         End While
+        sb.Append(c, 0, dec.GetChars(b, 0, 0, c, 0, True))
         DataStream.Close()
+        If sb.Length > 0 AndAlso sb(0) = ChrW(&HFEFF) Then sb.Remove(0, 1)
         Return sb.ToString
     End Function
     Public Sub Write(FileName As String, TextString As String)
