@@ -202,6 +202,7 @@ Public Class MyPrompts
     End Sub
 
     Public Sub Update(Optional ByVal NewKeyID As String = Nothing)
+        Dim bIsNew As Boolean = (_PromptID = Nothing)
         Try
             If _PromptID <> Nothing Then _PromptID = _PromptID.ToString.Replace("'", "´")
             If _ApplicationAutoID <> Nothing Then _ApplicationAutoID = _ApplicationAutoID.ToString.Replace("'", "´")
@@ -209,7 +210,6 @@ Public Class MyPrompts
             If _CompanyID <> Nothing Then _CompanyID = _CompanyID.ToString.Replace("'", "´")
             If _LocationID <> Nothing Then _LocationID = _LocationID.ToString.Replace("'", "´")
             Dim SQLQuery As String = Nothing
-            Dim bIsNew As Boolean = (_PromptID = Nothing)
             If _PromptID = Nothing Then
                 If NewKeyID = Nothing Then
                     _PromptID = System.Guid.NewGuid.ToString()
@@ -220,9 +220,11 @@ Public Class MyPrompts
             Else
                 SQLQuery = "UPDATE [ST_Prompts] SET PromptID='" & _PromptID & "',ApplicationAutoID='" & _ApplicationAutoID & "',PromptTag='" & _PromptTag & "',PromptValue=" & _PromptValue & ",PromptSeparator=" & _PromptSeparator & ",ParentID=" & _ParentID & ",PromptPriority=" & _PromptPriority & ",IsIgnored=" & _IsIgnored & ",IsSystemDefined=" & _IsSystemDefined & ",CompanyID='" & _CompanyID & "',LocationID='" & _LocationID & "',IsDeleted=" & _IsDeleted & " WHERE PromptID = '" & _PromptID & "'"
             End If
-            If DB.Execute(SQLQuery) = 0 And bIsNew Then _PromptID = Nothing
+            ' DB.Execute shows a database error itself and returns 0.
+            If DB.Execute(SQLQuery) = 0 Then Throw New DataException("'" & _PromptTag & "' was not saved.")
         Catch ex As Exception
-            ShowError(Err)
+            If bIsNew Then _PromptID = Nothing
+            Throw
         End Try
     End Sub
 
