@@ -62,11 +62,10 @@ Public Class NoteID
         ' Comparing to Nothing matches an empty string, so whitespace-only text also deletes.
         If txtNote.Text.Trim = Nothing Then
             objNote.Delete(_KeyID)
+            Me.Close()
         Else
             UpdateNote()
         End If
-
-        Me.Close()
     End Sub
 
 #Region "DATABASE"
@@ -78,6 +77,7 @@ Public Class NoteID
             objNote.ReferenceAutoID = _KeyID
             objNote.NoteText = txtNote.Text.Trim
             objNote.Update()
+            Me.Close()
         Catch ex As Exception
             RalbeVel20Functions.ShowError(Err)
         End Try

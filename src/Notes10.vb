@@ -64,22 +64,24 @@ Public Class Notes10
     End Sub
 
     Public Sub Update()
+        Dim bIsNew As Boolean = (_NoteAutoID = Nothing)
         Try
             If _NoteAutoID <> Nothing Then _NoteAutoID = _NoteAutoID.ToString.Replace("'", "´")
             If _ReferenceAutoID <> Nothing Then _ReferenceAutoID = _ReferenceAutoID.ToString.Replace("'", "´")
             If _NoteText <> Nothing Then _NoteText = _NoteText.ToString.Replace("'", "´")
 
             Dim SQLQuery As String = Nothing
-            Dim bIsNew As Boolean = (_NoteAutoID = Nothing)
             If _NoteAutoID = Nothing Then
                 _NoteAutoID = System.Guid.NewGuid.ToString()
                 SQLQuery = "INSERT INTO [ST_UP_Notes](NoteAutoID,ReferenceAutoID,NoteText,IsDeleted) VALUES('" & _NoteAutoID & "','" & _ReferenceAutoID & "',N'" & _NoteText & "'," & _IsDeleted & ")"
             Else
                 SQLQuery = "UPDATE [ST_UP_Notes] SET NoteAutoID='" & _NoteAutoID & "',ReferenceAutoID='" & _ReferenceAutoID & "',NoteText=N'" & _NoteText & "',IsDeleted=" & _IsDeleted & " WHERE NoteAutoID = '" & _NoteAutoID & "'"
             End If
-            If DB.Execute(SQLQuery) = 0 And bIsNew Then _NoteAutoID = Nothing
+            ' DB.Execute shows a database error itself and returns 0; the caller keeps the note open.
+            If DB.Execute(SQLQuery) = 0 Then Throw New DataException("The note was not saved.")
         Catch ex As Exception
-            ShowError(Err)
+            If bIsNew Then _NoteAutoID = Nothing
+            Throw
         End Try
     End Sub
 
