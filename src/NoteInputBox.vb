@@ -64,7 +64,7 @@ Public Class NoteInputBox
             Case Keys.S And e.Modifiers = Keys.Control, Keys.Enter And e.Modifiers = Keys.Control : SaveAndCloseForm(Nothing, Nothing)
         End Select
 
-        _Results.ReturnValue = txtNote.Text.Trim
+        If e.KeyCode <> Keys.Escape Then _Results.ReturnValue = txtNote.Text.Trim
     End Sub
 
     Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblReturn.Click
