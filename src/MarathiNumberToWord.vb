@@ -11,7 +11,7 @@ Public Class MarathiNumberToWord
         Try
 
             MyNumber = Math.Round(MyNumber, 2)
-            DecimalPoint = MyNumber.ToString.Split(".")
+            DecimalPoint = MyNumber.ToString(System.Globalization.CultureInfo.InvariantCulture).Split(".")
 
             'Format Rs and Paise separately 
             If DecimalPoint.Length > 1 Then

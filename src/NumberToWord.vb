@@ -5,7 +5,7 @@ Public Class NumberToWord
                                                        "Ten", "Eleven", "Twelve", "Thirteen", "Fourteen", _
                                                        "Fifteen", "Sixteen", "Seventeen", "Eighteen", "Nineteen"}
 
-    Dim MyTensWords() As String = New String() {"", "", "Twenty", "Thirty", "Fourty", "Fifty", _
+    Dim MyTensWords() As String = New String() {"", "", "Twenty", "Thirty", "Forty", "Fifty", _
                                                 "Sixty", "Seventy", "Eighty", "Ninety"}
 
     Public Function GetNumberToWordAmount(ByVal MyNumber As Double) As String
@@ -15,7 +15,7 @@ Public Class NumberToWord
         Dim MyValue As String = Nothing
         Try
             MyNumber = Math.Round(MyNumber, 2)
-            Str = MyNumber.ToString.Split(".")
+            Str = MyNumber.ToString(System.Globalization.CultureInfo.InvariantCulture).Split(".")
             If Str.Length > 1 Then
                 'For Rupees
                 Rupees = Val(Str(0).ToString)
@@ -57,8 +57,8 @@ Public Class NumberToWord
             MyDescrip = MyDescrip.ToString.Replace(" AND", Nothing)
             MyDescrip = MyDescrip.ToString.Replace(" and", Nothing)
             MyDescrip = MyDescrip.ToString.Replace(" And", Nothing)
-            MyDescrip = MyDescrip.ToString.Replace("One Lacs", "One Lac")
-            MyDescrip = MyDescrip.ToString.Replace("One Crores", "One Crore")
+            MyDescrip = System.Text.RegularExpressions.Regex.Replace(MyDescrip.ToString, "(^|Crores? )One Lacs", "$1One Lac")
+            MyDescrip = System.Text.RegularExpressions.Regex.Replace(MyDescrip.ToString, "^One Crores", "One Crore")
         Catch ex As Exception
         End Try
 
