@@ -268,7 +268,7 @@ Public Class AccountsLib
 
             Dim VoucherSerialNumber As Int32 = GetVoucherSerialNumber() 'Get Serial number
             Dim VoucherNumber As Int32 = GetVoucherNumber(VoucherType) 'Get Next Voucher Number
-            _MySQL = "INSERT INTO [ST_AccountsD](AccountsDAutoID,AccountsMAutoID,ReferenceKeyID,YearID,VoucherTypeID,VoucherBatchID,VoucherSerialNumber,VoucherNumber,VoucherDateTime,VoucherValue,VoucherTagID,PayModeID,VoucherNarration,IsAutoVoucher,ControlReferenceID,IsDeleted) VALUES('" & System.Guid.NewGuid.ToString & "','" & _AccountsMAutoID & "','" & SqlText(ReferenceAutoID) & "','" & SqlText(_YearID) & "'," & VoucherType & ",'" & VoucherBatchID & "','" & VoucherSerialNumber & "','" & VoucherNumber & "','" & FormatText(VoucherDateTime, FormatType.DATE_TIME, 0) & "'," & VoucherValue & "," & VoucherTagID & "," & PayModeID & ",'" & Replace(VoucherNarration, "'", "''") & "'," & IsAutoVoucher & ",'" & SqlText(ControlReferenceID) & "',0)"
+            _MySQL = "INSERT INTO [ST_AccountsD](AccountsDAutoID,AccountsMAutoID,ReferenceKeyID,YearID,VoucherTypeID,VoucherBatchID,VoucherSerialNumber,VoucherNumber,VoucherDateTime,VoucherValue,VoucherTagID,PayModeID,VoucherNarration,IsAutoVoucher,ControlReferenceID,IsDeleted) VALUES('" & System.Guid.NewGuid.ToString & "','" & _AccountsMAutoID & "','" & SqlText(ReferenceAutoID) & "','" & SqlText(_YearID) & "'," & VoucherType & ",'" & VoucherBatchID & "','" & VoucherSerialNumber & "','" & VoucherNumber & "','" & FormatText(VoucherDateTime, FormatType.DATE_TIME, 0) & "'," & VoucherValue.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & VoucherTagID & "," & PayModeID & ",'" & Replace(VoucherNarration, "'", "''") & "'," & IsAutoVoucher & ",'" & SqlText(ControlReferenceID) & "',0)"
             DB.Execute(_MySQL)
             'New Voucher Added Adjust Closing Balance
             UpdateClosingBalance()
@@ -587,11 +587,11 @@ Public Class AccountsLib
 
             _ClosingBalance = (CreditVoucher - DebitVoucher) + _OpeningBalance
 
-            _MySQL = "UPDATE  ST_AccountsM SET ClosingBalance=" & _ClosingBalance & " WHERE AccountsMAutoID='" & _AccountsMAutoID & "' AND YearID=" & _YearID
+            _MySQL = "UPDATE  ST_AccountsM SET ClosingBalance=" & _ClosingBalance.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE AccountsMAutoID='" & _AccountsMAutoID & "' AND YearID=" & _YearID
             DB.Execute(_MySQL)
 
 
-            _MySQL = "UPDATE  ST_AccountsM SET OpeningBalance=" & _ClosingBalance & " WHERE ReferenceAutoID='" & SqlText(_ReferenceAutoID) & "' AND YearID=" & GetNextYearID(_YearID)
+            _MySQL = "UPDATE  ST_AccountsM SET OpeningBalance=" & _ClosingBalance.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE ReferenceAutoID='" & SqlText(_ReferenceAutoID) & "' AND YearID=" & GetNextYearID(_YearID)
             DB.Execute(_MySQL)
 
         Catch ex As Exception

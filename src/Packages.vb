@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Globalization
 Public Class Packages
 
     Private _KeyAutoID As String
@@ -376,14 +377,15 @@ Public Class Packages
             End If
 
             Dim _Sql As String = Nothing
+            Dim _NewAutoID As String = Nothing
 
             'Insert
             If _PackageAutoID = Nothing Then
-                _PackageAutoID = System.Guid.NewGuid.ToString
+                _NewAutoID = System.Guid.NewGuid.ToString
 
                 _Sql = "INSERT INTO [ST_Packages]" & _
                 "(PackageAutoID,PackageTitle,Validity,DurationUnitID,PointsEarned,UnitPrice,VATApplicableAmountPercentage,VATPercentage,STApplicableAmountPercentage,ServiceTaxPrecentage,SCApplicableAmountPercentage,ServiceChargesPercentage,IsAvailable,AuthenticationSignature,IsDeleted) " & _
-                "VALUES(" & "'" & _PackageAutoID & "'," & "'" & _PackageTitle & "'," & _Validity & "," & _DurationUnitID & "," & _PointsEarned & "," & _UnitPrice & "," & _VATApplicableAmountPercentage & "," & _VATPercentage & "," & _STApplicableAmountPercentage & "," & _ServiceTaxPrecentage & "," & _SCApplicableAmountPercentage & "," & _ServiceChargesPercentage & "," & _IsAvailable & "," & "'" & _AuthenticationSignature & "'" & "," & _IsDeleted & ")"
+                "VALUES(" & "'" & _NewAutoID & "'," & "'" & _PackageTitle & "'," & _Validity & "," & _DurationUnitID & "," & _PointsEarned.ToString(CultureInfo.InvariantCulture) & "," & _UnitPrice.ToString(CultureInfo.InvariantCulture) & "," & _VATApplicableAmountPercentage.ToString(CultureInfo.InvariantCulture) & "," & _VATPercentage.ToString(CultureInfo.InvariantCulture) & "," & _STApplicableAmountPercentage.ToString(CultureInfo.InvariantCulture) & "," & _ServiceTaxPrecentage.ToString(CultureInfo.InvariantCulture) & "," & _SCApplicableAmountPercentage.ToString(CultureInfo.InvariantCulture) & "," & _ServiceChargesPercentage.ToString(CultureInfo.InvariantCulture) & "," & _IsAvailable & "," & "'" & _AuthenticationSignature & "'" & "," & _IsDeleted & ")"
             Else
                 'Update
                 _Sql = "UPDATE [ST_Packages] SET" & _
@@ -391,21 +393,25 @@ Public Class Packages
                 ",PackageTitle='" & _PackageTitle & "'" & _
                 ",Validity=" & _Validity & _
                 ",DurationUnitID=" & _DurationUnitID & _
-                ",PointsEarned=" & _PointsEarned & _
-                ",UnitPrice=" & _UnitPrice & _
-                ",VATApplicableAmountPercentage=" & _VATApplicableAmountPercentage & _
-                ",VATPercentage=" & _VATPercentage & _
-                ",STApplicableAmountPercentage=" & _STApplicableAmountPercentage & _
-                ",ServiceTaxPrecentage=" & _ServiceTaxPrecentage & _
-                ",SCApplicableAmountPercentage=" & _SCApplicableAmountPercentage & _
-                ",ServiceChargesPercentage=" & _ServiceChargesPercentage & _
+                ",PointsEarned=" & _PointsEarned.ToString(CultureInfo.InvariantCulture) & _
+                ",UnitPrice=" & _UnitPrice.ToString(CultureInfo.InvariantCulture) & _
+                ",VATApplicableAmountPercentage=" & _VATApplicableAmountPercentage.ToString(CultureInfo.InvariantCulture) & _
+                ",VATPercentage=" & _VATPercentage.ToString(CultureInfo.InvariantCulture) & _
+                ",STApplicableAmountPercentage=" & _STApplicableAmountPercentage.ToString(CultureInfo.InvariantCulture) & _
+                ",ServiceTaxPrecentage=" & _ServiceTaxPrecentage.ToString(CultureInfo.InvariantCulture) & _
+                ",SCApplicableAmountPercentage=" & _SCApplicableAmountPercentage.ToString(CultureInfo.InvariantCulture) & _
+                ",ServiceChargesPercentage=" & _ServiceChargesPercentage.ToString(CultureInfo.InvariantCulture) & _
                 ",IsAvailable=" & _IsAvailable & _
                 ",AuthenticationSignature='" & _AuthenticationSignature & "'" & _
                 ",IsDeleted=" & _IsDeleted & " WHERE PackageAutoID = '" & _PackageAutoID & "'"
 
             End If
 
-            DLLObjects.DB.Execute(_Sql)
+            If DLLObjects.DB.Execute(_Sql) = 0 Then _NewAutoID = Nothing
+
+            If _NewAutoID <> Nothing Then
+                _PackageAutoID = _NewAutoID
+            End If
 
         Catch ex As Exception
             'Display Exception

@@ -267,12 +267,12 @@ Public Class Receipt
                                         & "'" & _BatchAutoID & "'," _
                                         & "'" & _ReferenceAutoID & "'," _
                                         & _ReceiptHeadID & "," _
-                                        & "'" & Format(_ReceiptDateTime, "dd-MMM-yyyy HH:mm:ss") & "'," _
+                                        & "'" & _ReceiptDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," _
                                         & _PayModeID & "," _
                                         & "'" & _ReceiptNumber & "'," _
-                                        & _ApplicableQuantity & "," _
-                                        & _UnitPrice & "," _
-                                        & _ItemAmount & "," _
+                                        & _ApplicableQuantity.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                                        & _UnitPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                                        & _ItemAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
                                         & "'" & _Narration & "'," _
                                         & "'" & _AuthenticationSignature & "'," _
                                         & _IsDeleted _
@@ -283,12 +283,12 @@ Public Class Receipt
                                          & "BatchAutoID='" & _BatchAutoID & "'," _
                                          & "ReferenceAutoID='" & _ReferenceAutoID & "'," _
                                          & "ReceiptHeadID=" & _ReceiptHeadID & "," _
-                                         & "ReceiptDateTime='" & Format(_ReceiptDateTime, "dd-MMM-yyyy HH:mm:ss") & "'," _
+                                         & "ReceiptDateTime='" & _ReceiptDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," _
                                          & "PayModeID=" & _PayModeID & "," _
                                          & "ReceiptNumber='" & _ReceiptNumber & "'," _
-                                         & "ApplicableQuantity=" & _ApplicableQuantity & "," _
-                                         & "UnitPrice=" & _UnitPrice & "," _
-                                         & "ItemAmount=" & _ItemAmount & "," _
+                                         & "ApplicableQuantity=" & _ApplicableQuantity.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                                         & "UnitPrice=" & _UnitPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
+                                         & "ItemAmount=" & _ItemAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," _
                                          & "Narration='" & _Narration & "'," _
                                          & "AuthenticationSignature='" & _AuthenticationSignature & "'," _
                                          & "IsDeleted=" & _IsDeleted _

@@ -218,7 +218,7 @@ Public Class ReceiptH
 
                 strSQL = "INSERT INTO [ST_ReceiptH]" & _
                             "(ReceiptHeadAutoID,ReceiptHeadID,ReceiptTitle,DefaultAmount,VoucherTypeID,IsNarrationRequired,DisplayOrder,IsDeleted)" & _
-                            " VALUES('" & _ReceiptHeadAutoID & "'," & _ReceiptHeadID & ",'" & _ReceiptTitle & "'," & _DefaultAmount & _
+                            " VALUES('" & _ReceiptHeadAutoID & "'," & _ReceiptHeadID & ",'" & _ReceiptTitle & "'," & _DefaultAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                             "," & _VoucherTypeID & "," & _IsNarrationRequired & "," & _DisplayOrder & "," & _IsDeleted & ")"
             Else
                 ' The key is written back to its own value, and the row is matched by that same
@@ -227,7 +227,7 @@ Public Class ReceiptH
                          "ReceiptHeadAutoID='" & _ReceiptHeadAutoID & "'," & _
                          "ReceiptHeadID=" & _ReceiptHeadID & "," & _
                          "ReceiptTitle='" & _ReceiptTitle & "'," & _
-                         "DefaultAmount=" & _DefaultAmount & "," & _
+                         "DefaultAmount=" & _DefaultAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & _
                          "VoucherTypeID=" & _VoucherTypeID & "," & _
                          "IsNarrationRequired=" & _IsNarrationRequired & "," & _
                          "DisplayOrder=" & _DisplayOrder & "," & _
