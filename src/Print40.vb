@@ -24,7 +24,7 @@ Public Class Print40
 
     <DllImport("kernel32.dll", EntryPoint:="WriteProfileString")> Private Shared Function WriteProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpString As String) As Boolean
     End Function
-    Private Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Long) As Long
+    Private Declare Function GetProfileString Lib "kernel32" Alias "GetProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer) As Integer
     <DllImport("kernel32.dll", SetLastError:=True)> Private Shared Function GetPrivateProfileString(ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     End Function
     <System.Runtime.InteropServices.DllImport("user32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Auto, SetLastError:=True)> _
@@ -164,27 +164,34 @@ foo:
             Select Case PrinterDetail.PrintType
                 Case PRINTER_TYPE.HTML
                     Dim ieBrowser As SHDocVw.InternetExplorer = New SHDocVw.InternetExplorerClass()
-                    Dim Missing As Object = System.Reflection.Missing.Value
-                    ieBrowser.Navigate("about:blank", Missing, Missing, Missing, Missing)
-                    Dim ieDocument As mshtml.IHTMLDocument2 = TryCast(ieBrowser.Document, mshtml.IHTMLDocument2)
-                    ' Replaces the blank page's content with the given HTML before printing.
-                    ieDocument.clear()
-                    ieDocument.writeln(PrintDataObject)
-                    If ShowPreview = True Then
-                        ieBrowser.ExecWB(SHDocVw.OLECMDID.OLECMDID_PRINTPREVIEW, SHDocVw.OLECMDEXECOPT.OLECMDEXECOPT_DODEFAULT, Missing, Missing)
-                    Else
-                        ' A PrintCopies below 1 prints nothing. Values above 32767 overflow the
-                        ' Int16 counter and end in the Catch below. Preview ignores PrintCopies.
-                        For c As Int16 = 1 To PrintCopies
-                            ieBrowser.ExecWB(SHDocVw.OLECMDID.OLECMDID_PRINT, SHDocVw.OLECMDEXECOPT.OLECMDEXECOPT_DONTPROMPTUSER, Missing, Missing)
-                            ' Waits for each copy to finish before the next copy or before closing
-                            ' the document, pumping messages so the UI keeps responding.
-                            While ieBrowser.Busy
-                                Application.DoEvents()
-                            End While
-                        Next
-                    End If
-                    ieDocument.close()
+                    Try
+                        Dim Missing As Object = System.Reflection.Missing.Value
+                        ieBrowser.Navigate("about:blank", Missing, Missing, Missing, Missing)
+                        While ieBrowser.Busy Or ieBrowser.ReadyState <> SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+                            Application.DoEvents()
+                        End While
+                        Dim ieDocument As mshtml.IHTMLDocument2 = TryCast(ieBrowser.Document, mshtml.IHTMLDocument2)
+                        ' Replaces the blank page's content with the given HTML before printing.
+                        ieDocument.clear()
+                        ieDocument.writeln(PrintDataObject)
+                        If ShowPreview = True Then
+                            ieBrowser.ExecWB(SHDocVw.OLECMDID.OLECMDID_PRINTPREVIEW, SHDocVw.OLECMDEXECOPT.OLECMDEXECOPT_DODEFAULT, Missing, Missing)
+                        Else
+                            ' A PrintCopies below 1 prints nothing. Values above 32767 overflow the
+                            ' Int16 counter and end in the Catch below. Preview ignores PrintCopies.
+                            For c As Int16 = 1 To PrintCopies
+                                ieBrowser.ExecWB(SHDocVw.OLECMDID.OLECMDID_PRINT, SHDocVw.OLECMDEXECOPT.OLECMDEXECOPT_DONTPROMPTUSER, Missing, Missing)
+                                ' Waits for each copy to finish before the next copy or before closing
+                                ' the document, pumping messages so the UI keeps responding.
+                                While ieBrowser.Busy
+                                    Application.DoEvents()
+                                End While
+                            Next
+                        End If
+                        ieDocument.close()
+                    Finally
+                        ieBrowser.Quit()
+                    End Try
                 Case PRINTER_TYPE.ASCII
                 Case PRINTER_TYPE.DOUCUMENT
             End Select

@@ -13,9 +13,14 @@ Namespace SHDocVw
         OLECMDEXECOPT_DONTPROMPTUSER = 2
     End Enum
 
+    Public Enum tagREADYSTATE
+        READYSTATE_COMPLETE = 4
+    End Enum
+
     Public Class InternetExplorer
         Public ReadOnly Document As New mshtml.HTMLDocument
         Public ReadOnly Busy As Boolean = False
+        Public ReadOnly ReadyState As tagREADYSTATE = tagREADYSTATE.READYSTATE_COMPLETE
 
         Public Sub Navigate(ByVal URL As String, ByRef Flags As Object, ByRef TargetFrameName As Object, ByRef PostData As Object, ByRef Headers As Object)
             Document.clear()
@@ -24,6 +29,9 @@ Namespace SHDocVw
         Public Sub ExecWB(ByVal CommandID As OLECMDID, ByVal CommandOption As OLECMDEXECOPT, ByRef InputValue As Object, ByRef OutputValue As Object)
             Dim FileName As String = If(CommandID = OLECMDID.OLECMDID_PRINTPREVIEW, "PrintPreview.html", "Print.html")
             IO.File.WriteAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, FileName), Document.Text)
+        End Sub
+
+        Public Sub Quit()
         End Sub
     End Class
 
