@@ -300,6 +300,8 @@ Public Class PrinterSetting
             Type = Nothing
             If _PrinterSetting.SeparatorID = clsPrinterSettings.PRINT_GROUP.COUNTER Then
                 Type = "Printer Setting for ' Order Ticket " & cmbReferenceGroup.Text & " [" & lblMachinName.Text & "]' Updated Successfully"
+            ElseIf _PrinterSetting.SeparatorID = 2025 Then
+                Type = "Printer Setting for ' Cash Counter " & cmbReferenceGroup.Text & " [" & lblMachinName.Text & "]' Updated Successfully"
             Else
                 Type = "Printer Setting for ' Reports " & cmbReferenceGroup.Text & " [" & lblMachinName.Text & "]' Updated Successfully"
             End If
@@ -331,7 +333,7 @@ Public Class PrinterSetting
             _PrinterSetting.MachineID = lblMachinName.Tag.ToString()
             _PrinterSetting.Update()
         Catch ex As Exception
-            ShowError(Err)
+            Throw
         End Try
     End Sub
 
@@ -347,8 +349,8 @@ Public Class PrinterSetting
             cmbReferenceGroup.SelectedValue = _PrinterSetting.ReferenceGroupID
             txtNarration.Text = _PrinterSetting.Narration
             txtPrintParameters.Text = _PrinterSetting.PrintParameters
-            chkIsPortPrinting.Checked = _PrinterSetting.IsPortPrinting
             chkIsSkipPrinting.Checked = _PrinterSetting.IsSkipPrinting
+            chkIsPortPrinting.Checked = _PrinterSetting.IsPortPrinting
             If _PrinterSetting.IsPortPrinting Then
                 txtPrinterTitle.Text = _PrinterSetting.PrinterTitle
                 lblPrinterName.Text = "Select Printer"
