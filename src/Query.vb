@@ -133,7 +133,8 @@ Public Class Query
             If _QueryAutoID <> Nothing Then _QueryAutoID = _QueryAutoID.ToString.Replace("'", "´")
             If _ApplicationAutoID <> Nothing Then _ApplicationAutoID = _ApplicationAutoID.ToString.Replace("'", "´")
             If _QueryTitle <> Nothing Then _QueryTitle = _QueryTitle.ToString.Replace("'", "´")
-            If _QueryString <> Nothing Then _QueryString = _QueryString.ToString.Replace("'", "''")
+            Dim strQueryString As String = _QueryString
+            If _QueryString <> Nothing Then strQueryString = _QueryString.ToString.Replace("'", "''")
             If _Description <> Nothing Then _Description = _Description.ToString.Replace("'", "´")
 
             Dim strSql As String = Nothing
@@ -154,7 +155,7 @@ Public Class Query
                                         & "'" & _ApplicationAutoID & "'," _
                                         & _QueryID & "," _
                                         & "'" & _QueryTitle & "'," _
-                                        & "'" & _QueryString & "'," _
+                                        & "'" & strQueryString & "'," _
                                         & "'" & _Description & "'," _
                                         & _IsIgnored & "," _
                                         & _IsDeleted _
@@ -165,7 +166,7 @@ Public Class Query
                                          & "ApplicationAutoID='" & _ApplicationAutoID & "'," _
                                          & "QueryID=" & _QueryID & "," _
                                          & "QueryTitle='" & _QueryTitle & "'," _
-                                         & "QueryString='" & _QueryString & "'," _
+                                         & "QueryString='" & strQueryString & "'," _
                                          & "Description='" & _Description & "'," _
                                          & "IsIgnored=" & _IsIgnored & "," _
                                          & "IsDeleted=" & _IsDeleted _
