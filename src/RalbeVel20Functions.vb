@@ -58,6 +58,7 @@ Public Module RalbeVel20Functions
     Private _passwordIterations As Integer = 2
     Private _initVector As String = "@1B2c3D4e5F6g7H8"
     Private _keySize As Integer = 256
+    Private _DefaultWaitForm As Waiting
 
 #End Region
 
@@ -230,7 +231,7 @@ Public Module RalbeVel20Functions
             End If
             StringBuffer.Append(" ) ")
 
-            Dim CompareString As String = Nothing
+            Dim CompareString As String = " ( 1=1 ) "
             MyFind = Keyword
             MyFind = Replace(MyFind, ",", " ")
             MyFind = RemoveSuccessiveCharactes(MyFind, " ")
@@ -335,29 +336,33 @@ Public Module RalbeVel20Functions
             Select Case RoundDigit
                 Case 1
                     Select Case RoundType
-                        Case RoundType.NORMAL, RoundType.LOWER
+                        Case RoundType.NORMAL
                             MyString = Format(MyValue, "0.0")
+                        Case RoundType.LOWER
+                            MyString = Format(Int(CDec(MyValue) * 10) / 10, "0.0")
                         Case RoundType.UPPER
                             MyString = Format(MyValue, "0.00")
                             Dim MyInt As String = MyString.Substring(MyString.Length - 1)
                             MyString = MyString.Remove(MyString.Length - 1)
                             If Val(MyInt) > 0 Then
                                 MyInt = MyString.Substring(MyString.Length - 1)
-                                MyString = MyString.Remove(MyString.Length - 1) & (Val(MyInt) + 1).ToString
+                                MyString = Format(Val(MyString) + 0.1, "0.0")
                             End If
                     End Select
                     MyValue = Val(MyString)
                 Case 2
                     Select Case RoundType
-                        Case RoundType.NORMAL, RoundType.LOWER
+                        Case RoundType.NORMAL
                             MyString = Format(MyValue, "0.00")
+                        Case RoundType.LOWER
+                            MyString = Format(Int(CDec(MyValue) * 100) / 100, "0.00")
                         Case RoundType.UPPER
                             MyString = Format(MyValue, "0.000")
                             Dim MyInt As String = MyString.Substring(MyString.Length - 1)
                             MyString = MyString.Remove(MyString.Length - 1)
                             If Val(MyInt) > 0 Then
                                 MyInt = MyString.Substring(MyString.Length - 1)
-                                MyString = MyString.Remove(MyString.Length - 1) & (Val(MyInt) + 1).ToString
+                                MyString = Format(Val(MyString) + 0.01, "0.00")
                             End If
                     End Select
                     MyValue = Val(MyString)
@@ -522,7 +527,7 @@ Public Module RalbeVel20Functions
             If ScheduleDateTime = Nothing Then ScheduleDateTime = Format(DB.GetDateTime, "dd MMM yyyy HH:mm:ss")
             SqlCommand = "INSERT INTO [ST_SMSRequest](SMSRequestAutoID,RequestedByAutoID,ReferenceAutoID," & _
                         "RequestDateTime,RecipientNumber,MessageText,ApplicationID,StatusID,ExpiryInterval,ResponceString,ScheduleDateTime,SenderInterfaceTypeID,IsDeleted) " & _
-                        "VALUES('" & System.Guid.NewGuid.ToString & "','" & Replace(RequestedByAutoID, "'", "''") & "','" & Replace(ReferenceAutoID, "'", "''") & "','" & Format(DB.GetDateTime, "dd-MMM-yyyy HH:mm:ss") & "','" & Replace(RecipientNumber, "'", "''") & "','" & Replace(MessageText, "'", "''") & "','" & ApplicationInfo.ApplicationID & "',0,"
+                        "VALUES('" & System.Guid.NewGuid.ToString & "','" & Replace(RequestedByAutoID, "'", "''") & "','" & Replace(ReferenceAutoID, "'", "''") & "','" & DB.GetDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(RecipientNumber, "'", "''") & "','" & Replace(MessageText, "'", "''") & "','" & ApplicationInfo.ApplicationID & "',0,"
             SqlCommand &= ExpiryInterval & ",'','" & Replace(ScheduleDateTime, "'", "''") & "',-1,0 )"
             DB.Execute(SqlCommand)
         Catch ex As Exception
@@ -583,7 +588,7 @@ Public Module RalbeVel20Functions
 
     Public Function ValideteEmailAddress(ByVal EmailAddress As String) As Boolean
         Try
-            Dim MyReg As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(EmailAddress.Trim, "^([0-9a-zA-Z]([-.\w]*[0-9a-zA-Z])*@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,3})$", Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Dim MyReg As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(EmailAddress.Trim, "^([0-9a-zA-Z]([-.\w]*[0-9a-zA-Z])*@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,})$", Text.RegularExpressions.RegexOptions.IgnoreCase)
             Return MyReg.Success
         Catch ex As Exception
             ShowError(Err)
@@ -703,8 +708,8 @@ Public Module RalbeVel20Functions
             MyPassword = GetExpectedPassword(MyString, False)
             Dim Result As String = MyInput.GetResult
             If Result = Nothing Then Return False
-            If Result.Trim.Length < 8 Then Return False
-            If MyPassword = Result.Substring(0, 6) Then
+            If Result.Trim.Length < MyPassword.Length + 2 Then Return False
+            If MyPassword = Result.Substring(0, MyPassword.Length) Then
                 Return True
             End If
         Catch ex As Exception
@@ -743,11 +748,12 @@ Public Module RalbeVel20Functions
         Dim MyImage As Image = Nothing
         Try
             If File.Exists(ImagePath) = False Then Return MyImage
-            Dim mStream As New FileStream(ImagePath, FileMode.Open)
+            Using mStream As New FileStream(ImagePath, FileMode.Open)
             Dim ImageByte(CInt((mStream.Length - 1))) As Byte
             mStream.Read(ImageByte, 0, mStream.Length)
             MyImage = Image.FromStream(New MemoryStream(ImageByte))
             mStream.Close()
+            End Using
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -776,7 +782,7 @@ Public Module RalbeVel20Functions
         Try
             If SplitCharacter = Nothing Then SplitCharacter = vbCrLf
             SR = New StreamReader(FileName)
-            FileContent = SR.ReadToEnd.Split(CChar(SplitCharacter))
+            FileContent = SR.ReadToEnd.Split(New String() {SplitCharacter}, StringSplitOptions.None)
             SR.Close()
         Catch ex As Exception
             Return FileContent
@@ -802,7 +808,10 @@ Public Module RalbeVel20Functions
 
     Public Sub ShowWait(ByVal frmShowWait As Waiting, ByVal Show As Boolean, Optional ByVal MyMessage As String = "Please Wait ...")
         Try
-            If frmShowWait Is Nothing Then frmShowWait = New Waiting
+            If frmShowWait Is Nothing Then
+                If _DefaultWaitForm Is Nothing Then _DefaultWaitForm = New Waiting
+                frmShowWait = _DefaultWaitForm
+            End If
             frmShowWait.SetMessage = MyMessage
             If Show Then
                 _Busy = True
