@@ -112,11 +112,14 @@ Public Class MyTables30
             sqlCommand.Connection = _SQLConnection
             sqlCommand.CommandType = CommandType.Text
             _DataAdapter.SelectCommand = sqlCommand
-            For Each ChildTable In TableInformation
+            For ChildIndex As Integer = 1 To TableInformation.Count
+                ChildTable = CType(TableInformation(ChildIndex), TableInfo)
                 If Not ChildTable.IsMasterTable Then
                     sqlCommand.CommandText = ChildTable.DefaultQuery.Replace("varReferenceKey", Replace(_MasterKeyValue, "'", "''"))
                     _DataAdapter.Fill(_DataSet, ChildTable.TableName.ToString)
                     ChildTable.Count = _DataSet.Tables(ChildTable.TableName.ToString).Rows.Count
+                    TableInformation.Add(ChildTable, , ChildIndex)
+                    TableInformation.Remove(ChildIndex + 1)
                 End If
             Next
 
