@@ -54,6 +54,7 @@ Public Class RalbeVelFrameWorkManagementStudio
         Case "lblUserPortfolio" : frm = New UserManagement()
       End Select
       frm.ShowDialog()
+      frm.Dispose()
     Catch ex As Exception
       Call ShowError(Err)
     End Try
