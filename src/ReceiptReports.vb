@@ -161,13 +161,13 @@ Public Class ReceiptReports
 
             MyFilename = "Receipts"
             If rbReciepts.Checked Then
-                ' Appending 23:59 to the to-date includes that day's receipts. The empty Received
+                ' Appending 23:59:59 to the to-date includes that day's receipts. The empty Received
                 ' From and Pay Mode columns are filled in after the query runs.
                 MySQL = "SELECT PayModeID,ReferenceAutoID,ReceiptNumber AS [Number],FORMAT(ReceiptDateTime,'dd MMM yyyy') AS [Date],'' AS [Received From],SUM(ItemAmount) AS [Amount],'' AS [Pay Mode]" & _
                     "FROM ST_Receipt " & _
-                    "WHERE ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59' AND IsDeleted=0 varCondition " & _
+                    "WHERE ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59:59' AND IsDeleted=0 varCondition " & _
                     "GROUP BY ReceiptNumber,ReceiptDateTime,PayModeID,ReferenceAutoID " & _
-                    "ORDER BY [Date],ReceiptNumber"
+                    "ORDER BY ReceiptDateTime,ReceiptNumber"
 
                 If lblReferenceName.Tag <> Nothing Then
                     MyFilename = MyFilename & " [ " & lblReferenceName.Text & "]"
@@ -179,9 +179,9 @@ Public Class ReceiptReports
                 ' filters it is simply removed.
                 MySQL = "SELECT ReferenceAutoID,DisplayOrder,ReceiptNumber AS [Number],FORMAT(ReceiptDateTime,'dd MMM yyyy') AS [Date],'' AS [Received From],ReceiptTitle AS [Description],SUM(ItemAmount) AS [Amount],Narration " & _
                     "FROM ST_Receipt " & _
-                    "INNER JOIN ST_ReceiptH ON ST_Receipt.IsDeleted=0 AND ST_ReceiptH.IsDeleted=0 AND ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59' varConditionAND ST_Receipt.ReceiptHeadID=ST_ReceiptH.ReceiptHeadID " & _
+                    "INNER JOIN ST_ReceiptH ON ST_Receipt.IsDeleted=0 AND ST_ReceiptH.IsDeleted=0 AND ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59:59' varConditionAND ST_Receipt.ReceiptHeadID=ST_ReceiptH.ReceiptHeadID " & _
                     "GROUP BY ReferenceAutoID,ReceiptTitle,DisplayOrder,ReceiptNumber,ReceiptDateTime,Narration " & _
-                    "ORDER BY [Date],ReceiptNumber,DisplayOrder,[Received From]"
+                    "ORDER BY ReceiptDateTime,ReceiptNumber,DisplayOrder,[Received From]"
 
                 If cmbRecieptHead.SelectedValue <> 999 Then
                     MyConditionString = MyConditionString & " AND ST_Receipt.ReceiptHeadID=" & cmbRecieptHead.SelectedValue & ""
@@ -197,9 +197,9 @@ Public Class ReceiptReports
             If rbPayMode.Checked Then
                 MySQL = "SELECT PayModeID,ReferenceAutoID,ReceiptNumber AS [Number],FORMAT(ReceiptDateTime,'dd MMM yyyy') AS [Date],'' AS [Received From],SUM(ItemAmount) AS [Amount],'' AS [Pay Mode]" & _
                     "FROM ST_Receipt " & _
-                    "WHERE ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59' AND IsDeleted=0 varCondition " & _
+                    "WHERE ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59:59' AND IsDeleted=0 varCondition " & _
                     "GROUP BY ReceiptNumber,ReceiptDateTime,PayModeID,ReferenceAutoID " & _
-                    "ORDER BY [Date],ReceiptNumber"
+                    "ORDER BY ReceiptDateTime,ReceiptNumber"
 
                 ' Pay mode is always filtered here. Otherwise this report matches the plain
                 ' Receipts query.
@@ -215,7 +215,7 @@ Public Class ReceiptReports
             If rbReciepHeadSummary.Checked Then
                 MySQL = "SELECT DisplayOrder,ReceiptTitle AS [Description],IIF(ISNULL(SUM(ItemAmount)),0,SUM(ItemAmount)) AS [Amount] " & _
                     "FROM ST_Receipt " & _
-                    "INNER JOIN ST_ReceiptH ON ST_Receipt.IsDeleted=0 AND ST_ReceiptH.IsDeleted=0 AND ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59' varConditionAND ST_Receipt.ReceiptHeadID=ST_ReceiptH.ReceiptHeadID " & _
+                    "INNER JOIN ST_ReceiptH ON ST_Receipt.IsDeleted=0 AND ST_ReceiptH.IsDeleted=0 AND ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59:59' varConditionAND ST_Receipt.ReceiptHeadID=ST_ReceiptH.ReceiptHeadID " & _
                     "GROUP BY ReceiptTitle,DisplayOrder " & _
                     "ORDER BY DisplayOrder"
 
@@ -230,7 +230,7 @@ Public Class ReceiptReports
             If rbPayModeSummary.Checked Then
                 MySQL = "SELECT PayModeID,'' AS [Pay Mode],IIF(ISNULL(SUM(ItemAmount)),0,SUM(ItemAmount)) AS [Amount] " & _
                     "FROM ST_Receipt " & _
-                    "WHERE ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59' AND IsDeleted=0 varCondition " & _
+                    "WHERE ReceiptDateTime BETWEEN '" & lblFromDate.Text & "' AND '" & lblToDate.Text & " 23:59:59' AND IsDeleted=0 varCondition " & _
                     "GROUP BY PayModeID " & _
                     "ORDER BY PayModeID"
 
