@@ -184,6 +184,7 @@ Public Class ReportsM30
     ''' that form afterwards.
     ''' </summary>
     Public Sub Update()
+        Dim blnNew As Boolean = False
         Try
             If _ReportMAutoID <> Nothing Then
                 _ReportMAutoID = _ReportMAutoID.ToString.Replace("'", "´")
@@ -211,6 +212,7 @@ Public Class ReportsM30
                 ' Keeping the generated key on the object makes a repeat Update modify this row
                 ' instead of inserting another.
                 _ReportMAutoID = System.Guid.NewGuid.ToString
+                blnNew = True
                 ' Only ReportText carries the N prefix, which marks a Unicode literal in SQL
                 ' Server, so non-ANSI characters in the template body survive. IsDeleted goes in
                 ' quoted as True or False.
@@ -233,9 +235,13 @@ Public Class ReportsM30
                          "LocationID='" & _LocationID & "'," & _
                          "IsDeleted='" & _IsDeleted & "' WHERE ReportMAutoID = '" & _ReportMAutoID & "'"
             End If
-            DB.Execute(strSQL)
+            ' DB.Execute shows a database error itself and returns 0.
+            If DB.Execute(strSQL) = 0 Then Throw New DataException("'" & _ReportTitle & "' was not saved.")
         Catch ex As Exception
-            ShowError(Err)
+            If blnNew Then
+                _ReportMAutoID = Nothing
+            End If
+            Throw
         End Try
     End Sub
 
