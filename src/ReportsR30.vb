@@ -117,6 +117,7 @@ Public Class ReportsR30
                 ResetValues()
             End If
         Catch ex As Exception
+            _ReportsRAutoID = KeyAutoID
             ShowError(Err)
         End Try
     End Sub
