@@ -166,9 +166,9 @@ Public Class SMSRequest
 
     ''' <summary>
     ''' Single quotes in text columns become ´ so Update can later place the values inside SQL
-    ''' literals, which means text read back differs from what was stored. A column that fails to
-    ''' convert, such as a null RequestDateTime, stops the copy and leaves the later fields
-    ''' unchanged. Column SenderTypeID feeds SenderInterfaceTypeID.
+    ''' literals, which means text read back differs from what was stored. A RequestDateTime that
+    ''' is null or not a date is skipped, and that field keeps its value. Column SenderTypeID feeds
+    ''' SenderInterfaceTypeID.
     ''' </summary>
     Private Sub SetValues(ByVal _Reader As OleDb.OleDbDataReader)
         Try
@@ -176,7 +176,7 @@ Public Class SMSRequest
                 _SMSRequestAutoID = .Item("SMSRequestAutoID").ToString.Replace("'", "´")
                 _RequestedByAutoID = .Item("RequestedByAutoID").ToString.Replace("'", "´")
                 _ReferenceAutoID = .Item("ReferenceAutoID").ToString.Replace("'", "´")
-                _RequestDateTime = .Item("RequestDateTime")
+                If IsDate(.Item("RequestDateTime")) Then _RequestDateTime = CDate(.Item("RequestDateTime"))
                 _RecipientNumber = .Item("RecipientNumber").ToString.Replace("'", "´")
                 _MessageText = .Item("MessageText").ToString.Replace("'", "´")
                 _ApplicationID = .Item("ApplicationID").ToString.Replace("'", "´")
@@ -221,6 +221,7 @@ Public Class SMSRequest
 #Region " PUBLIC METHODS "
 
     Public Sub Update()
+        Dim _IsNewRow As Boolean = (_SMSRequestAutoID = Nothing)
         Try
             Dim _CommandString As String
 
@@ -239,16 +240,16 @@ Public Class SMSRequest
             _CommandString = Nothing
 
             If _SMSRequestAutoID = Nothing Then
-                ' The Guid is kept even if the INSERT fails, so a later Update issues an UPDATE
-                ' that matches no row.
+                ' The Guid is cleared again if the INSERT fails, so a later Update inserts once
+                ' more.
                 _SMSRequestAutoID = Guid.NewGuid.ToString
 
-                ' MMM uses the current culture's month abbreviation. IsDeleted is concatenated as
+                ' MMM uses the invariant culture's month abbreviation. IsDeleted is concatenated as
                 ' the text True or False.
                 _CommandString = "INSERT INTO [ST_SMSRequest]" &
                  "(SMSRequestAutoID,RequestedByAutoID,ReferenceAutoID,RequestDateTime,RecipientNumber,MessageText,ApplicationID,StatusID,ExpiryInterval,ResponceString,ScheduleDateTime,SenderTypeID,IsDeleted)" &
                  " " &
-                 "VALUES('" & _SMSRequestAutoID & "','" & _RequestedByAutoID & "','" & _ReferenceAutoID & "','" & Format(_RequestDateTime, "dd-MMM-yyyy HH:mm:ss") &
+                 "VALUES('" & _SMSRequestAutoID & "','" & _RequestedByAutoID & "','" & _ReferenceAutoID & "','" & _RequestDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) &
                  "','" & _RecipientNumber & "','" & _MessageText & "','" & _ApplicationID & "'," & _StatusID & "," & _ExpiryInterval &
                  ",'" & _ResponceString & "','" & _ScheduleDateTime & "'," & _SenderInterfaceTypeID & "," & _IsDeleted & ")"
 
@@ -257,7 +258,7 @@ Public Class SMSRequest
                 "SMSRequestAutoID='" & _SMSRequestAutoID & "'," &
                 "RequestedByAutoID='" & _RequestedByAutoID & "'," &
                 "ReferenceAutoID='" & _ReferenceAutoID & "'," &
-                "RequestDateTime='" & Format(_RequestDateTime, "dd-MMM-yyyy HH:mm:ss") & "'," &
+                "RequestDateTime='" & _RequestDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," &
                 "RecipientNumber='" & _RecipientNumber & "'," &
                 "MessageText='" & _MessageText & "'," &
                 "ApplicationID='" & _ApplicationID & "'," &
@@ -269,10 +270,12 @@ Public Class SMSRequest
                 "IsDeleted=" & _IsDeleted & " WHERE SMSRequestAutoID = '" & _SMSRequestAutoID & "'"
             End If
 
-            DB.Execute(_CommandString)
+            ' DB.Execute shows a database error itself and returns 0.
+            If DB.Execute(_CommandString) = 0 Then Throw New DataException("The SMS request was not saved.")
 
         Catch ex As Exception
-            RalbeVel20Functions.ShowError(Err)
+            If _IsNewRow Then _SMSRequestAutoID = Nothing
+            Throw
         End Try
     End Sub
 

@@ -154,9 +154,9 @@ Public Class clsInvoiceGroup
                 _InvoiceTempletID = Val(.Item("InvoiceTempletID"))
                 _InvoiceStartNumber = Val(.Item("InvoiceStartNumber"))
                 _InvoiceNumberFormat = Val(.Item("InvoiceNumberFormat"))
-                ' This is a direct cast, so a null date or flag throws, and the fields after it
-                ' keep their old values.
-                _InvoiceStartDate = .Item("InvoiceStartDate")
+                ' A null date is skipped and keeps the field's value. A null flag throws, and the
+                ' fields after it keep their old values.
+                If IsDate(.Item("InvoiceStartDate")) Then _InvoiceStartDate = CDate(.Item("InvoiceStartDate"))
                 _InvoicePrefix = .Item("InvoicePrefix").ToString.Replace("'", "´")
                 _InvoiceResetTypeID = Val(.Item("InvoiceResetTypeID"))
                 _IsDeleted = .Item("IsDeleted")
