@@ -108,11 +108,11 @@ Public Class SerialNumber
             SetDataToGrid()
             If (_SerialNos IsNot Nothing) Then
                 ' After a save or edit, the record still held here was loaded from a row. Its row
-                ' is found again in the refreshed grid by SerialNoID and reselected. This must run
+                ' is found again in the refreshed grid by SerialNoAutoID and reselected. This must run
                 ' before _SerialNos is replaced below.
                 If (_SerialNos.SerialNoAutoID <> Nothing) Then
                     For Each GridRow As DataGridViewRow In dgvSerialNumber.Rows
-                        If (GridRow.Cells("colSerialNoID").Value = _SerialNos.SerialNoID) Then
+                        If (GridRow.Cells("colSerialNoAutoID").Value = _SerialNos.SerialNoAutoID) Then
                             dgvSerialNumber.CurrentCell = GridRow.Cells("colSerialNoID")
                             dgvSerialNumber.CurrentRow.Selected = True
                             Exit For
@@ -185,8 +185,8 @@ Public Class SerialNumber
                                                 "SerialNoID", _
                                                 txtSerialNumber.Text.Trim, _
                                                 "ApplicationAutoID='" & DLLObjects.ApplicationInfo.ApplicationAutoID & _
-                                                "' AND CompanyID='" & DLLObjects.CurrentUser.LoginInfo.CompanyID & _
-                                                "' AND LocationID='" & DLLObjects.CurrentUser.LoginInfo.LocationID & "'" _
+                                                "' AND CompanyID='" & txtCompanyID.Text.Trim.Replace("'", "´") & _
+                                                "' AND LocationID='" & txtLocationID.Text.Trim.Replace("'", "´") & "'" _
                                             ) = True Then
                 RalbeVel20Functions.DisplayStatusMessage("Serial Number " & txtSerialNumber.Text.Trim & " Already Present", lblStatus, Color.Red, True)
                 txtSerialNumber.Focus()
@@ -202,8 +202,8 @@ Public Class SerialNumber
                                                 "SerialNoPrompt", _
                                                 txtTitle.Text.Trim, _
                                                 "ApplicationAutoID='" & DLLObjects.ApplicationInfo.ApplicationAutoID & _
-                                                "' AND CompanyID='" & DLLObjects.CurrentUser.LoginInfo.CompanyID & _
-                                                "' AND LocationID='" & DLLObjects.CurrentUser.LoginInfo.LocationID & "'" _
+                                                "' AND CompanyID='" & txtCompanyID.Text.Trim.Replace("'", "´") & _
+                                                "' AND LocationID='" & txtLocationID.Text.Trim.Replace("'", "´") & "'" _
                                             ) = True Then
                 RalbeVel20Functions.DisplayStatusMessage("Serial Number Title " & txtTitle.Text.Trim & " Already Present", lblStatus, Color.Red, True)
                 txtTitle.Focus()
@@ -226,8 +226,8 @@ Public Class SerialNumber
             ' Val reads leading digits only, so "12a" saves as 12 and empty text saves as 0.
             _SerialNos.SerialNoID = Val(txtSerialNumber.Text.Trim)
             _SerialNos.ApplicationAutoID = DLLObjects.ApplicationInfo.ApplicationAutoID
-            _SerialNos.CompanyID = DLLObjects.CurrentUser.OrganizationID
-            _SerialNos.LocationID = DLLObjects.CurrentUser.LocationID
+            _SerialNos.CompanyID = txtCompanyID.Text.Trim
+            _SerialNos.LocationID = txtLocationID.Text.Trim
             _SerialNos.SerialNoPrompt = txtTitle.Text.Trim
             _SerialNos.SerialNoPrefix = txtPrefix.Text.Trim
             _SerialNos.SerialNoValue = Val(txtValue.Text.Trim)
@@ -235,7 +235,7 @@ Public Class SerialNumber
             _SerialNos.SerialNumberFormat = cmbFormat.Text
             _SerialNos.Update(Nothing)
         Catch ex As Exception
-            RalbeVel20Functions.ShowError(Err)
+            Throw
         End Try
 
     End Sub
