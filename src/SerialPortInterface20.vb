@@ -150,14 +150,16 @@ Public Class SerialPortInterface20
 
         Try
 
+            Do
+
             sRead = Nothing
 
             sRead = MySerialPort.ReadTo(_EndChar)
 
-            If sRead.Trim.ToString = Nothing Then Return
+            If sRead.Trim.ToString = Nothing Then Continue Do
 
             ' Lines of one character are dropped, as are blank ones.
-            If sRead.Length <= 1 Then Return
+            If sRead.Length <= 1 Then Continue Do
 
             sRead = sRead.Replace(_EndChar, vbNullChar)
 
@@ -166,6 +168,8 @@ Public Class SerialPortInterface20
             MySerialPort.RtsEnable = True
 
             RaiseEvent DataReceived(sRead)
+
+            Loop While MySerialPort.IsOpen AndAlso MySerialPort.BytesToRead > 0
 
         Catch ex As Exception
 
