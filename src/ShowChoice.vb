@@ -100,7 +100,6 @@ Public Class ShowChoice
         Try
             Text = _Title
             lblTitle.Text = _Title
-            txtSearch.Text = _DefaultValue
             txtSearch.Visible = _ShowSearchBox
 
             ' CLOSE is the default, so closing through the title bar reports CLOSE.
@@ -120,6 +119,7 @@ Public Class ShowChoice
             End Select
 
             Call SetDataToGrid()
+            txtSearch.Text = _DefaultValue
             ' Runs after SetDataToGrid so the search box takes focus back from the grid.
             If _ShowSearchBox Then txtSearch.Focus()
         Catch ex As Exception
@@ -151,7 +151,7 @@ Public Class ShowChoice
                             ' Copies the highlighted title into the search box so a full match can
                             ' succeed. DoSearch skips filtering while the grid has focus. An empty
                             ' grid has no current row, and that error is ignored.
-                            txtSearch.Text = dgvSearchResult.Item("colResultTitle", dgvSearchResult.CurrentRow.Index).Value.ToString
+                            Me.BeginInvoke(New MethodInvoker(AddressOf CopyCurrentTitle))
                         Catch ex As Exception
                         End Try
                         Exit Sub
@@ -164,6 +164,13 @@ Public Class ShowChoice
             End Select
         Catch ex As Exception
             Call ShowError(Err)
+        End Try
+    End Sub
+
+    Private Sub CopyCurrentTitle()
+        Try
+            txtSearch.Text = dgvSearchResult.Item("colResultTitle", dgvSearchResult.CurrentRow.Index).Value.ToString
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -250,7 +257,6 @@ DoReturn:
             ' PRINT is set only for this call and then restored, so a refused return leaves later
             ' export as CSV.
             Dim _PreviousResult As DLLObjects.MyReturnType = _MyResult
-            _Results.ReturnType = DLLObjects.MyReturnType.PRINT
             _MyResult = DLLObjects.MyReturnType.PRINT
             Call ReturnWithValues()
             _MyResult = _PreviousResult
