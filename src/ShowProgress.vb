@@ -74,6 +74,7 @@ Public Class ShowProgress
 
                 If chkClose.Checked = True Then
                     objMessenger.Dispose()
+                    objMessenger = Nothing
                     Me.Close()
                 End If
 
@@ -107,12 +108,13 @@ Public Class ShowProgress
             iCounter += 1
             ProgressBar(iTotalCount, iCounter)
             lblStatus.Text = "Sending " & iCounter & " / " & iTotalCount
-            ' Row 0 is removed only after its send returns, so a row whose send throws is tried
-            ' again on the next tick.
+            ' Row 0 is removed after its send returns; a row whose send throws is removed in
+            ' the Catch below, so the run moves on to the next recipient.
             _dtRecipients.Rows.Remove(objRow)
 
         Catch ex As Exception
             ShowError(Err)
+            If _dtRecipients IsNot Nothing AndAlso _dtRecipients.Rows.Count > 0 Then _dtRecipients.Rows.RemoveAt(0)
         End Try
 
         Busy = False
@@ -129,7 +131,16 @@ Public Class ShowProgress
     Private Sub StopOperationAndClose(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         tmrProgress.Stop()
         objMessenger.Dispose()
+        objMessenger = Nothing
         Me.Close()
+    End Sub
+
+    Private Sub ProgressFormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+        tmrProgress.Stop()
+        If objMessenger IsNot Nothing Then
+            objMessenger.Dispose()
+            objMessenger = Nothing
+        End If
     End Sub
 
     Private Busy As Boolean = False
