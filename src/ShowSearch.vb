@@ -92,9 +92,9 @@ Public Class ShowSearch
             ' empty criteria skip the initial search.
             If _SearchCriteria <> Nothing Then
                 ' Assigning the text raises TextChanged, which searches with the trimmed text; the
-                ' next call then searches again with the untrimmed criteria.
+                ' next call then searches again with the same trimmed criteria.
                 txtSearch.Text = _SearchCriteria
-                SearchInformation(_SearchCriteria)
+                SearchInformation(_SearchCriteria.Trim)
             End If
             ' Set after loading so that closing with the window's own close box also reports
             ' CLOSE.
