@@ -131,8 +131,8 @@ Public Class Skin20
             ' The skin folder is SKIN20 under the application base directory, not the working
             ' directory.
             sr = New StreamReader(_SkinDIR & "BRIMEZA.SKIN")
-            ' Fields are not trimmed, so any spaces or line breaks in the file become part of the
-            ' value passed to HEX2COLOR.
+            ' Fields are trimmed, so spaces or line breaks around a value in the file are not
+            ' passed to HEX2COLOR.
             _SkinConfig = sr.ReadToEnd.Split("|")
             ' Collection is 1-based, so Item(1) is the first pipe-separated field. Fields 1 to 12
             ' are, in order: title, subtitle, button text, grid header text, grid back, grid text,
@@ -144,7 +144,7 @@ Public Class Skin20
             'Put items into collection
 
             For Each _Buff In _SkinConfig
-                _StringSkinConfig.Add(_Buff)
+                _StringSkinConfig.Add(_Buff.Trim)
             Next
 
             'No Need to swap for BMP, SinceNet Images Read Everything
@@ -207,6 +207,11 @@ Public Class Skin20
             ' Reached on any failure: a missing config or image, too few fields, or a colour that
             ' cannot be parsed. Every field is reset, so a partly read skin is never kept.
             RalbeVel20Functions.ShowError(Err)
+            If _MySkin.FormBackGroundImage IsNot Nothing Then _MySkin.FormBackGroundImage.Dispose()
+            If _MySkin.LogoImage IsNot Nothing Then _MySkin.LogoImage.Dispose()
+            If _MySkin.SplashImage IsNot Nothing Then _MySkin.SplashImage.Dispose()
+            If _MySkin.ButtonBackGroundImage IsNot Nothing Then _MySkin.ButtonBackGroundImage.Dispose()
+            If _MySkin.GridHeaderBackGroundImage IsNot Nothing Then _MySkin.GridHeaderBackGroundImage.Dispose()
             _MySkin.FormBackGroundImage = Nothing
             _MySkin.LogoImage = Nothing
             _MySkin.SplashImage = Nothing

@@ -40,7 +40,7 @@ Public Class SkinSettings
             Dim SkinPropertyCollection As New Collection
             SR.Close()
             For Each PropertyItem As String In arrPropertiesArray
-                SkinPropertyCollection.Add(PropertyItem)
+                SkinPropertyCollection.Add(PropertyItem.Trim)
             Next
             If (IO.File.Exists(StrdataDir + "BG.PNG")) Then
                 _MySkin.FormBackGroundImage = Bitmap.FromFile(StrdataDir + "BG.PNG")
@@ -98,6 +98,9 @@ Public Class SkinSettings
         Catch ex As Exception
             ' The fallback also clears images that loaded before the failure, so a partly read
             ' skin is never kept.
+            If _MySkin.FormBackGroundImage IsNot Nothing Then _MySkin.FormBackGroundImage.Dispose()
+            If _MySkin.LogoImage IsNot Nothing Then _MySkin.LogoImage.Dispose()
+            If _MySkin.SplashImage IsNot Nothing Then _MySkin.SplashImage.Dispose()
             _MySkin.FormBackGroundImage = Nothing
             _MySkin.LogoImage = Nothing
             _MySkin.SplashImage = Nothing
