@@ -260,6 +260,7 @@ Public Class SkinSettings
             lblCellHeaderImage.Image = _MySkin.GridHeaderBackGroundImage
             lblCellHeaderImage.ForeColor = _MySkin.GridHeaderForeColor
             dgvSearchResult.BackColor = _MySkin.GridBackGroundColor
+            lblGridBackColor.BackColor = _MySkin.GridBackGroundColor
             ' The grid fore colour is previewed as the text of lblGridBackColor, and
             ' lblGridForeColor_Click reads and writes that same label.
             lblGridBackColor.ForeColor = _MySkin.GridForeColor
@@ -276,6 +277,7 @@ Public Class SkinSettings
             lblTextboxGotFocus.BackColor = _MySkin.TextGotFocusColor
             lblTextBoxLostFocus.BackColor = _MySkin.TextLostFocusColor
             pnlPanelBackgroudColor.BackColor = _MySkin.PanelBackGroundColor
+            lblNarrationBackColor.BackColor = _MySkin.TextNarrationColor
         Catch ex As Exception
             ShowError(Err)
         End Try
