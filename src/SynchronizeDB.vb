@@ -11,7 +11,7 @@ Public Class SynchronizeDB
 
 
     ''' <summary>
-    ''' Compares every table and view in the source database with the working database (DB). When
+    ''' Compares every user table in the source database with the working database (DB). When
     ''' bSynchronize is False it only reports differences. When it is True it also applies them. It
     ''' returns the report text, or "ERROR" if any step throws.
     ''' </summary>
@@ -38,11 +38,11 @@ Public Class SynchronizeDB
         Dim sbTableResult As StringBuilder
         Try
 
-            myQuery = "SELECT id AS MyID,NAME AS MyTableName,xType FROM sysobjects WHERE xtype IN('U','V')"
+            myQuery = "SELECT id AS MyID,NAME AS MyTableName,xType FROM sysobjects WHERE xtype IN('U')"
 
             DBTables = SourceDB.ExecuteQuery(myQuery)
-            ' The same catalogue query runs on both databases. xtype 'V' includes views, so
-            ' missing views also reach CreateTable.
+            ' The same catalogue query runs on both databases. Only user tables (xtype 'U') are
+            ' compared, so views are neither copied nor altered.
             MTables = DB.ExecuteQuery(myQuery)
             TableCount = 0
             CreateCount = 0
@@ -68,7 +68,7 @@ Public Class SynchronizeDB
                 Else ' table availiable then check columns
 
                     ' The source table's own id selects the source columns.
-                    myMatchQuery = "SELECT NAME AS MyColumnName, xType as MyType, [length] AS MyLength " & _
+                    myMatchQuery = "SELECT NAME AS MyColumnName, xType as MyType, [length] AS MyLength, xprec AS MyPrec, xscale AS MyScale " & _
                                         " FROM syscolumns WHERE id=" & MyDBTableRow("MyID")
                     MyTableColumns = SourceDB.ExecuteQuery(myMatchQuery)
 
@@ -99,11 +99,13 @@ Public Class SynchronizeDB
                             sbTableResult.Append(MyTableColumnRow("MyColumnName") & " [ " & GetDataType(MyTableColumnRow("MyType")) & "(" & MyTableColumnRow("MyLength") & ") ] UNAVAILABLE" & vbCrLf)
 
                             Select Case GetDataType(MyTableColumnRow("MyType"))
-                                ' Fixed-size types are written without a length. Every other type,
-                                ' including unknown codes mapped to "", gets the character length
-                                ' from above.
-                                Case "image", "uniqueidentifier", "tinyint", "smallint", "int", "smalldatetime", "real", "money", "datetime", "float", "sql_variant", "bit", "smallmoney", "bigint", "timestamp", "sysname", "xml"
+                                ' Fixed-size types are written without a length. Decimal and numeric
+                                ' get their precision and scale. Every other type, including unknown
+                                ' codes mapped to "", gets the character length from above.
+                                Case "image", "text", "ntext", "uniqueidentifier", "tinyint", "smallint", "int", "smalldatetime", "real", "money", "datetime", "float", "sql_variant", "bit", "smallmoney", "bigint", "timestamp", "sysname", "xml"
                                     MatchCreateQuery = "ALTER TABLE " & MyDBTableRow("MyTableName") & " ADD " & MyTableColumnRow("MyColumnName") & " " & GetDataType(MyTableColumnRow("MyType"))
+                                Case "decimal", "numeric"
+                                    MatchCreateQuery = "ALTER TABLE " & MyDBTableRow("MyTableName") & " ADD " & MyTableColumnRow("MyColumnName") & " " & GetDataType(MyTableColumnRow("MyType")) & "(" & MyTableColumnRow("MyPrec").ToString & "," & MyTableColumnRow("MyScale").ToString & ")"
                                 Case Else
                                     MatchCreateQuery = "ALTER TABLE " & MyDBTableRow("MyTableName") & " ADD " & MyTableColumnRow("MyColumnName") & " " & GetDataType(MyTableColumnRow("MyType")) & "(" & MatchColumnLength & ")"
                             End Select
@@ -122,8 +124,10 @@ Public Class SynchronizeDB
                             sbTableResult.Append(MyTableColumnRow("MyColumnName") & " [ " & GetDataType(MyTableColumnRow("MyType")) & "(" & MyTableColumnRow("MyLength") & ") ] MISMATCHED" & vbCrLf)
 
                             Select Case GetDataType(MyTableColumnRow("MyType"))
-                                Case "image", "uniqueidentifier", "tinyint", "smallint", "int", "smalldatetime", "real", "money", "datetime", "float", "sql_variant", "bit", "smallmoney", "bigint", "timestamp", "sysname", "xml"
+                                Case "image", "text", "ntext", "uniqueidentifier", "tinyint", "smallint", "int", "smalldatetime", "real", "money", "datetime", "float", "sql_variant", "bit", "smallmoney", "bigint", "timestamp", "sysname", "xml"
                                     MatchUpdateQuery = "ALTER TABLE " & MyDBTableRow("MyTableName") & " ALTER COLUMN " & MyTableColumnRow("MyColumnName") & " " & GetDataType(MyTableColumnRow("MyType"))
+                                Case "decimal", "numeric"
+                                    MatchUpdateQuery = "ALTER TABLE " & MyDBTableRow("MyTableName") & " ALTER COLUMN " & MyTableColumnRow("MyColumnName") & " " & GetDataType(MyTableColumnRow("MyType")) & "(" & MyTableColumnRow("MyPrec").ToString & "," & MyTableColumnRow("MyScale").ToString & ")"
                                 Case Else
                                     MatchUpdateQuery = "ALTER TABLE " & MyDBTableRow("MyTableName") & " ALTER COLUMN " & MyTableColumnRow("MyColumnName") & " " & GetDataType(MyTableColumnRow("MyType")) & "(" & MatchColumnLength & ")"
                             End Select
@@ -171,7 +175,7 @@ Public Class SynchronizeDB
                 DB.Execute(myUpdateQuery)
 
                 'build query
-                myUpdateQuery = "SELECT * FROM " & SourceDB.DBConnection.Database.ToString & ".ST_Query"
+                myUpdateQuery = "SELECT * FROM " & SourceDB.DBConnection.Database.ToString & ".dbo.ST_Query"
 
                 'execute select
                 UpdateTables = SourceDB.ExecuteQuery(myUpdateQuery)
@@ -199,7 +203,7 @@ Public Class SynchronizeDB
                     If Not UpdateTableRow("QueryString").ToString = Nothing Then UpdateTableRow("QueryString") = UpdateTableRow("QueryString").ToString.Replace("'", "''")
 
                     'update query description
-                    If Not UpdateTableRow("Description") = Nothing Then UpdateTableRow("Description") = UpdateTableRow("Description").ToString.Replace("'", "´")
+                    If Not UpdateTableRow("Description").ToString = Nothing Then UpdateTableRow("Description") = UpdateTableRow("Description").ToString.Replace("'", "´")
 
                     'build update query
                     myUpdateQuery = "INSERT INTO [ST_Query]" & _
@@ -237,7 +241,7 @@ Public Class SynchronizeDB
                 DB.Execute(myUpdateQuery)
 
                 'build query
-                myUpdateQuery = "SELECT * FROM " & SourceDB.DBConnection.Database.ToString & ".ST_UP_AccessRights"
+                myUpdateQuery = "SELECT * FROM " & SourceDB.DBConnection.Database.ToString & ".dbo.ST_UP_AccessRights"
 
                 'execute select
                 AccessRightTable = SourceDB.ExecuteQuery(myUpdateQuery)
@@ -376,8 +380,8 @@ Public Class SynchronizeDB
     End Function
 
     Private Sub CreateTable(ByVal TableName As String)
-        ' Errors in any step are discarded, so the caller still reports the table as created even
-        ' if a later step failed.
+        ' Errors in any step are passed on to the caller, so a failed step is not reported as a
+        ' created table.
         Try
             ' The copy runs on the working connection and names the source database directly. Both
             ' databases must therefore be reachable from that connection. SELECT INTO copies
@@ -392,13 +396,18 @@ Public Class SynchronizeDB
             "SELECT column_name " & _
             "FROM INFORMATION_SCHEMA.KEY_COLUMN_USAGE " & _
             "WHERE OBJECTPROPERTY(OBJECT_ID(constraint_name), 'IsPrimaryKey') = 1 " & _
-                "AND table_name = '" & TableName.Replace("'", "''") & "'"
+                "AND table_name = '" & TableName.Replace("'", "''") & "' ORDER BY ordinal_position"
 
             PrimaryColumnQuery = SourceDB.ExecuteQuery(mySQL)
 
-            ' Only the first column returned by the source query is used for the new key.
+            ' Every key column returned by the source query is used for the new key, in key order.
             If PrimaryColumnQuery.Rows.Count > 0 Then
-                mySQL = "ALTER TABLE " & TableName & " ADD PRIMARY KEY (" & PrimaryColumnQuery.Rows(0).Item("column_name") & ");"
+                Dim KeyColumns As New StringBuilder
+                For Each KeyRow As DataRow In PrimaryColumnQuery.Rows
+                    If KeyColumns.Length > 0 Then KeyColumns.Append(",")
+                    KeyColumns.Append(KeyRow.Item("column_name").ToString)
+                Next
+                mySQL = "ALTER TABLE " & TableName & " ADD PRIMARY KEY (" & KeyColumns.ToString & ");"
                 DB.Execute(mySQL)
             End If
 
@@ -413,10 +422,16 @@ Public Class SynchronizeDB
 
             PrimaryColumnQuery = SourceDB.ExecuteQuery(mySQL)
 
-            ' The source identity column is dropped and re-added as int identity with seed 1 and
-            ' the source increment. SQL Server numbers existing rows afresh on the re-add, so the
-            ' copied values are replaced.
+            ' SELECT INTO normally keeps the identity property, and then the copied column and its
+            ' values are left as they are. Only when the copy lacks it is the column dropped and
+            ' re-added as int identity with seed 1 and the source increment. SQL Server numbers
+            ' existing rows afresh on the re-add, so the copied values are replaced.
+            Dim CopyKeptIdentity As Boolean = False
             If PrimaryColumnQuery.Rows.Count > 0 Then
+                mySQL = "SELECT COLUMNPROPERTY(OBJECT_ID('" & TableName.Replace("'", "''") & "'),'" & PrimaryColumnQuery.Rows(0).Item("COLUMN_NAME").ToString.Replace("'", "''") & "','IsIdentity') AS IsIdentity"
+                CopyKeptIdentity = (Val(DB.ExecuteQuery(mySQL).Rows(0).Item("IsIdentity").ToString) = 1)
+            End If
+            If PrimaryColumnQuery.Rows.Count > 0 And Not CopyKeptIdentity Then
 
                 'drop existing column
                 mySQL = "ALTER TABLE " & TableName & " DROP COLUMN " & PrimaryColumnQuery.Rows(0).Item("COLUMN_NAME").ToString
@@ -429,7 +444,7 @@ Public Class SynchronizeDB
             End If
             
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

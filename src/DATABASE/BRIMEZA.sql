@@ -425,11 +425,12 @@ FROM sqlite_master t JOIN INFORMATION_SCHEMA_KEY_COLUMN_USAGE k ON k.TABLE_NAME 
 WHERE t.type = 'table';
 
 -- colstat 1: an identity column, numbered by the database (a trigger named <table>_<column>).
+-- xprec, xscale: precision and scale of decimal/numeric columns, which SQLite does not declare: 0.
 CREATE VIEW syscolumns AS
 SELECT id, name, xtype,
        CASE xtype WHEN 56 THEN 4 WHEN 61 THEN 8 WHEN 62 THEN 8 WHEN 104 THEN 1
                   WHEN 165 THEN -1 ELSE 510 END AS length,
-       colid, isnullable, colstat
+       colid, isnullable, colstat, 0 AS xprec, 0 AS xscale
 FROM (SELECT o.id, p.name, p.cid + 1 AS colid, CASE WHEN p."notnull" OR p.pk > 0 THEN 0 ELSE 1 END AS isnullable,
              CASE WHEN upper(p.type) LIKE 'INT%' OR upper(p.type) IN ('BIGINT', 'SMALLINT', 'TINYINT') THEN 56
                   WHEN upper(p.type) LIKE '%DATETIME%' OR upper(p.type) = 'DATE' THEN 61
