@@ -130,6 +130,7 @@ Public Class UP_AccessLog
             End If
         Catch ex As Exception
             ShowError(Err)
+            ResetValues()
         End Try
     End Sub
 
@@ -190,10 +191,10 @@ Public Class UP_AccessLog
                 _AuthenticationSignature = _AccessLogAutoID
                 oData = "INSERT INTO [ST_UP_AccessLog]" & _
                                     "(AccessLogAutoID,ApplicationAutoID,UserAutoID,MachineName,MachineIPAddress,LoginDateTime,LogoutDateTime,IsLoggedOut,CompanyID,LocationID,IsDeleted) " & _
-                                    "VALUES('" & _AccessLogAutoID & "','" & _ApplicationAutoID & "','" & _UserAutoID & "','" & _MachineName & "','" & _MachineIPAddress & "','" & Format(_LoginDateTime, "dd-MMM-yyyy HH:mm:ss") & "','" & Format(_LogoutDateTime, "dd-MMM-yyyy HH:mm:ss") & "'," & _IsLoggedOut & ",'" & _CompanyID & "','" & _LocationID & "'," & _IsDeleted & ")"
+                                    "VALUES('" & _AccessLogAutoID & "','" & _ApplicationAutoID & "','" & _UserAutoID & "','" & _MachineName & "','" & _MachineIPAddress & "','" & _LoginDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & _LogoutDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," & _IsLoggedOut & ",'" & _CompanyID & "','" & _LocationID & "'," & _IsDeleted & ")"
             Else
                 _AuthenticationSignature = _AccessLogAutoID
-                oData = "UPDATE [ST_UP_AccessLog] SET AccessLogAutoID='" & _AccessLogAutoID & "',ApplicationAutoID='" & _ApplicationAutoID & "',UserAutoID='" & _UserAutoID & "',MachineName='" & _MachineName & "',MachineIPAddress='" & _MachineIPAddress & "',LoginDateTime='" & Format(_LoginDateTime, "dd-MMM-yyyy HH:mm:ss") & "',LogoutDateTime='" & Format(_LogoutDateTime, "dd-MMM-yyyy HH:mm:ss") & "',IsLoggedOut=" & _IsLoggedOut & ",CompanyID='" & _CompanyID & "',LocationID='" & _LocationID & "',IsDeleted=" & _IsDeleted & " WHERE AccessLogAutoID = '" & _AccessLogAutoID & "'"
+                oData = "UPDATE [ST_UP_AccessLog] SET AccessLogAutoID='" & _AccessLogAutoID & "',ApplicationAutoID='" & _ApplicationAutoID & "',UserAutoID='" & _UserAutoID & "',MachineName='" & _MachineName & "',MachineIPAddress='" & _MachineIPAddress & "',LoginDateTime='" & _LoginDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',LogoutDateTime='" & _LogoutDateTime.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',IsLoggedOut=" & _IsLoggedOut & ",CompanyID='" & _CompanyID & "',LocationID='" & _LocationID & "',IsDeleted=" & _IsDeleted & " WHERE AccessLogAutoID = '" & _AccessLogAutoID & "'"
             End If
             If DB.Execute(oData) = 0 And bIsNew Then _AccessLogAutoID = Nothing
         Catch ex As Exception
