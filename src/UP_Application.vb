@@ -186,10 +186,8 @@ Public Class UP_Application
                 _ApplicationDescription = _Reader("ApplicationDescription").ToString().Replace("'", "´")
                 _ApplicationKey = _Reader("ApplicationKey").ToString().Replace("'", "´")
                 _ApplicationVersion = _Reader("ApplicationVersion").ToString().Replace("'", "´")
-                ' The value is assigned without conversion, so the column must hold a date. If it
-                ' does not, SetValues stops here, ShowError is called, and the remaining fields
-                ' stay unassigned.
-                _ApplicationReleaseDate = _Reader("ApplicationReleaseDate")
+                ' A column that holds no date, such as an empty one, gives the current time.
+                _ApplicationReleaseDate = IIf(IsDate(_Reader("ApplicationReleaseDate")), _Reader("ApplicationReleaseDate"), Now)
                 _SupportTelephone = _Reader("SupportTelephone").ToString().Replace("'", "´")
                 _SupportEMail = _Reader("SupportEMail").ToString().Replace("'", "´")
                 _SupportURL = _Reader("SupportURL").ToString().Replace("'", "´")
@@ -262,13 +260,13 @@ Public Class UP_Application
             If _ApplicationAutoID = Nothing Then
                 _ApplicationAutoID = Guid.NewGuid.ToString
                 ' The date is written as day, abbreviated month name, four-digit year and 24-hour
-                ' time. The month name follows the current culture, so the database must be able
-                ' to parse it. IsDeleted is written as True or False.
-                SQL = "INSERT INTO [ST_UP_Application](ApplicationAutoID,ApplicationTitle,ApplicationID,ApplicationDescription,ApplicationKey,ApplicationVersion,ApplicationReleaseDate,SupportTelephone,SupportEMail,SupportURL,ApplicationWebsiteURL,ApplicationUpdateURL,ApplicationTypeID,IsDeleted) VALUES(" & "'" & _ApplicationAutoID & "','" & _ApplicationTitle & "','" & _ApplicationID & "','" & _ApplicationDescription & "','" & _ApplicationKey & "','" & _ApplicationVersion & "','" & Format(_ApplicationReleaseDate, "dd-MMM-yyyy HH:mm:ss") & "','" & _SupportTelephone & "','" & _SupportEMail & "','" & _SupportURL & "','" & _ApplicationWebsiteURL & "','" & _ApplicationUpdateURL & "'," & _ApplicationTypeID & "," & _IsDeleted & ")"
+                ' time. The month name and separators follow the invariant culture, whatever the
+                ' current culture is. IsDeleted is written as True or False.
+                SQL = "INSERT INTO [ST_UP_Application](ApplicationAutoID,ApplicationTitle,ApplicationID,ApplicationDescription,ApplicationKey,ApplicationVersion,ApplicationReleaseDate,SupportTelephone,SupportEMail,SupportURL,ApplicationWebsiteURL,ApplicationUpdateURL,ApplicationTypeID,IsDeleted) VALUES(" & "'" & _ApplicationAutoID & "','" & _ApplicationTitle & "','" & _ApplicationID & "','" & _ApplicationDescription & "','" & _ApplicationKey & "','" & _ApplicationVersion & "','" & _ApplicationReleaseDate.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & _SupportTelephone & "','" & _SupportEMail & "','" & _SupportURL & "','" & _ApplicationWebsiteURL & "','" & _ApplicationUpdateURL & "'," & _ApplicationTypeID & "," & _IsDeleted & ")"
             Else
                 ' The key is set to itself and matched in the WHERE. The WHERE has no IsDeleted
                 ' test, so a flagged row can be rewritten, flag included.
-                SQL = "UPDATE [ST_UP_Application] SET ApplicationAutoID='" & _ApplicationAutoID & "',ApplicationTitle='" & _ApplicationTitle & "',ApplicationID='" & _ApplicationID & "',ApplicationDescription='" & _ApplicationDescription & "',ApplicationKey='" & _ApplicationKey & "',ApplicationVersion='" & _ApplicationVersion & "',ApplicationReleaseDate='" & Format(_ApplicationReleaseDate, "dd-MMM-yyyy HH:mm:ss") & "',SupportTelephone='" & _SupportTelephone & "',SupportEMail='" & _SupportEMail & "',SupportURL='" & _SupportURL & "',ApplicationWebsiteURL='" & _ApplicationWebsiteURL & "',ApplicationUpdateURL='" & _ApplicationUpdateURL & "',ApplicationTypeID=" & _ApplicationTypeID & ",IsDeleted=" & _IsDeleted & " WHERE ApplicationAutoID = '" & _ApplicationAutoID & "'"
+                SQL = "UPDATE [ST_UP_Application] SET ApplicationAutoID='" & _ApplicationAutoID & "',ApplicationTitle='" & _ApplicationTitle & "',ApplicationID='" & _ApplicationID & "',ApplicationDescription='" & _ApplicationDescription & "',ApplicationKey='" & _ApplicationKey & "',ApplicationVersion='" & _ApplicationVersion & "',ApplicationReleaseDate='" & _ApplicationReleaseDate.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',SupportTelephone='" & _SupportTelephone & "',SupportEMail='" & _SupportEMail & "',SupportURL='" & _SupportURL & "',ApplicationWebsiteURL='" & _ApplicationWebsiteURL & "',ApplicationUpdateURL='" & _ApplicationUpdateURL & "',ApplicationTypeID=" & _ApplicationTypeID & ",IsDeleted=" & _IsDeleted & " WHERE ApplicationAutoID = '" & _ApplicationAutoID & "'"
             End If
 
             ' Errors go to ShowError and are not rethrown, so the caller cannot tell a failed save
