@@ -148,7 +148,7 @@ Public Class UP_UserAccessRights
             sData = "DELETE FROM ST_UP_UserAccessRights WHERE UserAutoID='" & Replace(DestinationUserAutoID, "'", "''") & "' AND ApplicationAutoID='" & _ApplicationAutoID & "' AND IsDeleted=0"
             DB.Execute(sData)
             sData = "SELECT * FROM ST_UP_UserAccessRights WHERE UserAutoID='" & Replace(SourceUserAutoID, "'", "''") & "' AND ApplicationAutoID='" & _ApplicationAutoID & "' AND IsDeleted=0"
-            Dim dRead As OleDbDataReader = DB.LoadDataReader(sData)
+            Using dRead As OleDbDataReader = DB.LoadDataReader(sData)
             Dim sbData As New StringBuilder
             While dRead.Read
                 SetValues(dRead)
@@ -159,6 +159,7 @@ Public Class UP_UserAccessRights
             End While
             bResult = True
             dRead.Close()
+            End Using
         Catch ex As Exception
             ShowError(Err)
         End Try
