@@ -48,6 +48,14 @@ Public Class WebCam
         End Select
     End Sub
 
+    Private Sub WebCam_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        Try
+            Me.tmrClick.Enabled = False
+            If MyWebCam IsNot Nothing Then MyWebCam.Disconnect() : MyWebCam.Dispose() : MyWebCam = Nothing
+        Catch ex As Exception
+        End Try
+    End Sub
+
     Private Sub tmrClick_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrClick.Tick
         Try
             ClickCounter -= 1
@@ -58,6 +66,7 @@ Public Class WebCam
                 Me.cmdCapture.Text = Nothing
                 Application.DoEvents()
                 Me.tmrClick.Enabled = False
+                ClickCounter = 4
                 Call ClickPhoto()
             End If
         Catch ex As Exception
@@ -73,7 +82,7 @@ Public Class WebCam
             _Image = MyWebCam.GetImage
             ' VB treats an empty string as equal to Nothing, so an empty name also skips saving.
             If _FileName <> Nothing Then MyWebCam.Save(_FileName)
-            MyWebCam.Disconnect() : MyWebCam.Dispose()
+            MyWebCam.Disconnect() : MyWebCam.Dispose() : MyWebCam = Nothing
             Me.Close()
         Catch ex As Exception
         End Try
