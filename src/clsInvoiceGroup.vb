@@ -196,6 +196,7 @@ Public Class clsInvoiceGroup
     ''' </summary>
     Public Sub Update()
 
+        Dim bIsNew As Boolean = False
         Try
 
             ' The apostrophe swap runs before the SQL is built. Saved text therefore stores "´" in
@@ -207,9 +208,10 @@ Public Class clsInvoiceGroup
 
             Dim sSQL As String = Nothing
             If _InvoiceGroupAutoID = Nothing Then
-                ' The new key is kept on the object, so a second Update call takes the UPDATE
-                ' branch and does not insert a duplicate row.
+                ' After a successful insert the new key is kept on the object, so a second Update
+                ' call takes the UPDATE branch and does not insert a duplicate row.
                 _InvoiceGroupAutoID = Guid.NewGuid.ToString
+                bIsNew = True
                 ' InvoiceGroupID is neither inserted nor updated by this class. Dates are written
                 ' as day, abbreviated month name and four-digit year plus 24-hour time, and the
                 ' month name follows the current culture.
@@ -219,7 +221,7 @@ Public Class clsInvoiceGroup
                 & "" & _InvoiceTempletID & "," _
                 & "" & _InvoiceStartNumber & "," _
                 & "" & _InvoiceNumberFormat & "," _
-                & "'" & Format(_InvoiceStartDate, "dd-MMM-yyyy HH:mm:ss") & "'," _
+                & "'" & _InvoiceStartDate.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," _
                 & "'" & _InvoicePrefix & "'," _
                 & "" & _InvoiceResetTypeID & "," _
                 & "" & _IsDeleted & ")"
@@ -232,16 +234,17 @@ Public Class clsInvoiceGroup
                 & "InvoiceTempletID=" & _InvoiceTempletID & "," _
                 & "InvoiceStartNumber=" & _InvoiceStartNumber & "," _
                 & "InvoiceNumberFormat=" & _InvoiceNumberFormat & "," _
-                & "InvoiceStartDate='" & Format(_InvoiceStartDate, "dd-MMM-yyyy HH:mm:ss") & "'," _
+                & "InvoiceStartDate='" & _InvoiceStartDate.ToString("dd-MMM-yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'," _
                 & "InvoicePrefix='" & _InvoicePrefix & "'," _
                 & "InvoiceResetTypeID=" & _InvoiceResetTypeID & "," _
                 & "IsDeleted=" & _IsDeleted & " WHERE InvoiceGroupAutoID = '" & _InvoiceGroupAutoID & "'"
             End If
-            ' Errors are reported through ShowError only, so the caller cannot tell whether the
-            ' save happened.
-            DLLObjects.DB.Execute(sSQL)
+            ' DB.Execute shows a database error itself and returns 0; the error goes on to the
+            ' caller, so a failed save is not reported as done.
+            If DLLObjects.DB.Execute(sSQL) = 0 Then Throw New DataException("'" & _InvoiceGroupTitle & "' was not saved.")
         Catch ex As Exception
-            ShowError(Err())
+            If bIsNew Then _InvoiceGroupAutoID = Nothing
+            Throw
         End Try
 
     End Sub
