@@ -185,6 +185,7 @@ Public Class clsPrinterSettings
     End Sub
 
     Public Sub Update()
+        Dim _IsNewRow As Boolean = False
         Try
             ' VB treats "" as equal to Nothing, so empty strings skip the replace.
             If _PrinterSettingsAutoID <> Nothing Then _PrinterSettingsAutoID = _PrinterSettingsAutoID.ToString.Replace("'", "´")
@@ -195,9 +196,10 @@ Public Class clsPrinterSettings
 
             Dim Query As String = Nothing
             ' An empty ID also counts as new. The generated GUID stays in the field, so calling
-            ' Update again updates that same row.
+            ' Update again updates that same row; if the INSERT fails the ID is cleared again.
             If _PrinterSettingsAutoID = Nothing Then
                 'Generate a unique ID and Perform a INVALID Entry
+                _IsNewRow = True
                 _PrinterSettingsAutoID = Guid.NewGuid.ToString
                 Query = "INSERT INTO [ST_PrinterSettings](PrinterSettingsAutoID,SeparatorID,ReferenceGroupID,PrinterTitle,PrintParameters,IsPortPrinting,Narration,IsSkipPrinting,IsSystemDefined,MachineID,IsDeleted) " & _
                 "VALUES('" & _PrinterSettingsAutoID & "'," & (_SeparatorID) & "," & (_ReferenceGroupID) & ",'" & (_PrinterTitle) & "','" & (_PrintParameters) & "'," & (_IsPortPrinting) & ",'" & (_Narration) & "'," & (_IsSkipPrinting) & "," & (_IsSystemDefined) & ",'" & (_MachineID) & "'," & (_IsDeleted) & ")"
@@ -206,8 +208,9 @@ Public Class clsPrinterSettings
                 "PrinterSettingsAutoID='" & _PrinterSettingsAutoID & "',SeparatorID=" & (_SeparatorID) & ",ReferenceGroupID=" & (_ReferenceGroupID) & ",PrinterTitle='" & (_PrinterTitle) & "',PrintParameters='" & (_PrintParameters) & "',IsPortPrinting=" & (_IsPortPrinting) & ",Narration='" & (_Narration) & "',IsSkipPrinting=" & (_IsSkipPrinting) & ",IsSystemDefined=" & (_IsSystemDefined) & ",MachineID='" & (_MachineID) & "',IsDeleted=" & (_IsDeleted) & " " & _
                 "WHERE PrinterSettingsAutoID = '" & _PrinterSettingsAutoID & "'"
             End If
-            DB.Execute(Query)
+            If DB.Execute(Query) = 0 And _IsNewRow Then _PrinterSettingsAutoID = Nothing
         Catch ex As Exception
+            If _IsNewRow Then _PrinterSettingsAutoID = Nothing
             ShowError(Err)
         End Try
     End Sub
