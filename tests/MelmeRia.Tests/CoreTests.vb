@@ -8,6 +8,8 @@ Public Class CoreTests
         Assert.Equal("Ninety Nine and Five Paisa Only", Words.GetNumberToWordAmount(99.049))
         Assert.Equal("One Lac Five Thousand Only", Words.GetNumberToWordAmount(105000))
         Assert.Equal("Two Crores Fifty Lacs Only", Words.GetNumberToWordAmount(25000000))
+        Assert.Equal("Twenty One Lacs Forty Five Only", Words.GetNumberToWordAmount(2100045))
+        InCommaCulture(Sub() Assert.Equal("One Thousand Two Hundred Thirty Four and Fifty Paisa Only", Words.GetNumberToWordAmount(1234.5)))
     End Sub
 
     <Fact>
@@ -17,6 +19,7 @@ Public Class CoreTests
         Assert.Equal("शंभर रुपये फक्त", Words.GetNumberToWordAmount(100))
         Assert.Equal("एकशे पाच रुपये आणि पंचवीस पैशे फक्त", Words.GetNumberToWordAmount(105.25))
         Assert.Equal("एक लाख बावीस हजार रुपये आणि पन्नास पैशे फक्त", Words.GetNumberToWordAmount(122000.5))
+        InCommaCulture(Sub() Assert.Equal("एकशे पाच रुपये आणि पंचवीस पैशे फक्त", Words.GetNumberToWordAmount(105.25)))
     End Sub
 
     <Fact>

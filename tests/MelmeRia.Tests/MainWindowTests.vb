@@ -21,6 +21,27 @@ Public Class MainWindowTests
         Dim Edit As New ManagePackage(DB.LoadParameterTable("SELECT PackageAutoID FROM ST_Packages WHERE PackageTitle=?", "Gold Plan").Rows(0)(0).ToString)
         Edit.Show()
         Assert.Equal(2, CInt(Edit.cmbValidityUnit.SelectedValue))
+        Edit.Close()
+        ' A price with paise is saved under a decimal comma too, and a search with a LIKE wildcard
+        ' in it finds the package.
+        Dim Found As String = Nothing
+        OpenScreen(Of ManagePackage)("lblPackages", Sub(f)
+                                                  f.txtPackageTitle.Text = "Silver 50% Plan"
+                                                  f.txtUnitPrice.Text = "1000.5"
+                                                  f.txtValidityDays.Text = "1"
+                                                  InCommaCulture(Sub() Raise(f, "UpdateData"))
+                                              End Sub)
+        Assert.Equal("1000.5", Rows("SELECT UnitPrice FROM ST_Packages WHERE PackageTitle='Silver 50% Plan'"))
+        OpenScreen(Of ManagePackage)("lblPackages", Sub(f)
+                                                  f.txtSearchPackage.Text = "50% Plan"
+                                                  f.Activate()
+                                                  f.txtSearchPackage.Focus()
+                                                  Application.DoEvents()
+                                                  Assert.True(f.txtSearchPackage.Focused, "focus")
+                                                  Press(f, Keys.Enter)
+                                                  Found = f.txtPackageTitle.Text
+                                              End Sub)
+        Assert.Equal("Silver 50% Plan", Found)
         Assert.Equal("", Errors())
     End Sub
 
@@ -51,6 +72,17 @@ Public Class MainWindowTests
                                                  End Sub)
         End Using
         Assert.Equal("765.50 500 X 1 100 X 2 50 X 1 10 X 1 5 X 1", Change)
+        ' 4.1 - 1.1 is a hair below 3 as a Double; the change is still 2 + 1.
+        Using New Answer(Of NumericInputBox)(Sub(f)
+                                                 f.txtNote.Text = "1.1"
+                                                 Click(f.lblSelect)
+                                             End Sub)
+            OpenScreen(Of CashDrawer)("lblCashDrawer", Sub(f)
+                                                     f.txtCashTender.Text = "4.1"
+                                                     Change = f.lblReturnAmount.Text & " " & f.lblR2.Text & " " & f.lblR1.Text
+                                                 End Sub)
+        End Using
+        Assert.Equal("3.00 2 X 1 1 X 1", Change)
         Assert.Equal("", Errors())
     End Sub
 
@@ -75,6 +107,20 @@ Public Class MainWindowTests
         Assert.Equal({"CS/", 200, 1, 1}, Saved.Rows(0).ItemArray)
         Assert.Equal(1, Saved.Rows.Count)
         Assert.Contains("Updated Successfully", String.Join("|", Messages))
+        Assert.Equal("", Errors())
+        ' Groups that reset on a date each show, and save, their own date.
+        DB.Execute("INSERT INTO ST_InvoiceGroup (InvoiceGroupAutoID, InvoiceGroupTitle, InvoiceTempletID, InvoiceStartNumber, InvoiceResetTypeID, InvoiceStartDate, IsDeleted) VALUES ('G1', 'Alpha', 1, 1, 4, '2030-04-01 00:00:00', 0), ('G2', 'Beta', 1, 1, 4, '2031-01-15 00:00:00', 0)")
+        Dim Shown As New List(Of Date)
+        OpenScreen(Of ManageInvoiceGroup)("lblInvoiceGroups", Sub(f)
+                                                            For Each Title As String In {"Beta", "Alpha", "Beta"}
+                                                                f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("colResultTitle").Value) = Title).Cells("colResultTitle")
+                                                                Raise(f, "SetDataToControls")
+                                                                Shown.Add(f.dtpInvoiceStartDate.Value.Date)
+                                                            Next
+                                                            Raise(f, "UpdateData")
+                                                        End Sub)
+        Assert.Equal({#1/15/2031#, #4/1/2030#, #1/15/2031#}, Shown)
+        Assert.Equal(#1/15/2031#, CDate(Rows("SELECT InvoiceStartDate FROM ST_InvoiceGroup WHERE InvoiceGroupAutoID='G2'")).Date)
         Assert.Equal("", Errors())
     End Sub
 
@@ -102,16 +148,22 @@ Public Class MainWindowTests
     Public Sub PrinterSettingsShowAReopenedPortAndFreeThePrinterAfterDoNotPrint()
         Start()
         DB.Execute("INSERT INTO ST_PrinterSettings (PrinterSettingsAutoID, SeparatorID, ReferenceGroupID, PrinterTitle, IsPortPrinting, MachineID) VALUES ('PS1', 2024, 1, 'LPT1', 1, '" & License.Info.LocalMACAddress & "')")
+        DB.Execute("INSERT INTO ST_PrinterSettings (PrinterSettingsAutoID, SeparatorID, ReferenceGroupID, PrinterTitle, IsSkipPrinting, IsPortPrinting, MachineID) VALUES ('PS0', 2024, 9999, 'X', 1, 0, '" & License.Info.LocalMACAddress & "')")
         Dim Shown As New List(Of Boolean)
         OpenScreen(Of PrinterSetting)("lblPrinterSettings", Sub(f)
-                                                          Raise(f, "SetDataToControls")
+                                                          ' A port setting opened after a skipped one still shows its port.
+                                                          For Each Setting As String In {"PS0", "PS1"}
+                                                              f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("colPrinterSettingsAutoID").Value) = Setting).Cells("colTitle")
+                                                              Raise(f, "SetDataToControls")
+                                                          Next
+                                                          Shown.Add(f.chkIsPortPrinting.Checked)
                                                           Shown.Add(f.txtPrinterTitle.Visible)
                                                           Click(f.chkIsSkipPrinting)
                                                           Shown.Add(f.lblPrinterName.Enabled)
                                                           Raise(f, "AddNew")
                                                           Shown.Add(f.lblPrinterName.Enabled AndAlso f.chkIsPortPrinting.Enabled)
                                                       End Sub)
-        Assert.Equal({True, False, True}, Shown)
+        Assert.Equal({True, True, False, True}, Shown)
         Assert.Equal("", Errors())
     End Sub
 

@@ -125,6 +125,17 @@ Public Module Program
         End Try
     End Sub
 
+    ''' <summary>Runs Work under a culture that writes decimals with a comma.</summary>
+    Public Sub InCommaCulture(ByVal Work As Action)
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Work()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
     ''' <summary>A form's handler, called as its control's event would.</summary>
     Public Sub Raise(ByVal Target As Object, ByVal Handler As String, Optional ByVal e As EventArgs = Nothing)
         Target.GetType.GetMethod(Handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(Target, New Object() {Nothing, If(e, EventArgs.Empty)})

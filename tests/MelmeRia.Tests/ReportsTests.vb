@@ -80,8 +80,9 @@ Public Class ReportsTests
         Members()
         DB.Execute("INSERT INTO ST_ReceiptH (ReceiptHeadAutoID, ReceiptHeadID, ReceiptTitle, DisplayOrder) VALUES ('H1', 1, 'Fees', 2), ('H2', 2, 'Locker', 1)")
         Dim Day As String = Format(Today, "yyyy-MM-dd 10:30:00")
+        ' A2 is taken in the day's last minute.
         DB.Execute("INSERT INTO ST_Receipt (ReceiptAutoID, BatchAutoID, ReferenceAutoID, ReceiptHeadID, ReceiptDateTime, PayModeID, ReceiptNumber, ItemAmount, Narration) VALUES " &
-                   "('R1', 'B1', 'M1', 1, '" & Day & "', 1, 'A1', 500, ''), ('R2', 'B1', 'M1', 2, '" & Day & "', 1, 'A1', 100, ''), ('R3', 'B2', 'M2', 1, '" & Day & "', 4, 'A2', 250.5, 'June')")
+                   "('R1', 'B1', 'M1', 1, '" & Day & "', 1, 'A1', 500, ''), ('R2', 'B1', 'M1', 2, '" & Day & "', 1, 'A1', 100, ''), ('R3', 'B2', 'M2', 1, '" & Format(Today, "yyyy-MM-dd 23:59:30") & "', 4, 'A2', 250.5, 'June')")
         For Each Name As String In {"Receipts.CSV", "Receipts [ Fees ].CSV", "Receipts [ Bank ].CSV", "Receipt Head Summary.CSV", "Pay Mode Summary.CSV"}
             Forget(Name)
         Next

@@ -129,6 +129,14 @@ Public Class SlipTests
         Assert.Contains("""Opening Balance"",""0"","""",", Csv)
         Assert.Contains("""Reciept (+)"",""0"",""150.5"",", Csv)
         Assert.Contains("""Closing Balance"","""",""50.25"",", Csv)
+        ' From tomorrow on, today's vouchers make the opening balance.
+        Using New Answer(Of SelectMyDate)(Sub(f)
+                                              f.mcalenderDateSelection.SetDate(Date.Today.AddDays(1))
+                                              Click(f.lblSelect)
+                                          End Sub)
+            Form.GetType.GetMethod("ShowModifyDate", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, New Object() {Form.lblFromDate, EventArgs.Empty})
+        End Using
+        Assert.Equal("50.25", Form.lblOpeningBalanceAmount.Text)
     End Sub
 
     ''' <summary>Job 14 (item 13): the day book and the closing-balance statement keep paise.</summary>

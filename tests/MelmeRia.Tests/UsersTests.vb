@@ -74,6 +74,21 @@ Public Class UsersTests
         Assert.Equal("1A2B 6699 B-1 R-9", Loaded)
         Assert.Equal(CurrentUser.UserInfoAutoID & " 1A2B 6699 B-1 R-9 True", Rows("SELECT ReferenceAutoID, RFIDH, RFIDD, Barcode, ReferenceNumber, IsDeleted FROM ST_UP_AccessID"))
         Assert.Equal("", Errors())
+        ' A record without a template, loaded after one with a template, is saved without it.
+        Dim Fingered As New AccessID20 With {.ReferenceAutoID = "U1", .BiometricNumber = New Byte() {1, 2, 3}}
+        Fingered.Update()
+        Dim Plain As New AccessID20 With {.ReferenceAutoID = "U2"}
+        ' Its first insert fails (the table is away); saved again, the record is there.
+        DB.Execute("ALTER TABLE ST_UP_AccessID RENAME TO ST_UP_AccessID_Away")
+        Plain.Update()
+        DB.Execute("ALTER TABLE ST_UP_AccessID_Away RENAME TO ST_UP_AccessID")
+        Plain.Update()
+        Dim Reader As New AccessID20
+        Reader.Load("U1", AccessID20.FilterType.REFERENCE)
+        Reader.Load("U2", AccessID20.FilterType.REFERENCE)
+        Reader.Barcode = "B-2"
+        Reader.Update()
+        Assert.Equal("U2 B-2 ", Rows("SELECT ReferenceAutoID, Barcode, BiometricNumber FROM ST_UP_AccessID WHERE ReferenceAutoID='U2'"))
     End Sub
 
     <Fact>
@@ -120,6 +135,8 @@ Public Class UsersTests
     <Fact>
     Public Sub TheApplicationInfoIsShownAndSaved()
         Start()
+        ' A release date left empty in the table loads as today and keeps the other fields.
+        DB.Execute("UPDATE ST_UP_Application SET ApplicationReleaseDate='', SupportTelephone='020 5555'")
         Dim Shown As String = Nothing
         OpenTool(Of Applications)("lblApplication", Sub(f)
                                                         Shown = f.txtApplicationTitle.Text & " " & f.txtApplicationID.Text & " " & f.txtApplicationVersion.Text
@@ -128,7 +145,7 @@ Public Class UsersTests
                                                         Click(f.lblSave)
                                                     End Sub)
         Assert.Equal("MelmeRia MELM 1.0", Shown)
-        Assert.Equal("MelmeRia MELM 1.1 help@melmeria.test", Rows("SELECT ApplicationTitle, ApplicationID, ApplicationVersion, SupportEMail FROM ST_UP_Application"))
+        Assert.Equal("MelmeRia MELM 1.1 help@melmeria.test 020 5555", Rows("SELECT ApplicationTitle, ApplicationID, ApplicationVersion, SupportEMail, SupportTelephone FROM ST_UP_Application"))
         Assert.Equal("", Errors())
     End Sub
 
