@@ -258,18 +258,18 @@ Public Class DB30
                     CSVString.Append(vbCrLf & Chr(34))
                 End If
 
-                Dim DrFirstRow As String = Nothing
+                Dim CellText As String = Nothing
                 ''Add Coloumns One By One For Each Rows
                 For Each DataR As DataRow In _DataTable.Rows
                     For Each DataCol As DataColumn In _DataTable.Columns
                         If DataCol.DataType.ToString.ToUpper = "System.DateTime".ToUpper And AutoFormat = True Then
-                            DrFirstRow = Format(DataR(DataCol), "dd MMM yyyy")
-                            DrFirstRow = System.Text.RegularExpressions.Regex.Replace(DrFirstRow, "[^A-Za-z0-9\-/]", " ")
-                            CSVString.Append(DrFirstRow + ",")
+                            CellText = Format(DataR(DataCol), "dd MMM yyyy")
+                            CellText = System.Text.RegularExpressions.Regex.Replace(CellText, "[^A-Za-z0-9\-/]", " ")
+                            CSVString.Append(CellText + ",")
                         Else
-                            DrFirstRow = DataR(DataCol).ToString.Trim
-                            DrFirstRow = System.Text.RegularExpressions.Regex.Replace(DrFirstRow, "[^A-Za-z0-9\-/]", " ")
-                            CSVString.Append(DrFirstRow + ",")
+                            CellText = DataR(DataCol).ToString.Trim
+                            CellText = System.Text.RegularExpressions.Regex.Replace(CellText, "[^A-Za-z0-9\-/]", " ")
+                            CSVString.Append(CellText + ",")
                         End If
                     Next
                     CSVString.Remove(CSVString.Length - 1, 1)
@@ -308,7 +308,7 @@ Public Class DB30
         End Try
     End Sub
     Public Function CheckUnique(ByVal TableName As String, ByVal PrimaryKey As String, ByVal PrimaryKeyValue As String, ByVal CheckField As String, ByVal CheckValue As Object, Optional ByVal Condition As String = Nothing) As Boolean
-        Dim IsUnique As Boolean = False
+        Dim IsDuplicate As Boolean = False
         Try
             Dim MySQL As String = Nothing
             MySQL = "SELECT COUNT(" & PrimaryKey & ") AS MyCount FROM " & TableName & " WHERE " & CheckField & "=? AND " & PrimaryKey & "<>? AND (IsDeleted=0)"
@@ -318,13 +318,13 @@ Public Class DB30
             Dim MyCountTable As DataTable = LoadParameterTable(MySQL, CheckValue, PrimaryKeyValue & "")
             If MyCountTable.Rows.Count > 0 Then
                 If Val(MyCountTable.Rows(0)("MyCount").ToString) > 0 Then
-                    IsUnique = True
+                    IsDuplicate = True
                 End If
             End If
         Catch ex As Exception
             ShowError(Err)
         End Try
-        Return IsUnique
+        Return IsDuplicate
     End Function
     ''' <summary>
     ''' Encapsulate Condition with bracket for Multiple OR Condition
@@ -334,20 +334,20 @@ Public Class DB30
     ''' <param name="PrimaryKeyValue">Primary Value Try to add.  </param>
     ''' <param name="Condition">Condition of Check based on Single other Fields.</param>
     Public Function CheckUnique(ByVal TableName As String, ByVal PrimaryKey As String, ByVal PrimaryKeyValue As String, ByVal Condition As String) As Boolean
-        Dim IsUnique As Boolean = False
+        Dim IsDuplicate As Boolean = False
         Try
             Dim MySQL As String = Nothing
             MySQL = "SELECT COUNT(" & PrimaryKey & ") AS MyCount FROM " & TableName & " WHERE " & PrimaryKey & "<>? AND (IsDeleted=0) AND (" & Condition & ")"
             Dim MyCountTable As DataTable = LoadParameterTable(MySQL, PrimaryKeyValue & "")
             If MyCountTable.Rows.Count > 0 Then
                 If Val(MyCountTable.Rows(0)("MyCount").ToString) > 0 Then
-                    IsUnique = True
+                    IsDuplicate = True
                 End If
             End If
         Catch ex As Exception
             ShowError(Err)
         End Try
-        Return IsUnique
+        Return IsDuplicate
     End Function
     Public Function CheckDuplicateTitle(ByVal TitleString As String, ByVal TableName As String, ByVal ColumnName As String, ByVal PrimaryKeyColumnName As String, ByVal PrimaryKeyValue As String) As Boolean
         Try

@@ -125,13 +125,13 @@ Public Class ManageReceipts
     Private Sub KeyOperations(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         Try
             Dim MyControl As Boolean = e.Control
-            Dim MyAlt As Boolean = e.Shift
-            Dim MyControlAlt As Boolean = False
-            If MyControl = True And MyAlt = True Then MyControlAlt = True
+            Dim MyShift As Boolean = e.Shift
+            Dim MyControlShift As Boolean = False
+            If MyControl = True And MyShift = True Then MyControlShift = True
             Select Case e.KeyCode
                 Case Keys.Q And e.Modifiers = Keys.Control
                     Me.Close()
-                Case Keys.F12 And MyControlAlt = True
+                Case Keys.F12 And MyControlShift = True
                     If _BatchAutoID = Nothing Then
                         Exit Sub
                     Else

@@ -254,13 +254,13 @@ Public Class Messenger20
     ''' <summary>
     ''' WithEvents lets MyGSMDataReceived handle DataReceived through its Handles clause.
     ''' </summary>
-    Private WithEvents MySerailport As SerialPort
+    Private WithEvents MySerialPort As SerialPort
     Private bSerialPortInitilized As Boolean = False
     ''' <summary>
     ''' Nothing in this class calls Set, so after the initial signalled state each WaitOne just
     ''' waits out its timeout and acts as a pause.
     ''' </summary>
-    Private ThreadPrint As New AutoResetEvent(True)
+    Private Pause As New AutoResetEvent(True)
     Private _Responce As String = Nothing
     Private _SendFailed As Boolean = False
 
@@ -283,8 +283,8 @@ Public Class Messenger20
             ' returns False.
             If ModemComPort.ToUpper = "AUTO" Then ModemComPort = GetCOMPortName("PC UI Interface")
 
-            MySerailport = New SerialPort()
-            With MySerailport
+            MySerialPort = New SerialPort()
+            With MySerialPort
                 .PortName = ModemComPort 'Indian GSM Modem
                 .BaudRate = 9600
                 .Parity = Parity.None
@@ -295,7 +295,7 @@ Public Class Messenger20
                 .RtsEnable = True
                 .NewLine = vbCrLf
             End With
-            MySerailport.Open()
+            MySerialPort.Open()
             ATCommand("AT")
             ATCommand("ATE0")
             ' Text mode must be set before AT+CMGS, because SendModemSMS sends the body as
@@ -345,27 +345,27 @@ Public Class Messenger20
         _Responce = Nothing
         ' Both buffers are cleared first so a stale reply from an earlier command cannot end
         ' the wait for this one.
-        MySerailport.DiscardOutBuffer()
-        MySerailport.DiscardInBuffer()
-        MySerailport.Write(MyCommand)
+        MySerialPort.DiscardOutBuffer()
+        MySerialPort.DiscardInBuffer()
+        MySerialPort.Write(MyCommand)
         If WaitForResponce = True Then
             ' There is no timeout here; the wait ends only when MyGSMDataReceived stores some
             ' text, and the first chunk, even part of a reply, ends it. DoEvents keeps the
             ' form responsive in the meantime.
             While _Responce = Nothing
-                ThreadPrint.WaitOne(100)
+                Pause.WaitOne(100)
                 Application.DoEvents()
             End While
         Else
-            ThreadPrint.WaitOne(200)
+            Pause.WaitOne(200)
         End If
         _Responce = Nothing
     End Sub
-    Private Sub MyGSMDataReceived(ByVal sender As Object, ByVal e As Ports.SerialDataReceivedEventArgs) Handles MySerailport.DataReceived
-        Dim MySerailportTemp = CType(sender, SerialPort)
+    Private Sub MyGSMDataReceived(ByVal sender As Object, ByVal e As Ports.SerialDataReceivedEventArgs) Handles MySerialPort.DataReceived
+        Dim MySerialPortTemp = CType(sender, SerialPort)
         ' Runs on a serial port worker thread; ReadExisting returns whatever has arrived so
         ' far.
-        _Responce = MySerailportTemp.ReadExisting()
+        _Responce = MySerialPortTemp.ReadExisting()
     End Sub
 
 #End Region
@@ -409,7 +409,7 @@ Public Class Messenger20
 
     Private Sub SendModemSMS(ByVal MobileNumber As String, ByVal MessegeString As String)
         Try
-            If MySerailport.IsOpen Then
+            If MySerialPort.IsOpen Then
                 ATCommand("AT")
                 ' In text mode the modem answers with a ">" prompt, and that reply ends the
                 ' wait before the body is sent.
@@ -539,10 +539,10 @@ Public Class Messenger20
     End Function
 
     Public Sub Dispose()
-        If MySerailport Is Nothing Then Exit Sub
+        If MySerialPort Is Nothing Then Exit Sub
         Try
-            MySerailport.Close()
-            MySerailport.Dispose()
+            MySerialPort.Close()
+            MySerialPort.Dispose()
         Catch ex As Exception
             ShowMessage(MessageIconType.ErrorMessage, "Messenger20.Dispose: " & Err.Description, "RalbeVel Messenger 2.0", True, False)
         End Try

@@ -67,8 +67,8 @@ Public Module RalbeVel20Functions
     Public Sub CheckLoginConfig()
         Try
             Dim SR As StreamReader
-            Dim CurDir As String = AppDomain.CurrentDomain.BaseDirectory
-            SR = New StreamReader(CurDir & "LOGIN.CONFIG")
+            Dim BaseDir As String = AppDomain.CurrentDomain.BaseDirectory
+            SR = New StreamReader(BaseDir & "LOGIN.CONFIG")
             Dim FileContent() As String = SR.ReadToEnd.Split(Chr(126))
             SR.Close()
             MyLoginConfig.IsConfigured = True

@@ -41,11 +41,11 @@ Public Class RalbeVelFrameWorkManagementStudio
   ''' Forms are picked by the clicked label's Name string, so renaming a label in the designer
   ''' silently breaks its case here; an unmatched name shows an empty plain Form.
   ''' </summary>
-  Private Sub LoadFroms(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblQuery.Click, lblReports.Click, lblLoadSkin.Click, lblApplication.Click, lblAccessRights.Click, lblUserPortfolio.Click
+  Private Sub LoadForms(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblQuery.Click, lblReports.Click, lblLoadSkin.Click, lblApplication.Click, lblAccessRights.Click, lblUserPortfolio.Click
     Try
-      Dim clickevent As Label = DirectCast(sender, Label)
+      Dim ClickedLabel As Label = DirectCast(sender, Label)
       Dim frm As New Form
-      Select Case clickevent.Name
+      Select Case ClickedLabel.Name
         Case "lblQuery" : frm = New ManageSqlQuery()
         Case "lblReports" : frm = New ManageReports()
         Case "lblLoadSkin" : frm = New SkinSettings()
@@ -79,11 +79,11 @@ Public Class RalbeVelFrameWorkManagementStudio
       ' The clipboard is cleared before the count is asked, so cancelling or entering zero still
       ' leaves it empty.
       Clipboard.Clear()
-      Dim nibWidth As New NumericInputBox("Number of GUIDs", 1, Nothing)
-      nibWidth.ShowDialog()
-      If nibWidth.GetResults.ReturnType = MyReturnType.SELECT_CLOSE Then
-        If nibWidth.GetResults.ReturnValue <= 0 Then Exit Sub
-        For i As Integer = 1 To CInt(nibWidth.GetResults.ReturnValue)
+      Dim GuidCountBox As New NumericInputBox("Number of GUIDs", 1, Nothing)
+      GuidCountBox.ShowDialog()
+      If GuidCountBox.GetResults.ReturnType = MyReturnType.SELECT_CLOSE Then
+        If GuidCountBox.GetResults.ReturnValue <= 0 Then Exit Sub
+        For i As Integer = 1 To CInt(GuidCountBox.GetResults.ReturnValue)
           ' Each GUID is prefixed with a newline, and the Trim below strips the leading one; a
           ' count of 3 gives three lines.
           strGUID &= vbNewLine & Guid.NewGuid().ToString
