@@ -84,7 +84,7 @@ Public Class ManageReceiptHeads
             _VoucherTypes = _AccountsLib.VoucherTypes.Clone
             ' Only voucher types with ValueColumn 1 or 3 are copied into the cloned table. The
             ' cloned table keeps the source schema but starts with no rows.
-            For Each LevelRow As DataRow In _AccountsLib.VoucherTypes.Select("ValueColumn IN(" & 1 & "," & 3 & ")")
+            For Each LevelRow As DataRow In _AccountsLib.VoucherTypes.Select("ValueColumn IN(" & AccountsLib.VoucherType.RECIEPT & "," & AccountsLib.VoucherType.CREDIT_VOUCHER & ")")
                 _VoucherTypes.ImportRow(LevelRow)
             Next
             ' The "None" row gives heads without a voucher type the value -1, which both the combo

@@ -192,15 +192,15 @@ Public Class PrinterSetting
         SeperatorData.Columns.Add("SeperatorValue", Type.GetType("System.Double"))
         row = SeperatorData.NewRow()
         row("SeperatorTitle") = "Reports"
-        row("SeperatorValue") = 2024
+        row("SeperatorValue") = clsPrinterSettings.PRINT_GROUP.REPORT
         SeperatorData.Rows.Add(row)
         row = SeperatorData.NewRow()
         row("SeperatorTitle") = "Counters"
-        row("SeperatorValue") = 2021
+        row("SeperatorValue") = clsPrinterSettings.PRINT_GROUP.COUNTER
         SeperatorData.Rows.Add(row)
         row = SeperatorData.NewRow()
         row("SeperatorTitle") = "Cash Counters"
-        row("SeperatorValue") = 2025
+        row("SeperatorValue") = clsPrinterSettings.PRINT_GROUP.CASH_COUNTER
         SeperatorData.Rows.Add(row)
         cmbSeparatorID.DataSource = SeperatorData
         cmbSeparatorID.DisplayMember = "SeperatorTitle"
@@ -300,7 +300,7 @@ Public Class PrinterSetting
             Type = Nothing
             If _PrinterSetting.SeparatorID = clsPrinterSettings.PRINT_GROUP.COUNTER Then
                 Type = "Printer Setting for ' Order Ticket " & cmbReferenceGroup.Text & " [" & lblMachinName.Text & "]' Updated Successfully"
-            ElseIf _PrinterSetting.SeparatorID = 2025 Then
+            ElseIf _PrinterSetting.SeparatorID = clsPrinterSettings.PRINT_GROUP.CASH_COUNTER Then
                 Type = "Printer Setting for ' Cash Counter " & cmbReferenceGroup.Text & " [" & lblMachinName.Text & "]' Updated Successfully"
             Else
                 Type = "Printer Setting for ' Reports " & cmbReferenceGroup.Text & " [" & lblMachinName.Text & "]' Updated Successfully"
@@ -398,10 +398,10 @@ Public Class PrinterSetting
                 Type = Nothing
                 ' Any group other than 2021 or 2025 is titled and looked up as Reports.
                 Dim dblValue As Double = Val(DR("SeparatorID").ToString)
-                If dblValue = 2021 Then
+                If dblValue = clsPrinterSettings.PRINT_GROUP.COUNTER Then
                     dtTitle = _Counters
                     Type = "Order Ticket"
-                ElseIf dblValue = 2025 Then
+                ElseIf dblValue = clsPrinterSettings.PRINT_GROUP.CASH_COUNTER Then
                     dtTitle = _CashCounters
                     Type = "Cash Counter"
                 Else

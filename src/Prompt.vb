@@ -76,7 +76,7 @@ Public Class Prompt
             SetDataToControl()
             ' 0 is Mode.AddNew. ReturnType stays CLOSE unless a save changes it to DATA_MODIFIED,
             ' which callers read through GetResults.
-            iMode = 0 'Mode.AddNew
+            iMode = Mode.AddNew
             _Result.ReturnType = MyReturnType.CLOSE
         Catch ex As Exception
             ShowError(Err)
@@ -203,7 +203,7 @@ Public Class Prompt
 
             txtPromptTag.Text = Nothing
             txtPromptTag.Focus()
-            iMode = 0 'Mode.AddNew
+            iMode = Mode.AddNew
             _Result.ReturnType = MyReturnType.DATA_MODIFIED
 
         Catch ex As Exception
@@ -257,7 +257,7 @@ Public Class Prompt
             txtPromptTag.Text = DataRow("PromptTag").ToString
             txtPromptTag.Focus()
             ' Edit mode holds until a save or a removal resets it to AddNew.
-            iMode = 1 'Mode.Edit        
+            iMode = Mode.Edit
         Catch ex As Exception
             ShowError(Err)
         End Try
@@ -317,7 +317,7 @@ Public Class Prompt
 
             MB = New MessageBox2(dataRow("PromptTag") & " removed", "Prompt", MessageBox2.MessageIcons.Help, False, 5, Nothing, False)
             MB.ShowDialog()
-            iMode = 0 'Mode.AddNew        
+            iMode = Mode.AddNew
 
         Catch ex As Exception
             ShowError(Err)

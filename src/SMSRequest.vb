@@ -205,11 +205,11 @@ Public Class SMSRequest
             _RecipientNumber = Nothing
             _MessageText = Nothing
             _ApplicationID = Nothing
-            _StatusID = 0
+            _StatusID = SMSRequestStatus.PENDING
             _ExpiryInterval = 60
             _ResponceString = Nothing
             _ScheduleDateTime = Nothing
-            _SenderInterfaceTypeID = 0
+            _SenderInterfaceTypeID = SenderInterfaceType.WEB
             _IsDeleted = False
 
         Catch ex As Exception
