@@ -72,9 +72,7 @@ Public Class DB30
                     _SQLConnection.Open()
                 End If
                 Dim MyCommand As New OleDbCommand(MySQL, _SQLConnection)
-                Dim MyDataReader As OleDbDataReader
-                MyDataReader = MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
-                Return MyDataReader
+                Return MyCommand.ExecuteReader(CommandBehavior.CloseConnection)
             Catch ex As Exception
                 Return Nothing
             End Try

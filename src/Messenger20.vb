@@ -55,13 +55,13 @@ Public Class EmailSetting10
             ' Comparing a string with Nothing is also true for an empty string, so "" selects
             ' the startup folder as well.
             If _BaseDirectoryPath = Nothing Then
-                _FileName = Application.StartupPath & "\Email.Config".ToString
+                _FileName = Application.StartupPath & "\Email.Config"
             Else
                 If Directory.Exists(_BaseDirectoryPath) = False Then _
                 Directory.CreateDirectory(_BaseDirectoryPath)
                 ' The base path is joined without a separator, so it must end with a
                 ' backslash: "C:\Data\" gives "C:\Data\Email.Config".
-                _FileName = _BaseDirectoryPath & "Email.Config".ToString
+                _FileName = _BaseDirectoryPath & "Email.Config"
             End If
             If Not File.Exists(_FileName) Then
                 ResetValues()
@@ -80,7 +80,7 @@ Public Class EmailSetting10
         Try
             Dim SText As String = Nothing
             Dim oReadStream As New StreamReader(_FileName)
-            SText = oReadStream.ReadToEnd.Trim.ToString
+            SText = oReadStream.ReadToEnd.Trim
             oReadStream.Close() : oReadStream = Nothing
 
             ' Update joins the values with a pipe, so no value may contain one; a pipe in the
@@ -172,11 +172,11 @@ Public Class SMSSetting10
     Sub New(Optional ByVal _BaseDirectoryPath As String = Nothing)
         Try
             If _BaseDirectoryPath = Nothing Then
-                _FileName = Application.StartupPath & "\SMS.Config".ToString
+                _FileName = Application.StartupPath & "\SMS.Config"
             Else
                 If Directory.Exists(_BaseDirectoryPath) = False Then _
                 Directory.CreateDirectory(_BaseDirectoryPath)
-                _FileName = _BaseDirectoryPath & "SMS.Config".ToString
+                _FileName = _BaseDirectoryPath & "SMS.Config"
             End If
             If Not File.Exists(_FileName) Then
                 ResetValues()
@@ -193,7 +193,7 @@ Public Class SMSSetting10
         Try
             Dim SText As String = Nothing
             Dim oReadStream As New StreamReader(_FileName)
-            SText = oReadStream.ReadToEnd.Trim.ToString
+            SText = oReadStream.ReadToEnd.Trim
             oReadStream.Close() : oReadStream = Nothing
             ' SMS.Config holds six fields; fewer makes a token lookup throw and restores the
             ' defaults.
@@ -521,7 +521,7 @@ Public Class Messenger20
                                 ' Interface (COM5)", InStr gives 20 and the compared text is
                                 ' "USB PC UI Interface".
                                 Dim iIndex As Integer = InStr(sCaption, " (COM")
-                                If sCaption.Substring(0, iIndex).Trim.ToString.Contains(sCompareString) Then
+                                If sCaption.Substring(0, iIndex).Trim.Contains(sCompareString) Then
                                     ' "(COM12)" loses its parentheses and "COM12" is returned.
                                     ReturnCOM = sCaption.Substring(sCaption.LastIndexOf("(COM")).Replace("(", String.Empty).Replace(")", String.Empty)
                                     Return ReturnCOM

@@ -60,7 +60,6 @@ Public Class Prompts20
     ''' must be a DataTable filter expression, since it is joined with AND.
     ''' </summary>
     Function GetPromptTable(ByVal PromptSeparator As Long, Optional ByVal Condition As String = Nothing, Optional ByVal SortBy As String = "PromptPriority", Optional ByVal SkipIgnoredRows As Boolean = False) As DataTable
-        Dim dtTable As DataTable = Nothing
         Dim sConditionQuery As String = "PromptSeparator=" & PromptSeparator & ""
         If Condition <> Nothing Then
             sConditionQuery = "PromptSeparator=" & PromptSeparator & " AND " & Condition
@@ -69,8 +68,7 @@ Public Class Prompts20
             sConditionQuery &= " AND IsIgnored=0"
         End If
 
-        dtTable = DB.FilterDataTable(_PromptTable, sConditionQuery, SortBy)
-        Return dtTable
+        Return DB.FilterDataTable(_PromptTable, sConditionQuery, SortBy)
     End Function
 
     ''' <summary>
