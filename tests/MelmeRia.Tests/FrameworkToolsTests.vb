@@ -1,4 +1,4 @@
-''' <summary>Jobs 22, 28-30 and 32-34: the framework tools of the management studio and the printer settings.</summary>
+''' <summary>The framework tools of the management studio and the printer settings.</summary>
 Public Class FrameworkToolsTests
     ''' <summary>Opens the management studio from the main window and clicks its label Tool; Respond gets the form of type T it opens, which is closed after.</summary>
     Private Sub Studio(Of T As Form)(ByVal Tool As Func(Of RalbeVelFrameWorkManagementStudio, Label), ByVal Respond As Action(Of T))

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 3: each screen of the main window, opened by clicking its label and doing its first job on
+''' Each screen of the main window, opened by clicking its label and doing its first job on
 ''' input the test makes (Database Backup and Synchronize Database: SqlServerToolsTests).
 ''' </summary>
 Public Class MainWindowTests

@@ -1,4 +1,4 @@
-''' <summary>Jobs 4, 6, 9, 10 and 13: members and staff, memberships, receipts, their print, accounts.</summary>
+''' <summary>Members and staff, memberships, receipts, their print, accounts.</summary>
 Public Class MembersTests
     Public Shared Function Value(ByVal SQL As String) As Object
         Return DB(SQL).Rows(0)(0)
@@ -88,7 +88,7 @@ Public Class MembersTests
         Assert.Contains("Updated Successfully.", Messages)
         Assert.Equal("1", Listed)
         Assert.Equal(True, Removed)
-        ' (The debit stays on the account after the removal: issue 5, item 3.)
+        ' (The debit stays on the account after the removal.)
         DB.Execute("UPDATE ST_Membership SET IsDeleted=0, ExpiryDateTime='2020-01-31 00:00:00'")
         Dim Expiring As New Membership("C1")
         Assert.Equal(2L, Value("SELECT MembershipStatusID FROM ST_Membership"))

@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 
 ''' <summary>
-''' Jobs 17 and 18: from ContactsManager Ctrl+M the Messenger sends SMS through a web gateway and
+''' From ContactsManager Ctrl+M the Messenger sends SMS through a web gateway and
 ''' e-mail through SMTP to receivers on 127.0.0.1, set up in the SMS and e-mail settings forms.
 ''' </summary>
 Public Class MessengerTests

@@ -1,4 +1,4 @@
-''' <summary>Jobs 7, 8, 11, 14 and 26: the screens reached from memberships, receipts and packages, and their CSV exports.</summary>
+''' <summary>The screens reached from memberships, receipts and packages, and their CSV exports.</summary>
 Public Class ReportsTests
     ''' <summary>The text of a CSV the program wrote into its Reports folder (deleted first by Forget), without quotes, lines joined by "|".</summary>
     Friend Shared Function Csv(ByVal Name As String) As String

@@ -1,4 +1,4 @@
-''' <summary>Jobs 27 and 35-36: the SQL Server tools (backup, table list and code generator, synchronize) on the stand-in.</summary>
+''' <summary>The SQL Server tools (backup, table list and code generator, synchronize) on the stand-in.</summary>
 Public Class SqlServerToolsTests
     <Fact>
     Public Sub BackupLeavesACopyOfTheDatabaseInTheChosenFolder()

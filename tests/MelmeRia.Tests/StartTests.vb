@@ -1,4 +1,4 @@
-''' <summary>Jobs 1-3: the start and licence, the login, the main window.</summary>
+''' <summary>The start and licence, the login, the main window.</summary>
 Public Class StartTests
     <Fact>
     Public Sub FirstStartWritesTheKeyAndAsksForARestartThenTheSecondStartGoesOn()

@@ -1,6 +1,6 @@
 Imports MelmeRia.Tests.MembersTests
 
-''' <summary>Jobs 21, 23, 25, 27, 31, 37 and 38: users and their access, change history, the management studio, application info, web camera, speech.</summary>
+''' <summary>Users and their access, change history, the management studio, application info, web camera, speech.</summary>
 Public Class UsersTests
     ''' <summary>Opens the management studio from the main window and clicks its tool Tool; Respond gets the form of type T it opens.</summary>
     Private Sub OpenTool(Of T As Form)(ByVal Tool As String, ByVal Respond As Action(Of T))

@@ -1,7 +1,7 @@
 Imports System.Reflection
 
-''' <summary>Slips that gave a wrong result in a job (issue 5), one test a job.</summary>
-Public Class SlipTests
+''' <summary>Results that a job once got wrong, one test a job.</summary>
+Public Class RegressionTests
     ''' <summary>Each test starts the program and adds a member (in a method of its own, so that the program's globals are first touched after the start).</summary>
     Public Sub New()
         Start()
@@ -26,7 +26,7 @@ Public Class SlipTests
         Return File.ReadAllText(Path.Combine(Folder, "Reports", Name))
     End Function
 
-    ''' <summary>Job 10 (items 1 and 8): English words fill varAmountInWords; each LOOP row keeps its last character.</summary>
+    ''' <summary>English words fill varAmountInWords; each LOOP row keeps its last character.</summary>
     <Fact>
     Public Sub APrintedReceiptHasItsWordsInTheirPlacesAndWholeRows()
         DB.Execute("INSERT INTO ST_ReceiptH (ReceiptHeadAutoID, ReceiptHeadID, ReceiptTitle, VoucherTypeID) VALUES ('h1', 1, 'Fees', 1), ('h2', 2, 'Locker', 1)")
@@ -46,7 +46,7 @@ Public Class SlipTests
         Assert.Contains("625.25</td></tr>" & vbLf & "<tr><td>2</td>", Html)
     End Sub
 
-    ''' <summary>Job 22 (item 2): a new access right gets the next ID and is saved.</summary>
+    ''' <summary>A new access right gets the next ID and is saved.</summary>
     <Fact>
     Public Sub ANewAccessRightIsSaved()
         Dim Form As New AccessRight()
@@ -58,7 +58,7 @@ Public Class SlipTests
         Assert.Equal("", Errors())
     End Sub
 
-    ''' <summary>Job 6 (items 3, 4, 5): a package chosen by Enter, its price kept in the editor, saved and removed again.</summary>
+    ''' <summary>A package chosen by Enter, its price kept in the editor, saved and removed again.</summary>
     <Fact>
     Public Sub AMembershipIsSoldAndRemovedWithItsDebit()
         DB.Execute("INSERT INTO ST_Packages (PackageAutoID, PackageTitle, Validity, DurationUnitID, UnitPrice, IsAvailable) VALUES ('p1', 'Gold', 1, 2, 1000, 1)")
@@ -81,7 +81,7 @@ Public Class SlipTests
         Assert.Equal("", Errors())
     End Sub
 
-    ''' <summary>Job 21 (items 9, 10): the rights search finds by title; Delete on a right not granted does not lower the count.</summary>
+    ''' <summary>The rights search finds by title; Delete on a right not granted does not lower the count.</summary>
     <Fact>
     Public Sub UserRightsAreSearchedAndCounted()
         Dim App As String = ApplicationInfo.ApplicationAutoID
@@ -99,7 +99,7 @@ Public Class SlipTests
         Assert.Equal("0 / 1", Form.lblResultCount.Text)
     End Sub
 
-    ''' <summary>Job 33 (item 11): the first prompt of an empty list is added with value 1.</summary>
+    ''' <summary>The first prompt of an empty list is added with value 1.</summary>
     <Fact>
     Public Sub TheFirstPromptOfAListIsAdded()
         Dim Form As New Prompt(2021, "Preparation Counters")
@@ -118,7 +118,7 @@ Public Class SlipTests
         Account.AddVoucher("m1", AccountsLib.VoucherType.DEBIT_VOUCHER, DB.GetDateTime(0), 100.25, "D1")
     End Sub
 
-    ''' <summary>Job 12 (items 12, 13): the ledger opens before the first day's vouchers and keeps paise.</summary>
+    ''' <summary>The ledger opens before the first day's vouchers and keeps paise.</summary>
     <Fact>
     Public Sub TheLedgerOpensBeforeTheFirstDayAndKeepsPaise()
         Vouchers()
@@ -139,7 +139,7 @@ Public Class SlipTests
         Assert.Equal("50.25", Form.lblOpeningBalanceAmount.Text)
     End Sub
 
-    ''' <summary>Job 14 (item 13): the day book and the closing-balance statement keep paise.</summary>
+    ''' <summary>The day book and the closing-balance statement keep paise.</summary>
     <Fact>
     Public Sub TheDayBookAndClosingBalanceStatementKeepPaise()
         Vouchers()
@@ -153,7 +153,7 @@ Public Class SlipTests
         Raise(Form, "ExportToExcel")
         Assert.Contains("50.25", Report("Closing Balance Statement .csv"))
     End Sub
-    ''' <summary>Item 6: a contact opened by its ID keeps what was loaded when the form shows.</summary>
+    ''' <summary>A contact opened by its ID keeps what was loaded when the form shows.</summary>
     <Fact>
     Public Sub AContactOpenedByItsIDKeepsItsData()
         Dim Form As New ContactsManager("m1")
@@ -161,7 +161,7 @@ Public Class SlipTests
         Assert.Equal("Asha Rao", Form.txtName.Text)
     End Sub
 
-    ''' <summary>Item 9: the duplicate-title check finds the title of another row.</summary>
+    ''' <summary>The duplicate-title check finds the title of another row.</summary>
     <Fact>
     Public Sub TheDuplicateTitleCheckFindsAnotherRowsTitle()
         Assert.True(DB.CheckDuplicateTitle("asha rao", "ST_ContactManager", "ContactTitle", "ContactManagerAutoID", "m2"))
