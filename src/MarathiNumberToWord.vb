@@ -44,22 +44,22 @@ Public Class MarathiNumberToWord
 
         Try
             Dim OrigNumToInt As Double
-            Dim MillionAmount As Long
+            Dim CroreAmount As Long
             Dim ThousandAmount As Long
             OrigNumToInt = Int(OrigNum)
-            'Get No's of Millions present in number
-            MillionAmount = Int(OrigNumToInt / 10000000)
-            'Get remains thousands after millions 
+            'Get No's of Crores present in number
+            CroreAmount = Int(OrigNumToInt / 10000000)
+            'Get remains after crores
             ThousandAmount = (OrigNumToInt Mod 10000000)
 
-            'Convert millions number into words if no's and add "million" or "billion" with it
-            NumberToWord = HundredsToWords(MillionAmount) & IIf(MillionAmount <> 0, " कोटी", "")
+            'Convert crores into words and add "कोटी" with it
+            NumberToWord = HundredsToWords(CroreAmount) & IIf(CroreAmount <> 0, " कोटी", "")
 
             'if Thusand no's are greater than '99' than function call otherwise directly value formatted
             If ThousandAmount > 99 Then
-                NumberToWord = NumberToWord & IIf(ThousandAmount <> 0 And MillionAmount <> 0, " ", "") & MillionsToWords(ThousandAmount)
+                NumberToWord = NumberToWord & IIf(ThousandAmount <> 0 And CroreAmount <> 0, " ", "") & LakhsToWords(ThousandAmount)
             Else
-                NumberToWord = NumberToWord & IIf(ThousandAmount <> 0 And MillionAmount <> 0, " आणि ", "") & MillionsToWords(ThousandAmount)
+                NumberToWord = NumberToWord & IIf(ThousandAmount <> 0 And CroreAmount <> 0, " आणि ", "") & LakhsToWords(ThousandAmount)
             End If
 
             NumberToWord = ReplaceFixMarathiVairable(NumberToWord)
@@ -159,32 +159,32 @@ Public Class MarathiNumberToWord
         End Try
         Return sOriginalString
     End Function
-    'function for convert Millions into words
+    'function for convert Lakhs into words
     '=========================================
-    Private Function MillionsToWords(ByVal millionnumber As Long)
-        Dim MillionWord As String = Nothing
+    Private Function LakhsToWords(ByVal LakhNumber As Long)
+        Dim LakhWord As String = Nothing
         Try
 
             Dim LakhAmt As Long
             Dim RemainsThousandAmt As Long
 
-            LakhAmt = Int(millionnumber / 100000)
-            'Get remains thousands after millions
-            RemainsThousandAmt = (millionnumber Mod 100000)
+            LakhAmt = Int(LakhNumber / 100000)
+            'Get remains thousands after lakhs
+            RemainsThousandAmt = (LakhNumber Mod 100000)
 
-            'Convert millions number into words if no's and add "million" or "billion" with it
-            MillionWord = HundredsToWords(LakhAmt) & IIf(LakhAmt <> 0, " लाख", "")
+            'Convert lakhs into words and add "लाख" with it
+            LakhWord = HundredsToWords(LakhAmt) & IIf(LakhAmt <> 0, " लाख", "")
 
             'if Thusand no's are greater than '99' than function call otherwise directly value formatted
             If RemainsThousandAmt > 99 Then
-                MillionWord = MillionWord & IIf(RemainsThousandAmt <> 0 And LakhAmt <> 0, " ", "") & ThousandsToWords(RemainsThousandAmt)
+                LakhWord = LakhWord & IIf(RemainsThousandAmt <> 0 And LakhAmt <> 0, " ", "") & ThousandsToWords(RemainsThousandAmt)
             Else
-                MillionWord = MillionWord & IIf(RemainsThousandAmt <> 0 And LakhAmt <> 0, " आणि ", "") & ThousandsToWords(RemainsThousandAmt)
+                LakhWord = LakhWord & IIf(RemainsThousandAmt <> 0 And LakhAmt <> 0, " आणि ", "") & ThousandsToWords(RemainsThousandAmt)
             End If
 
         Catch ex As Exception
         End Try
-        Return MillionWord
+        Return LakhWord
     End Function
 
     'function for convert thousands into words
@@ -199,11 +199,11 @@ Public Class MarathiNumberToWord
 
             'get hundreds present in thousands amount
             HundredAmt = thousandnumber Mod 1000
-            'Get No's of Millions present in number
+            'Get No's of Thousands present in number
             RemainsThousandAmt = Int(thousandnumber / 1000)
 
 
-            'Convert millions number into words if no's and add "million" or "billion" with it
+            'Convert thousands into words and add "हजार" with it
             ThousendWord = HundredsToWords(RemainsThousandAmt) & IIf(RemainsThousandAmt <> 0, " हजार", "")
 
             'if Thusand no's are greater than '99' than function call otherwise directly value formatted

@@ -40,18 +40,18 @@ Public Class NumberToWord
 
         Try
             Dim WholeNumber As Double = Int(OrigNum)
-            Dim DecimalNumber As Long
+            Dim Crores As Long
 
-            DecimalNumber = Int(WholeNumber / 10000000)
+            Crores = Int(WholeNumber / 10000000)
 
             WholeNumber = WholeNumber Mod 10000000
 
-            MyDescrip = HundredsToWords(DecimalNumber) & IIf(DecimalNumber <> 0, " Crores", "")
+            MyDescrip = HundredsToWords(Crores) & IIf(Crores <> 0, " Crores", "")
 
             If WholeNumber > 99 Then
-                MyDescrip = MyDescrip & IIf(WholeNumber <> 0 And DecimalNumber <> 0, " ", "") & MillionsToWords(WholeNumber)
+                MyDescrip = MyDescrip & IIf(WholeNumber <> 0 And Crores <> 0, " ", "") & LakhsToWords(WholeNumber)
             Else
-                MyDescrip = MyDescrip & IIf(WholeNumber <> 0 And DecimalNumber <> 0, " and ", "") & MillionsToWords(WholeNumber)
+                MyDescrip = MyDescrip & IIf(WholeNumber <> 0 And Crores <> 0, " and ", "") & LakhsToWords(WholeNumber)
             End If
 
             MyDescrip = MyDescrip.ToString.Replace(" AND", Nothing)
@@ -65,20 +65,20 @@ Public Class NumberToWord
         Return MyDescrip
     End Function
 
-    Private Function MillionsToWords(ByVal millionnumber As Long)
+    Private Function LakhsToWords(ByVal LakhNumber As Long)
         Dim MyDescrip As String = Nothing
 
         Try
-            Dim WholeNumber As Long = Int(millionnumber / 100000)
+            Dim WholeNumber As Long = Int(LakhNumber / 100000)
 
-            millionnumber = millionnumber Mod 100000
+            LakhNumber = LakhNumber Mod 100000
 
             MyDescrip = HundredsToWords(WholeNumber) & IIf(WholeNumber <> 0, " Lacs", "")
 
-            If millionnumber > 99 Then
-                MyDescrip = MyDescrip & IIf(millionnumber <> 0 And WholeNumber <> 0, " ", "") & ThousandsToWords(millionnumber)
+            If LakhNumber > 99 Then
+                MyDescrip = MyDescrip & IIf(LakhNumber <> 0 And WholeNumber <> 0, " ", "") & ThousandsToWords(LakhNumber)
             Else
-                MyDescrip = MyDescrip & IIf(millionnumber <> 0 And WholeNumber <> 0, " and ", "") & ThousandsToWords(millionnumber)
+                MyDescrip = MyDescrip & IIf(LakhNumber <> 0 And WholeNumber <> 0, " and ", "") & ThousandsToWords(LakhNumber)
             End If
         Catch ex As Exception
         End Try
