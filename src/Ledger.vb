@@ -60,21 +60,7 @@ Public Class Ledger
             '*********************************************************
             _AccountsLib = New AccountsLib(_AccountAutoID, GetYearID(_TodaysDate, 4))
             '*********************************************************
-            lblOpeningBalanceAmount.Text = FormatText(_AccountsLib.GetClosingBalance(_AccountAutoID, _FromDate.AddDays(-1)), FormatType.NUMBER_AMOUNT, 2)
-            lblClosingBalanceAmount.Text = FormatText(_AccountsLib.GetClosingBalance(_AccountAutoID, _ToDate), FormatType.NUMBER_AMOUNT, 2)
-            ' The opening balance is the closing balance of the day before the start date. For
-            ' example, a start of 1 Apr uses the balance as at 31 Mar. Zero counts as positive and
-            ' shows green.
-            If _AccountsLib.GetClosingBalance(_AccountAutoID, _FromDate.AddDays(-1)) >= 0 Then
-                lblOpeningBalanceAmount.ForeColor = Color.Green
-            Else
-                lblOpeningBalanceAmount.ForeColor = Color.Red
-            End If
-            If _AccountsLib.GetClosingBalance(_AccountAutoID, _ToDate) >= 0 Then
-                lblClosingBalanceAmount.ForeColor = Color.Green
-            Else
-                lblClosingBalanceAmount.ForeColor = Color.Red
-            End If
+            ShowBalances(_FromDate, _ToDate)
             '************************************************************
             BindDataToGrid()
             '*********************************************************
@@ -225,22 +211,31 @@ Public Class Ledger
             ModifyDate(lblDate)
             ' The grids and balances are refreshed after ModifyDate so they use the new label text.
             BindDataToGrid()
-            lblOpeningBalanceAmount.Text = FormatText(_AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblFromDate.Text).AddDays(-1)), FormatType.NUMBER_AMOUNT, 2)
-            lblClosingBalanceAmount.Text = FormatText(_AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblToDate.Text)), FormatType.NUMBER_AMOUNT, 2)
-            If _AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblFromDate.Text).AddDays(-1)) >= 0 Then
-                lblOpeningBalanceAmount.ForeColor = Color.Green
-            Else
-                lblOpeningBalanceAmount.ForeColor = Color.Red
-            End If
-            If _AccountsLib.GetClosingBalance(_AccountAutoID, CDate(lblToDate.Text)) >= 0 Then
-                lblClosingBalanceAmount.ForeColor = Color.Green
-            Else
-                lblClosingBalanceAmount.ForeColor = Color.Red
-            End If
+            ShowBalances(CDate(lblFromDate.Text), CDate(lblToDate.Text))
             '**************************************************************************************
         Catch ex As Exception
             ShowError(Err)
         End Try
+    End Sub
+    ''' <summary>
+    ''' The opening balance is the closing balance of the day before the start date. For example, a
+    ''' start of 1 Apr uses the balance as at 31 Mar. Zero counts as positive and shows green.
+    ''' </summary>
+    Private Sub ShowBalances(ByVal FromDate As Date, ByVal ToDate As Date)
+        Dim OpeningBalance As Double = _AccountsLib.GetClosingBalance(_AccountAutoID, FromDate.AddDays(-1))
+        Dim ClosingBalance As Double = _AccountsLib.GetClosingBalance(_AccountAutoID, ToDate)
+        lblOpeningBalanceAmount.Text = FormatText(OpeningBalance, FormatType.NUMBER_AMOUNT, 2)
+        lblClosingBalanceAmount.Text = FormatText(ClosingBalance, FormatType.NUMBER_AMOUNT, 2)
+        If OpeningBalance >= 0 Then
+            lblOpeningBalanceAmount.ForeColor = Color.Green
+        Else
+            lblOpeningBalanceAmount.ForeColor = Color.Red
+        End If
+        If ClosingBalance >= 0 Then
+            lblClosingBalanceAmount.ForeColor = Color.Green
+        Else
+            lblClosingBalanceAmount.ForeColor = Color.Red
+        End If
     End Sub
     Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblExit.Click
         Me.Close()
