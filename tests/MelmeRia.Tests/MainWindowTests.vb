@@ -61,30 +61,26 @@ Public Class MainWindowTests
     <Fact>
     Public Sub CashDrawerShowsTheChangeForAnAmount()
         Start()
-        Dim Change As String = Nothing
-        Using New Answer(Of NumericInputBox)(Sub(f)
-                                                 f.txtNote.Text = "234.5"
-                                                 Click(f.lblSelect)
-                                             End Sub)
-            OpenScreen(Of CashDrawer)("lblCashDrawer", Sub(f)
-                                                     f.txtCashTender.Text = "1000"
-                                                     Change = f.lblReturnAmount.Text & " " & f.lblR500.Text & " " & f.lblR100.Text & " " & f.lblR50.Text & " " & f.lblR10.Text & " " & f.lblR5.Text
-                                                 End Sub)
-        End Using
-        Assert.Equal("765.50 500 X 1 100 X 2 50 X 1 10 X 1 5 X 1", Change)
+        Assert.Equal("765.50 500 X 1 100 X 2 50 X 1 10 X 1 5 X 1", DrawerChange("234.5", "1000", Function(f) {f.lblR500, f.lblR100, f.lblR50, f.lblR10, f.lblR5}))
         ' 4.1 - 1.1 is a hair below 3 as a Double; the change is still 2 + 1.
-        Using New Answer(Of NumericInputBox)(Sub(f)
-                                                 f.txtNote.Text = "1.1"
-                                                 Click(f.lblSelect)
-                                             End Sub)
-            OpenScreen(Of CashDrawer)("lblCashDrawer", Sub(f)
-                                                     f.txtCashTender.Text = "4.1"
-                                                     Change = f.lblReturnAmount.Text & " " & f.lblR2.Text & " " & f.lblR1.Text
-                                                 End Sub)
-        End Using
-        Assert.Equal("3.00 2 X 1 1 X 1", Change)
+        Assert.Equal("3.00 2 X 1 1 X 1", DrawerChange("1.1", "4.1", Function(f) {f.lblR2, f.lblR1}))
         Assert.Equal("", Errors())
     End Sub
+
+    ''' <summary>The change the cash drawer shows for an amount and a tender, then the given note labels.</summary>
+    Private Shared Function DrawerChange(ByVal Amount As String, ByVal Tender As String, ByVal Notes As Func(Of CashDrawer, Label())) As String
+        Dim Change As String = Nothing
+        Using New Answer(Of NumericInputBox)(Sub(f)
+                                                 f.txtNote.Text = Amount
+                                                 Click(f.lblSelect)
+                                             End Sub)
+            OpenScreen(Of CashDrawer)("lblCashDrawer", Sub(f)
+                                                     f.txtCashTender.Text = Tender
+                                                     Change = String.Join(" ", {f.lblReturnAmount}.Concat(Notes(f)).Select(Function(l) l.Text))
+                                                 End Sub)
+        End Using
+        Return Change
+    End Function
 
     <Fact>
     Public Sub InvoiceGroupsAddsFindsAndEditsAGroup()
