@@ -80,7 +80,7 @@ Public Module Program
     ''' <summary>A fresh database, the start and the administrator's login.</summary>
     Public Sub Start()
         FreshInstall(Not File.Exists(Path.Combine(Folder, "LICENSE.Key")))
-        If Not Splash() Then Assert.True(Splash(), "the second start goes on")
+        If Not Splash() Then Messages.Clear() : Assert.True(Splash(), "the second start goes on")
         Assert.True(Login.LogIn("999", AdminPassword))
     End Sub
 
