@@ -286,7 +286,7 @@ Public Class AccountsLib
     Private Function GetBatchID() As Int32
         Dim Result As Int32 = 1
         Try
-            Dim SqlText As String = "SELECT ISNULL(MAX(VoucherBatchID),0) AS VoucherBatchID FROM ST_AccountsD WHERE YearID=" & _YearID & ""
+            Dim SqlText As String = "SELECT IIF(ISNULL(MAX(VoucherBatchID)),0,MAX(VoucherBatchID)) AS VoucherBatchID FROM ST_AccountsD WHERE YearID=" & _YearID & ""
             Dim dr As OleDb.OleDbDataReader = DB.LoadDataReader(SqlText)
             If dr.Read = True Then
                 Result = Val(dr("VoucherBatchID").ToString) + 1
@@ -603,16 +603,17 @@ Public Class AccountsLib
 
     Sub Delete(ByVal VoucherTypeID As VoucherType)
         'Get Voucher Details
-        Dim VoucherBatchID As Double = 0
+        Dim VoucherBatchID As Double = 0, YearID As String = Nothing
         Try
             _MySQL = "SELECT TOP 1 * FROM ST_AccountsD WHERE AccountsMAutoID='" & _AccountsMAutoID & "' AND VoucherTypeID=" & VoucherTypeID & " AND IsDeleted=0  ORDER BY VoucherNumber DESC"
             Dim dr As OleDb.OleDbDataReader = DB.LoadDataReader(_MySQL)
             If dr.Read Then
                 VoucherBatchID = dr("VoucherBatchID")
+                YearID = dr("YearID").ToString
             End If
             dr.Close()
 
-            _MySQL = "UPDATE ST_AccountsD SET IsDeleted=1 WHERE VoucherBatchID = '" & VoucherBatchID & "'"
+            _MySQL = "UPDATE ST_AccountsD SET IsDeleted=1 WHERE VoucherBatchID = '" & VoucherBatchID & "' AND YearID='" & SqlText(YearID) & "'"
             DB.Execute(_MySQL)
             UpdateClosingBalance()
 
@@ -627,16 +628,17 @@ Public Class AccountsLib
     ''' <remarks></remarks>
     Sub DeleteUsingControlReferenceID(ByVal ControlReferenceID As String)
         'Get Voucher Details
-        Dim VoucherBatchID As Double = 0
+        Dim VoucherBatchID As Double = 0, YearID As String = Nothing
         Try
             _MySQL = "SELECT TOP 1 * FROM ST_AccountsD WHERE ControlReferenceID='" & SqlText(ControlReferenceID) & "' AND IsDeleted=0  ORDER BY VoucherNumber DESC"
             Dim dr As OleDb.OleDbDataReader = DB.LoadDataReader(_MySQL)
             If dr.Read Then
                 VoucherBatchID = dr("VoucherBatchID")
+                YearID = dr("YearID").ToString
             End If
             dr.Close()
 
-            _MySQL = "UPDATE ST_AccountsD SET IsDeleted=1 WHERE VoucherBatchID = '" & VoucherBatchID & "'"
+            _MySQL = "UPDATE ST_AccountsD SET IsDeleted=1 WHERE VoucherBatchID = '" & VoucherBatchID & "' AND YearID='" & SqlText(YearID) & "'"
             DB.Execute(_MySQL)
             UpdateClosingBalance()
 

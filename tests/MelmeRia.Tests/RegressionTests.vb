@@ -76,8 +76,11 @@ Public Class RegressionTests
         Assert.Equal(CDate(Sold("StartDateTime")).AddMonths(1).AddDays(-1).Date, CDate(Sold("ExpiryDateTime")).Date)
         Assert.Equal(1000.0, CDbl(Sold("UnitPrice")))
         Assert.Equal(-1000.0, New AccountsLib("m1", GetYearID(Date.Today, 4)).ClosingBalance)
+        ' Another year's voucher with the same batch number stays.
+        DB.Execute("INSERT INTO ST_AccountsD (AccountsDAutoID, YearID, VoucherBatchID, VoucherValue, IsDeleted) VALUES ('old', '20202021', 1, 5, 0)")
         SayYes(Sub() Raise(Form, "RemoveMembership"))
         Assert.Equal(0.0, New AccountsLib("m1", GetYearID(Date.Today, 4)).ClosingBalance)
+        Assert.Equal("False", Rows("SELECT IsDeleted FROM ST_AccountsD WHERE AccountsDAutoID='old'"))
         Assert.Equal("", Errors())
     End Sub
 
