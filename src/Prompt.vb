@@ -177,9 +177,9 @@ Public Class Prompt
             oDataRow("PromptValue") = iPromptValue
             oDataRow("PromptSeparator") = _PromptSeparator
             oDataRow("ParentID") = 0
-            ' PromptPriority is reset to 0 on every save, edits included, so saved rows tie at 0
-            ' until Ctrl+Home renumbers them.
-            oDataRow("PromptPriority") = 0
+            ' A new row gets PromptPriority 0, so new rows tie at 0 until Ctrl+Home renumbers
+            ' them; an edit keeps the row's place.
+            oDataRow("PromptPriority") = Val(oDataRow("PromptPriority").ToString)
             oDataRow("IsSystemDefined") = 0
             oDataRow("CompanyID") = CurrentUser.OrganizationID
             oDataRow("LocationID") = CurrentUser.LocationID

@@ -188,14 +188,19 @@ Public Class FrameworkToolsTests
                                                             f.dgvCategory.CurrentCell = f.dgvCategory("colPromptTag", 1)
                                                             f.dgvCategory.Focus()
                                                             Press(f, Keys.Control Or Keys.Up)
+                                                            ' A renamed row keeps its place.
+                                                            f.dgvCategory.CurrentCell = f.dgvCategory.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("colPromptTag").Value) = "Kitchen").Cells("colPromptTag")
+                                                            Raise(f, "EditPrompt")
+                                                            f.txtPromptTag.Text = "Grill"
+                                                            Press(f, Keys.Control Or Keys.S)
                                                             Click(f.lblExit)
                                                         End Sub)
                                 Press(p, Keys.F7)
                             End Using
                             Counters = String.Join("|", p.cmbReferenceGroup.Items.Cast(Of DataRowView).Select(Function(r) r("DisplayMember")))
                         End Sub)
-        Assert.Equal("Pastry 3 0 False|Kitchen 1 1 False|Bar 2 0 True", Rows("SELECT PromptTag, PromptValue, PromptPriority, IsIgnored FROM ST_Prompts WHERE PromptSeparator = 2021 ORDER BY IsIgnored, PromptPriority"))
-        Assert.Equal("ALL|Bar|Kitchen|Pastry", Counters)
+        Assert.Equal("Pastry 3 0 False|Grill 1 1 False|Bar 2 0 True", Rows("SELECT PromptTag, PromptValue, PromptPriority, IsIgnored FROM ST_Prompts WHERE PromptSeparator = 2021 ORDER BY IsIgnored, PromptPriority"))
+        Assert.Equal("ALL|Bar|Grill|Pastry", Counters)
         Assert.Equal("Bar removed", Messages.Last)
         Assert.Equal("", Errors())
     End Sub
