@@ -156,8 +156,10 @@ Public Class DB30
     End Function
     ReadOnly Property GetDateTime(Optional _TimeDifferenceMinutes As Double = 0) As DateTime
         Get
-            Dim DBDate As DateTime
+            ' Without an answer from the database, the machine's clock gives the time, as Jet's NOW() does.
+            Dim DBDate As DateTime = DateAdd(DateInterval.Minute, _TimeDifferenceMinutes, Now)
             Dim DataReader As OleDbDataReader = LoadDataReader("SELECT NOW() AS MyDateTime")
+            If DataReader Is Nothing Then Return DBDate
             If DataReader.Read Then
                 DBDate = DateAdd(DateInterval.Minute, _TimeDifferenceMinutes, DataReader!MyDateTime)
             End If
@@ -200,7 +202,7 @@ Public Class DB30
                         If DataCol.DataType.ToString.ToUpper = "System.DateTime".ToUpper And AutoFormat = True Then
                             CSVString.Append(Format(DataR(DataCol), "dd MMM yyyy") & Chr(34) & "," & Chr(34))
                         Else
-                            CSVString.Append(DataR(DataCol) & Chr(34) & "," & Chr(34))
+                            CSVString.Append(Replace(DataR(DataCol) & "", Chr(34), Chr(34) & Chr(34)) & Chr(34) & "," & Chr(34))
                         End If
                     Next
                     CSVString.Remove(CSVString.Length - 2, 2)
@@ -249,11 +251,12 @@ Public Class DB30
 
                 'Add Column Name as Header
                 If AddHeader Then
+                    CSVString.Append(Chr(34))
                     For Each DataC As DataColumn In _DataTable.Columns
                         CSVString.Append(DataC.ColumnName & Chr(34) & "," & Chr(34))
                     Next
                     CSVString.Remove(CSVString.Length - 2, 2)
-                    CSVString.Append(vbCrLf & Chr(34))
+                    CSVString.Append(vbCrLf)
                 End If
 
                 Dim CellText As String = Nothing
@@ -407,7 +410,7 @@ Public Class DB30
             SqlStr = "SELECT " & ColumnName & " FROM " & TableName & " WHERE " & Condition & " AND IsDeleted=0"
             Dim MyDataTable As DataTable = DB.ExecuteQuery(SqlStr)
             If MyDataTable.Rows.Count = 0 Then Return (Retval)
-            Retval = MyDataTable.Rows(0)
+            Retval = MyDataTable.Rows(0)(0)
         Catch ex As Exception
             ShowError(Err)
         End Try

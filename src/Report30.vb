@@ -190,19 +190,19 @@ Public Class Report30
                                                 End If
                                             Case "C"
                                                 ' iCounter is a Short, so the half is rounded to
-                                                ' even: width 7 gives 4 and width 5 gives 2.
-                                                iCounter = Val(drRow("ReplacePAD")) / 2
-                                                sPrintableValue = sPrintableValue.PadRight(iCounter, " ")
+                                                ' even: "ab" in width 7 gets 2 spaces before it.
+                                                iCounter = (Val(drRow("ReplacePAD")) + sPrintableValue.Length) / 2
                                                 sPrintableValue = sPrintableValue.PadLeft(iCounter, " ")
+                                                sPrintableValue = sPrintableValue.PadRight(Val(drRow("ReplacePAD")), " ")
                                         End Select
                                     End If
 
                                     ' ASCII output turns "<\br>" into line breaks, while HTML
-                                    ' output turns line breaks into "<\br>".
+                                    ' output turns line breaks into "<br>".
                                     If _ReportType = ReportType.ASCII Then
                                         sPrintableValue = sPrintableValue.Replace("<\br>", vbCrLf)
                                     Else
-                                        sPrintableValue = sPrintableValue.Replace(vbCrLf, "<\br>")
+                                        sPrintableValue = sPrintableValue.Replace(vbCrLf, "<br>")
                                     End If
                                     sReportEntry = Replace(sReportEntry, drRow("ReplaceVAR"), sPrintableValue)
                                     Exit For
@@ -226,9 +226,9 @@ Public Class Report30
                     For Each drColumn In dtcResults(0).Columns
                         If drRow2("ReplaceFLD") = drColumn.ColumnName Then
 
-                            ' Uses only the first row of the first table. An empty table throws
-                            ' here, and the partly built report is returned.
-                            sPrintableValue = dtcResults(0).Rows(0).Item(drRow2("ReplaceFLD")).ToString
+                            ' Uses only the first row of the first table. An empty table gives
+                            ' an empty value.
+                            sPrintableValue = If(dtcResults(0).Rows.Count > 0, dtcResults(0).Rows(0).Item(drRow2("ReplaceFLD")).ToString, "")
 
                             ' Here padding runs before the format, the reverse of the loop order.
                             If Val(drRow2("ReplacePAD")) > 0 Then
@@ -238,15 +238,15 @@ Public Class Report30
                                     Case "R"
                                         sPrintableValue = sPrintableValue.PadLeft(Val(drRow2("ReplacePAD")), " ")
                                     Case "C"
-                                        iCounter = Val(drRow2("ReplacePAD")) / 2
-                                        sPrintableValue = sPrintableValue.PadRight(iCounter, " ")
+                                        iCounter = (Val(drRow2("ReplacePAD")) + sPrintableValue.Length) / 2
                                         sPrintableValue = sPrintableValue.PadLeft(iCounter, " ")
+                                        sPrintableValue = sPrintableValue.PadRight(Val(drRow2("ReplacePAD")), " ")
                                 End Select
                             End If
                             If _ReportType = ReportType.ASCII Then
                                 sPrintableValue = sPrintableValue.Replace("<\br>", vbCrLf)
                             Else
-                                sPrintableValue = sPrintableValue.Replace(vbCrLf, "<\br>")
+                                sPrintableValue = sPrintableValue.Replace(vbCrLf, "<br>")
                             End If
 
                             If drRow2("ReplaceFormat").ToString.Trim <> Nothing Then

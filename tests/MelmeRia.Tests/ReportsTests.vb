@@ -82,7 +82,7 @@ Public Class ReportsTests
         Dim Day As String = Format(Today, "yyyy-MM-dd 10:30:00")
         ' A2 is taken in the day's last minute.
         DB.Execute("INSERT INTO ST_Receipt (ReceiptAutoID, BatchAutoID, ReferenceAutoID, ReceiptHeadID, ReceiptDateTime, PayModeID, ReceiptNumber, ItemAmount, Narration) VALUES " &
-                   "('R1', 'B1', 'M1', 1, '" & Day & "', 1, 'A1', 500, ''), ('R2', 'B1', 'M1', 2, '" & Day & "', 1, 'A1', 100, ''), ('R3', 'B2', 'M2', 1, '" & Format(Today, "yyyy-MM-dd 23:59:30") & "', 4, 'A2', 250.5, 'June')")
+                   "('R1', 'B1', 'M1', 1, '" & Day & "', 1, 'A1', 500, ''), ('R2', 'B1', 'M1', 2, '" & Day & "', 1, 'A1', 100, ''), ('R3', 'B2', 'M2', 1, '" & Format(Today, "yyyy-MM-dd 23:59:30") & "', 4, 'A2', 250.5, 'June ""late""')")
         For Each Name As String In {"Receipts.CSV", "Receipts [ Fees ].CSV", "Receipts [ Bank ].CSV", "Receipt Head Summary.CSV", "Pay Mode Summary.CSV"}
             Forget(Name)
         Next
@@ -102,7 +102,8 @@ Public Class ReportsTests
         Dim Dated As String = Format(Today, "dd MMM yyyy")
         Assert.Equal("", String.Join("/", Messages) & Errors())
         Assert.EndsWith("Number,Date,Received From,Amount,Pay Mode|A1,#,Asha,600,Cash|A2,#,Ravi,250.5,Bank|,,,850.5,".Replace("#", Dated), Csv("Receipts.CSV"))
-        Assert.EndsWith("|A1,#,Asha,Fees,500,|A2,#,Ravi,Fees,250.5,June|,,,,750.5,".Replace("#", Dated), Csv("Receipts [ Fees ].CSV"))
+        Assert.EndsWith("|A1,#,Asha,Fees,500,|A2,#,Ravi,Fees,250.5,June late|,,,,750.5,".Replace("#", Dated), Csv("Receipts [ Fees ].CSV"))
+        Assert.Contains(",""June """"late""""""" & vbCrLf, File.ReadAllText(Path.Combine(Folder, "Reports", "Receipts [ Fees ].CSV")))
         Assert.EndsWith("Pay Mode|A2,#,Ravi,250.5,Bank".Replace("#", Dated), Csv("Receipts [ Bank ].CSV"))
         Assert.EndsWith("Description,Amount|Locker,100|Fees,750.5|,850.5", Csv("Receipt Head Summary.CSV"))
         Assert.EndsWith("Pay Mode,Amount|Cash,600|Bank,250.5|,850.5", Csv("Pay Mode Summary.CSV"))
@@ -155,6 +156,34 @@ Public Class ReportsTests
         Assert.EndsWith("|" & Format(Today.AddDays(1 - Today.Day), "dd MMM yyyy") & ",,Opening Balance,0,,,|,,,,,,|#,1,Debit Voucher (-),1100.25,0,,Gold|#,1,Reciept (+),0,600.5,,Paid|,,,,,,|,,Total,1100.25,600.5,,|,,,,,,|,,Closing Balance,-499.75,,,".Replace("#", Day), Csv("Ledger.csv"))
         Assert.EndsWith("|#,1,Debit Voucher (-),Credit,1100.25,,...,Gold|#,1,Reciept (+),Cash,,600.5,...,Paid|,,,,,,,|,,Total,,1100.25,600.5,,".Replace("#", Day), Csv("Vouchers.csv"))
         Assert.Equal("", String.Join("/", Messages) & Errors())
+    End Sub
+
+    ''' <summary>A template's centred fields in a loop row and in the header, a line break in HTML, and a result with no rows.</summary>
+    <Fact>
+    Public Sub AReportTemplateCentresFieldsBreaksLinesAndTakesAnEmptyResult()
+        Start()
+        DB.Execute("INSERT INTO ST_ReportsM30 (ReportMAutoID, ApplicationAutoID, ReportID, ReportText) VALUES ('T', '" & ApplicationInfo.ApplicationAutoID & "', 90, '<!-- LOOP 0 START -->[varLine]<!-- LOOP 0 END -->{varHead}$BOLD_ON$')")
+        DB.Execute("INSERT INTO ST_ReportsR30 (ReportsRAutoID, ReportID, ReplaceVAR, ReplaceFLD, LoopID, ReplacePAD, TextAlign) VALUES ('L', 90, 'varLine', 'Title', 1, 8, 'C'), ('H', 90, 'varHead', 'Title', 0, 8, 'C')")
+        Dim Results As New DataSet
+        Results.Tables.Add().Columns.Add("Title")
+        Dim Report As New Report30(DB.DBConnection, ApplicationInfo.ApplicationAutoID)
+        Assert.Equal("{        }" & Chr(27) & "G", Report.Generate(90, Results.Tables, "0", "0"))
+        Results.Tables(0).Rows.Add("Fees")
+        Results.Tables(0).Rows.Add("a" & vbCrLf & "b")
+        Assert.Equal("[  Fees  ][  a<br>b  ]{  Fees  }" & Chr(27) & "G", Report.Generate(90, Results.Tables, "0", "0"))
+        Assert.Equal("", Errors())
+    End Sub
+
+    ''' <summary>The plain CSV export: a quoted header, then bare rows.</summary>
+    <Fact>
+    Public Sub APlainCsvExportQuotesOnlyItsHeader()
+        Start()
+        Forget("Plain.CSV")
+        Dim Table As New DataTable
+        Table.Columns.Add("Number") : Table.Columns.Add("Title")
+        Table.Rows.Add("1", "Asha")
+        DB.ExportCommaSeparatedFile(Table, "Plain.CSV")
+        Assert.Equal("""Number"",""Title""" & vbCrLf & "1,Asha" & vbCrLf, File.ReadAllText(Path.Combine(Folder, "Reports", "Plain.CSV")))
     End Sub
 
     <Fact>
