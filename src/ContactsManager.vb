@@ -176,7 +176,7 @@ Public Class ContactsManager
     ''' <remarks></remarks>
     Private Sub ContactTypeIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            ' Both branches keep the gender combo hidden. A selection that matches neither type
+            ' Only individuals show the gender combo. A selection that matches neither type
             ' leaves the captions as they were.
             Select Case Me.cmbContactType.SelectedValue
                 Case clsContactManager.ContactType.CORPORATE
@@ -185,7 +185,7 @@ Public Class ContactsManager
                     lblCOTitle.Text = "&C/P"
 
                 Case clsContactManager.ContactType.INDIVIDUAL
-                    Me.cmbGender.Visible = False
+                    Me.cmbGender.Visible = True
                     Me.lblContactTitle.Text = "Contact Title"
                     Me.lblCOTitle.Text = "&C/O"
             End Select
@@ -361,12 +361,12 @@ Public Class ContactsManager
             _ContactManager.DefaultDiscount = Val(Me.txtDiscount.Text.Trim)
 
             ' The access log is written only if Update did not throw, because an exception jumps
-            ' straight to the Catch.
+            ' straight to the Catch, which passes it on to UpdateData.
             _ContactManager.Update()
             RalbeVel20Functions.UpdateAccessLog(_ContactManager.ContactManagerAutoID, DLLObjects.CurrentUser.UserInfoAutoID, DLLObjects.CurrentUser.LoginInfo.AuthenticationSignature)
 
         Catch ex As Exception
-            RalbeVel20Functions.ShowError(Err)
+            Throw
         End Try
     End Sub
 

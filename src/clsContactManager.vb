@@ -287,9 +287,12 @@ Public Class clsContactManager
             Else
                 Sql = "UPDATE [ST_ContactManager] SET ContactManagerAutoID='" & _ContactManagerAutoID & "',MembershipNumber='" & _MembershipNumber & "',ContactTitle='" & _ContactTitle & "',CareOfTitle='" & _CareOfTitle & "',ContactTypeID=" & _ContactTypeID & ",ContactSubTypeID=" & _ContactSubTypeID & ",GenderID=" & _GenderID & ",Address='" & _Address & "',City='" & _City & "',State='" & _State & "',Zip='" & _Zip & "',Country='" & _Country & "',Phone='" & _Phone & "',Fax='" & _Fax & "',Mobile='" & _Mobile & "',EMailAddress='" & _EMailAddress & "',DefaultDiscount=" & _DefaultDiscount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",IsDeleted=" & _IsDeleted & " WHERE ContactManagerAutoID = '" & _ContactManagerAutoID & "'"
             End If
-            If DB.Execute(Sql) = 0 And bIsNew Then _ContactManagerAutoID = Nothing
+            If DB.Execute(Sql) = 0 Then
+                If bIsNew Then _ContactManagerAutoID = Nothing
+                Throw New DataException("The contact was not saved.")
+            End If
         Catch ex As Exception
-            ShowError(Err())
+            Throw
         End Try
     End Sub
 

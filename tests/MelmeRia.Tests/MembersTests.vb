@@ -14,9 +14,10 @@ Public Class MembersTests
     <Fact>
     Public Sub MembersAreAddedFoundEditedAndLoggedWithANumberUniquePerSubType()
         Start()
-        Dim Genders As Integer, Refused As String = Nothing
+        Dim Genders As Integer, GenderShown As Boolean, Refused As String = Nothing, Unsaved As String = Nothing
         OpenScreen(Of ContactsManager)("lblMembers", Sub(f)
                                                          Genders = f.cmbGender.Items.Count
+                                                         GenderShown = f.cmbGender.Visible
                                                          f.txtName.Text = "Ravi Kumar" : f.txtNumber.Text = "M1" : f.txtResidenceCity.Text = "Pune"
                                                          Raise(f, "UpdateData")
                                                          Raise(f, "AddNew")
@@ -27,12 +28,21 @@ Public Class MembersTests
                                                          Raise(f, "txtSearch_KeyDown", New KeyEventArgs(Keys.Enter))
                                                          f.txtResidenceCity.Text = "Mumbai"
                                                          Raise(f, "UpdateData")
+                                                         ' A save the database refuses is not reported as done.
+                                                         DB.Execute("ALTER TABLE ST_ContactManager RENAME TO ST_ContactManager_Away")
+                                                         f.lblStatus.Text = Nothing
+                                                         Raise(f, "UpdateData")
+                                                         Unsaved = f.lblStatus.Text
+                                                         DB.Execute("ALTER TABLE ST_ContactManager_Away RENAME TO ST_ContactManager")
+                                                         File.Delete(ErrorLog)
                                                      End Sub)
         OpenScreen(Of ContactsManager)("lblStaff", Sub(f)
                                                        f.txtName.Text = "Sunil" : f.txtNumber.Text = "M1"
                                                        Raise(f, "UpdateData")
                                                    End Sub)
         Assert.Equal(2, Genders)
+        Assert.True(GenderShown)
+        Assert.DoesNotContain("Updated Successfully", Unsaved)
         Assert.Equal("'M1' Already Present", Refused)
         Assert.Equal("Ravi Kumar M1 Mumbai 1|Sunil M1  3", String.Join("|", DB("SELECT ContactTitle, MembershipNumber, City, ContactSubTypeID FROM ST_ContactManager ORDER BY ContactTitle").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray))))
         Assert.Equal(2L, Value("SELECT COUNT(*) FROM ST_Log L JOIN ST_ContactManager C ON L.ReferenceAutoID = C.ContactManagerAutoID WHERE C.ContactTitle = 'Ravi Kumar' AND L.UserAutoID = '" & CurrentUser.UserInfoAutoID & "'"))
