@@ -349,10 +349,12 @@ Public Class Messenger20
         MySerialPort.DiscardInBuffer()
         MySerialPort.Write(MyCommand)
         If WaitForResponce = True Then
-            ' There is no timeout here; the wait ends only when MyGSMDataReceived stores some
-            ' text, and the first chunk, even part of a reply, ends it. DoEvents keeps the
-            ' form responsive in the meantime.
+            ' The wait ends when MyGSMDataReceived stores some text, and the first chunk, even
+            ' part of a reply, ends it; a modem silent for a minute ends it with an error.
+            ' DoEvents keeps the form responsive in the meantime.
+            Dim Deadline As Date = Now.AddMinutes(1)
             While _Responce = Nothing
+                If Now > Deadline Then Throw New TimeoutException("The modem did not answer " & MyCommand.Trim)
                 Pause.WaitOne(100)
                 Application.DoEvents()
             End While
