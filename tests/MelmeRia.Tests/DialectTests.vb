@@ -15,12 +15,9 @@ Public Class DialectTests
         Assert.InRange(DB.GetDateTime(90), Date.Now.AddMinutes(89), Date.Now.AddMinutes(91))
         Assert.Equal(7, CInt(DB.GetValue("ST_ReceiptH", "ReceiptHeadID", "ReceiptHeadAutoID='H1'")))
         ' While the database can't be opened, the time is the machine's.
-        Dim Base As String = Path.Combine(Folder, "DATABASE", "BRIMEZA.mdb")
         DB.Close()
-        File.Move(Base, Base & ".away")
-        Dim Away As Date = DB.GetDateTime(0)
-        File.Move(Base & ".away", Base)
-        Assert.InRange(Away, Date.Now.AddMinutes(-1), Date.Now)
+        File.Delete(Path.Combine(Folder, "DATABASE", "BRIMEZA.mdb"))
+        Assert.InRange(DB.GetDateTime(0), Date.Now.AddMinutes(-1), Date.Now)
         Assert.Equal("", Errors())
     End Sub
 
