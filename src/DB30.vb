@@ -156,10 +156,10 @@ Public Class DB30
     End Function
     ReadOnly Property GetDateTime(Optional _TimeDifferenceMinutes As Double = 0) As DateTime
         Get
-            ' Without an answer from the database, the machine's clock gives the time, as Jet's NOW() does.
-            Dim DBDate As DateTime = DateAdd(DateInterval.Minute, _TimeDifferenceMinutes, Now)
+            Dim DBDate As DateTime
             Dim DataReader As OleDbDataReader = LoadDataReader("SELECT NOW() AS MyDateTime")
-            If DataReader Is Nothing Then Return DBDate
+            ' Without an answer from the database, the machine's clock gives the time, as Jet's NOW() does.
+            If DataReader Is Nothing Then Return DateAdd(DateInterval.Minute, _TimeDifferenceMinutes, Now)
             If DataReader.Read Then
                 DBDate = DateAdd(DateInterval.Minute, _TimeDifferenceMinutes, DataReader!MyDateTime)
             End If
